@@ -1,0 +1,101 @@
+Imports System
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Net.Mail
+Imports System.Security.Cryptography.X509Certificates
+Public Class Form1
+    ''' <summary>
+    ''' One client serves the form's lifetime; after ReadMail closes it, it cannot connect again.
+    ''' </summary>
+    Private tcpC As New TcpClient
+    Public Function SendCommand(ByRef netstream As NetworkStream, ByVal sToSend As String)
+        ' Send and receive a reply *may be a problem for large replies* 
+        Dim bytes() As Byte = ASCIIEncoding.ASCII.GetBytes(sToSend.ToCharArray)
+        netstream.Write(bytes, 0, bytes.Length)
+        Return GetResponse(netstream)
+    End Function
+
+    Public Function GetResponse(ByRef netstream As NetworkStream)
+        ' A VB array bound is the last index, so this holds ReceiveBufferSize + 1 bytes.
+        Dim bytes(tcpC.ReceiveBufferSize) As Byte
+        Dim nRead As Integer = netstream.Read(bytes, 0, bytes.Length)
+        Dim sResponse As String = ASCIIEncoding.ASCII.GetString(bytes)
+        Return sResponse
+    End Function
+
+    Public Function ReadMail(ByVal host As String, ByVal user As String, ByVal pass As String)
+        Dim i As Integer
+
+        ' connect to host
+        Try
+            tcpC.Connect(host, 993)
+            tcpC.LingerState.Enabled = True
+        Catch ex As Exception
+            MsgBox("Error connecting to host: " & ex.Message & " - Please check your details and try again")
+        End Try
+
+        ' get the incoming bytestream
+        Dim netstream As NetworkStream = tcpC.GetStream
+        Dim sResponse As String
+
+        ' get welcome line
+        sResponse = GetResponse(netstream)
+
+        ' send username/password
+        sResponse = SendCommand(netstream, "user " & user & vbCrLf)
+        sResponse = SendCommand(netstream, "pass " & pass & vbCrLf)
+        ' Only a reply starting "-ERR" counts as failure; anything else, even an empty reply,
+        ' counts as logged in.
+        If Microsoft.VisualBasic.Left(sResponse, 4) <> "-ERR" Then
+            MsgBox("<font face=courier>Logged in OK <BR>")
+        Else
+            MsgBox("Error logging in, check your user details and try again<BR>")
+            MsgBox("<P>" & sResponse)
+        End If
+        ' send stat command and check for E-mail
+        sResponse = SendCommand(netstream, "stat" & vbCrLf)
+        ' "+OK 102 1489034" 
+        Dim sOut() As String = Split(sResponse, " ")
+        ' A reply with no space throws here, and CInt below throws on non-numeric text.
+        Dim nEmail As String = sOut(1)
+        MsgBox("<p><hr>")
+
+        ' Get a list of emails for that account
+
+
+        sResponse = ""
+        If CInt(nEmail) > 0 Then
+            Dim j As Integer
+            MsgBox("Messages: " & nEmail & "<br>")
+            For j = 1 To nEmail
+                ' Messages are numbered from 1; "top j 10" asks for the headers plus ten body
+                ' lines.
+                sResponse &= Replace(SendCommand(netstream, "top " & j & " 10" & vbCrLf), vbCrLf, "<br>")
+            Next
+        Else
+            MsgBox("Messages: None<br>")
+        End If
+
+        ' get number of messages
+        sResponse &= Replace(SendCommand(netstream, "stat" & vbCrLf), vbCrLf, "<br>")
+
+        sOut = Split(sResponse, "+OK")
+        MsgBox(sResponse)
+
+
+        ' Element 0 holds the text before the first "+OK", so counting starts at 1.
+        For i = 1 To sOut.Length - 1
+
+            ' display each reply
+            MsgBox("<h3>#" & i & "</h1>" & sOut(i) & "<p>")
+        Next
+
+        sResponse = SendCommand(netstream, "QUIT" & vbCrLf)
+        tcpC.Close()
+    End Function
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ReadMail("imap.gmail.com", "support@mail.example", "PASSWORD_PLACEHOLDER")
+
+    End Sub
+
+End Class

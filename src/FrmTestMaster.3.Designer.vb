@@ -1,0 +1,55 @@
+Partial Class FrmTestMaster
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents txtMNormalRange As System.Windows.Forms.TextBox
+    Private WithEvents txtMLowerRange As System.Windows.Forms.TextBox
+    Private WithEvents lblMale As System.Windows.Forms.Label
+    Private WithEvents txtTestCode As System.Windows.Forms.TextBox
+    Private WithEvents lblTestCode As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Private WithEvents txtPrintingName As System.Windows.Forms.TextBox
+    Private WithEvents lblPrintingName As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Private WithEvents txtFMaxRange As System.Windows.Forms.TextBox
+    Private WithEvents txtFMinRange As System.Windows.Forms.TextBox
+    Private WithEvents txtMMaxRange As System.Windows.Forms.TextBox
+    Private WithEvents txtMMinRange As System.Windows.Forms.TextBox
+    Private WithEvents txtCMaxRange As System.Windows.Forms.TextBox
+    Private WithEvents lblMaxRange As System.Windows.Forms.Label
+    Private WithEvents txtCMinRange As System.Windows.Forms.TextBox
+    Private WithEvents lblMinRange As System.Windows.Forms.Label
+    Friend WithEvents chkTValidation As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents txtTextRange As System.Windows.Forms.TextBox
+    Private WithEvents lblText As System.Windows.Forms.Label
+    Friend WithEvents rdbText As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbNumeric As System.Windows.Forms.RadioButton
+    Private WithEvents txtAddDesc As System.Windows.Forms.TextBox
+    Private WithEvents lblAddDesc As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents chkAgeRange As System.Windows.Forms.CheckBox
+    Private WithEvents txtAgeFrom As System.Windows.Forms.TextBox
+    Private WithEvents txtAgeTo As System.Windows.Forms.TextBox
+    Friend WithEvents From As System.Windows.Forms.Label
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents chkNewTest As System.Windows.Forms.CheckBox
+    Friend WithEvents lbltitle As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents pnlText As System.Windows.Forms.Panel
+    Private WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents pnlFormula As System.Windows.Forms.Panel
+    Friend WithEvents dgvFormula As System.Windows.Forms.DataGridView
+    Friend WithEvents cmbPrintInReport As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Private WithEvents lblPrintInReport As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtSearchTestName As System.Windows.Forms.TextBox
+    Friend WithEvents lblTstName As System.Windows.Forms.Label
+    Friend WithEvents chkEncryptFormula As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents rdbDisplay As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbResult As System.Windows.Forms.RadioButton
+    Friend WithEvents txtSearchTestFormula As System.Windows.Forms.TextBox
+    Friend WithEvents dgvTest1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmSalePurchase
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents grdDayBook As Laboratory.gridtxt1
+    Friend WithEvents grdParty As Laboratory.gridtxt1
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblBookName As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblPartyName As System.Windows.Forms.Label
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents lblChallanDate As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblChallanNo As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblBillDate As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblBillNo As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtChallanNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBillNo As System.Windows.Forms.TextBox
+    Friend WithEvents dtpChallanDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpBillDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dgvItem As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTaxSetting As System.Windows.Forms.TextBox
+    Private WithEvents dgvTaxSetting As System.Windows.Forms.DataGridView
+    Friend WithEvents txtNet As System.Windows.Forms.TextBox
+    Friend WithEvents lblNet As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtGross As System.Windows.Forms.TextBox
+    Friend WithEvents lblGross As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Private WithEvents btnSave As System.Windows.Forms.Button
+    Private WithEvents btnExit As System.Windows.Forms.Button
+    Private WithEvents btnNew As System.Windows.Forms.Button
+    Private WithEvents btnSearch As System.Windows.Forms.Button
+    Private WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents grdUnit As Laboratory.gridtxt1
+    Friend WithEvents grdItemName As Laboratory.gridtxt1
+    Friend WithEvents grdItemCode As Laboratory.gridtxt1
+    Friend WithEvents txtItem As System.Windows.Forms.TextBox
+    Friend WithEvents cmbRatePer As System.Windows.Forms.ComboBox
+    Friend WithEvents TaxSR As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Oper As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Percentage As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Amnt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Formula As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents RoundOff As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txtPieces As System.Windows.Forms.TextBox
+    Friend WithEvents txtQuantity As System.Windows.Forms.TextBox
+    Friend WithEvents txtId As System.Windows.Forms.TextBox
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents lblRemarks As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents pnlSearch As System.Windows.Forms.Panel
+    Friend WithEvents dgvSearch As System.Windows.Forms.DataGridView
+    Private WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents dtpTo As System.Windows.Forms.DateTimePicker
+End Class

@@ -1,0 +1,3 @@
+Public Class frmTestHelp
+
+End Class

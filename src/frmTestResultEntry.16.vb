@@ -1,0 +1,423 @@
+Imports CrystalDecisions.Shared
+Imports CrystalDecisions.CrystalReports.Engine
+Imports System.Data.OleDb
+Partial Public Class frmTestResultEntry
+    Inherits System.Windows.Forms.Form
+
+    Private Sub rtbHematologyData_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHematologyData.TextChanged
+        If rtbHematologyData.Text = "" Then Exit Sub
+        ' At this position the user must confirm before the data is parsed; No keeps the text.
+        If rtbHematologyData.Location = New Point(20, 19) Then
+            If MsgBox("Continue Process", MsgBoxStyle.YesNo) = vbYes Then
+
+            Else
+                Exit Sub
+            End If
+        End If
+        ' Splitting on LF alone leaves any CR at the end of each line; the numeric parsing below
+        ' ignores it.
+        Dim strText As String() = rtbHematologyData.Text.Split(vbLf)
+        Select Case UCase(ShortName)
+            Case "PERFECT"
+                ' PERFECT output with 105 lines or fewer is treated as incomplete. The text is
+                ' kept so the next appended chunk re-parses the whole buffer.
+                If strText.Length > 105 Then
+                Else
+                    ' The pause slows repeated events while the instrument is still sending.
+                    System.Threading.Thread.Sleep(500)
+                    Exit Sub
+                End If
+                Dim IdxDataStart, IdxDataEnd As Integer
+                Dim IdxResultStart, IdxResultEnd As Integer
+                IdxDataStart = rtbHematologyData.Text.IndexOf("<smpinfo>")
+                IdxDataEnd = rtbHematologyData.Text.IndexOf("</smpinfo>")
+                IdxResultStart = rtbHematologyData.Text.IndexOf("<smpresults>")
+                IdxResultEnd = rtbHematologyData.Text.IndexOf("</smpresults>")
+                If IdxDataStart < 0 OrElse IdxDataEnd < IdxDataStart Then Exit Sub
+                If IdxResultStart < 0 OrElse IdxResultEnd < IdxResultStart Then Exit Sub
+                Dim strData, strResult As String
+                ' Each block keeps its opening tag but not its closing tag.
+                strData = rtbHematologyData.Text.Substring(IdxDataStart, IdxDataEnd - IdxDataStart)
+                strResult = rtbHematologyData.Text.Substring(IdxResultStart, IdxResultEnd - IdxResultStart)
+                Dim strData_Row As String() = strData.Split(vbLf)
+                Dim strResult_Row As String() = strResult.Split(vbLf)
+                Dim strSmpId As String = ""
+                For ii As Integer = 0 To strData_Row.Length - 1
+                    ' The first row whose text contains "ID" is used; the value lies between "<v>"
+                    ' and "</v>", and 3 is the length of "<v>".
+                    If strData_Row(ii).Contains("ID") Then
+                        Dim idxSmpIdStart As Integer = strData_Row(ii).IndexOf("<v>")
+                        Dim idxSmpIdEnd As Integer = strData_Row(ii).IndexOf("</v>")
+                        strSmpId = strData_Row(ii).Substring(idxSmpIdStart + 3, idxSmpIdEnd - idxSmpIdStart - 3)
+                        Exit For
+                    End If
+                Next
+                Dim strDate As String = ""
+                For ii As Integer = 0 To strData_Row.Length - 1
+                    If strData_Row(ii).Contains("DATE") Then
+                        Dim idxSmpIdStart As Integer = strData_Row(ii).IndexOf("<v>")
+                        Dim idxSmpIdEnd As Integer = strData_Row(ii).IndexOf("</v>")
+                        strDate = strData_Row(ii).Substring(idxSmpIdStart + 3, idxSmpIdEnd - idxSmpIdStart - 3)
+                        Exit For
+                    End If
+                Next
+                Dim strSmpId_NoOnly As String = ""
+                ' Only the digits of the sample ID are kept, so "S-0123A" gives "0123" and then
+                ' 123. An ID with no digits gives 0.
+                For ii As Integer = 1 To strSmpId.Length
+                    If IsNumeric(Mid(strSmpId, ii, 1)) = True Then
+                        strSmpId_NoOnly = strSmpId_NoOnly & Mid(strSmpId, ii, 1)
+                    End If
+                Next
+                Dim SmpId_No As Integer = Val(strSmpId_NoOnly)
+                ' When CCIData is True the sample number is not compared with cmbCaseNo, so any
+                ' PERFECT message is accepted.
+                If CCIData = True OrElse SmpId_No = Val(cmbCaseNo.Text) Then
+                    Dim TestName As String = ""
+                    For ii As Integer = 0 To strResult_Row.Length - 1
+                        Dim IdxResultNameStart As Integer = strResult_Row(ii).IndexOf("<n>")
+                        Dim IdxResultNameEnd As Integer = strResult_Row(ii).IndexOf("</n>")
+                        If IdxResultNameStart < 0 OrElse IdxResultNameEnd < IdxResultNameStart Then Continue For
+                        Dim strResultName As String = strResult_Row(ii).Substring(IdxResultNameStart + 3, IdxResultNameEnd - IdxResultNameStart - 3)
+                        ' Instrument names are matched exactly and case-sensitively; names not
+                        ' listed are skipped and leave their test unchanged.
+                        Select Case strResultName
+                            Case "WBC"
+                                TestName = "WBC"
+                            Case "LA"
+                                TestName = "LY1"
+                            Case "MA"
+                                TestName = "MO1"
+                            Case "GA"
+                                TestName = "GR1"
+                            Case "LR"
+                                TestName = "LY2"
+                            Case "MR"
+                                TestName = "MO2"
+                            Case "GR"
+                                TestName = "GR2"
+
+                            Case "RBC"
+                                TestName = "RBC"
+                            Case "HGB"
+                                TestName = "HGB"
+                            Case "HCT"
+                                TestName = "HCT"
+                            Case "MCV"
+                                TestName = "MCV"
+                            Case "MCH"
+                                TestName = "MCH"
+                            Case "MCHC"
+                                TestName = "MCHC"
+                            Case "RDWR"
+                                TestName = "RDW"
+
+                            Case "PLT"
+                                TestName = "PLT"
+                            Case "PCT"
+                                TestName = "PCT"
+                            Case "MPV"
+                                TestName = "MPV"
+                            Case "PDW"
+                                TestName = "PDW"
+                            Case Else
+                                Continue For
+                        End Select
+                        Dim IdxResultValueStart As Integer = strResult_Row(ii).IndexOf("<v>")
+                        Dim IdxResultValueEnd As Integer = strResult_Row(ii).IndexOf("</v>")
+                        Dim strResultValue As String = strResult_Row(ii).Substring(IdxResultValueStart + 3, IdxResultValueEnd - IdxResultValueStart - 3)
+                        ' Val reads the leading number with "." as the decimal sign and returns 0
+                        ' for text that does not start with a number.
+                        HCalc.ExecuteStatement("[" & TestName & "]=" & Val(strResultValue))
+                    Next
+                    PasteValue()
+                Else
+                    MsgBox("Data of Different Lab No Can't Accept ! ! ! ")
+                    Exit Sub
+                End If
+            Case "PARTH"
+                If strText.Length > 45 Then
+                    Dim PId As String = ""
+                    Dim strID() As String = strText(17).Split(" "c)
+                    Dim strSmpId_NoOnly As String = ""
+                    For ii As Integer = 1 To strText(17).Length
+                        If IsNumeric(Mid(strText(17), ii, 1)) = True Then
+                            strSmpId_NoOnly = strSmpId_NoOnly & Mid(strText(17), ii, 1)
+                        End If
+                    Next
+                    Dim SmpId_No As Integer = Val(strSmpId_NoOnly)
+                    If SmpId_No = Val(cmbCaseNo.Text) Then
+                        Dim TestName As String = ""
+                        For ii As Integer = 18 To 45
+                            Select Case ii
+                                Case 18 : TestName = "WBC"
+                                Case 40 : TestName = "LY1"
+                                Case 41 : TestName = "MO1"
+                                Case 42 : TestName = "GR1"
+                                Case 43 : TestName = "LY2"
+                                Case 44 : TestName = "MO2"
+                                Case 45 : TestName = "GR2"
+                                Case 29 : TestName = "RBC"
+                                Case 30 : TestName = "HGB"
+                                Case 31 : TestName = "HCT"
+                                Case 32 : TestName = "MCV"
+                                Case 33 : TestName = "MCH"
+                                Case 34 : TestName = "MCHC"
+                                Case 35 : TestName = "RDW"
+                                Case 36 : TestName = "PLT"
+                                Case 37 : TestName = "PCT"
+                                Case 38 : TestName = "MPV"
+                                Case 39 : TestName = "PDW"
+                                Case Else
+                                    Continue For
+                            End Select
+                            ' Trailing H or L flags are removed before Val, so "12.5H" is stored
+                            ' as 12.5.
+                            HCalc.ExecuteStatement("[" & TestName & "]=" & Val(Replace(Replace(strText(ii).Trim, "H", ""), "L", "")))
+                        Next
+                        PasteValue()
+                    Else
+                        MsgBox("Data of Different Lab No Can't Accept ! ! ! ")
+                        Exit Sub
+                    End If
+                Else
+                    System.Threading.Thread.Sleep(500)
+                End If
+
+            Case Else
+                If strText.Length > 20 AndAlso strText(20) <> "" AndAlso Asc(strText(20).Substring(0, 1)) = 3 Then
+                    Dim PId As String = ""
+                    If Val(strText(1)) = Val(cmbCaseNo.Text) Then
+                        Dim TestName As String = ""
+                        For ii As Integer = 2 To 19
+                            Select Case ii
+                                Case 2 : TestName = "WBC"
+                                Case 3 : TestName = "LY1"
+                                Case 4 : TestName = "MO1"
+                                Case 5 : TestName = "GR1"
+                                Case 6 : TestName = "LY2"
+                                Case 7 : TestName = "MO2"
+                                Case 8 : TestName = "GR2"
+                                Case 9 : TestName = "RBC"
+                                Case 10 : TestName = "HGB"
+                                Case 11 : TestName = "HCT"
+                                Case 12 : TestName = "MCV"
+                                Case 13 : TestName = "MCH"
+                                Case 14 : TestName = "MCHC"
+                                Case 15 : TestName = "RDW"
+                                Case 16 : TestName = "PLT"
+                                Case 17 : TestName = "PCT"
+                                Case 18 : TestName = "MPV"
+                                Case 19 : TestName = "PDW"
+                                Case Else
+                                    Continue For
+                            End Select
+                            HCalc.ExecuteStatement("[" & TestName & "]=" & Val(Replace(Replace(strText(ii).Trim, "H", ""), "L", "")))
+                        Next
+                        PasteValue()
+                    Else
+                        MsgBox("Data of Different Lab No Can't Accept ! ! ! ")
+                        Exit Sub
+                    End If
+                Else
+                    System.Threading.Thread.Sleep(500)
+                End If
+        End Select
+        ' Clearing the box raises TextChanged again, which stops at the empty-text check. Only
+        ' full parses and the short PARTH and default branches reach here; PERFECT waits, tag
+        ' failures and sample-number mismatches exit earlier and keep the text for the next event.
+        rtbHematologyData.Text = ""
+    End Sub
+    ''' <summary>
+    ''' Fills TestResult for every row with a TestCode tag from the values set on HCalc, marks
+    ''' abnormal results red and applies the row's digit format.
+    ''' </summary>
+    Private Sub PasteValue()
+        Dim ExFml As String = ""
+        For jj As Integer = 0 To dgvTest.RowCount - 1
+            If dgvTest.Rows(jj).Cells("TestCode").Tag <> "" Then
+                ' A formula in the Formula tag takes priority; otherwise the row shows the value
+                ' of its own test code.
+                If Len(Trim(dgvTest.Rows(jj).Cells("Formula").Tag)) > 0 Then
+                    ExFml = Trim(dgvTest.Rows(jj).Cells("Formula").Tag)
+                Else
+                    ExFml = "[" & Trim(dgvTest.Rows(jj).Cells("TestCode").Tag) & "]"
+                End If
+                Dim NewFml As String = ""
+                ' A second result is made only when the displayed formula contains the row's
+                ' TestCode value. The first operator found is swapped everywhere, so "[HGB]*3"
+                ' becomes "[HGB]/3"; a formula with both signs only has "*" swapped.
+                If Len(Trim(dgvTest.Rows(jj).Cells("Formula").Value)) > 0 AndAlso dgvTest.Rows(jj).Cells("Formula").Value.contains(dgvTest.Rows(jj).Cells("TestCode").Value) Then
+                    NewFml = dgvTest.Rows(jj).Cells("Formula").Value
+                    If NewFml.Contains("*") Then
+                        NewFml = NewFml.Replace("*", "/")
+                    ElseIf NewFml.Contains("/") Then
+                        NewFml = NewFml.Replace("/", "*")
+                    End If
+                End If
+                ' Math.Round defaults to banker's rounding, so 2.5 with 0 decimals gives 2 and 3.5
+                ' gives 4.
+                dgvTest.Rows(jj).Cells("TestResult").Value = Math.Round(HCalc.Eval(ExFml), CInt(dgvTest("TResultDecimal", jj).Tag))
+                dgvTest("TestResult", jj).Style.ForeColor = Color.Black
+                ' For rows with NORT "T" only the NA flag decides the colour; the range check and
+                ' digit formatting are skipped.
+                If dgvTest.Rows(jj).Cells("NORT").Value = "T" Then
+                    If dgvTest.Rows(jj).Cells("NA").Value = "A" Then dgvTest("TestResult", jj).Style.ForeColor = Color.Red
+                Else
+                    ' Equal lower and upper limits turn off the range check.
+                    If IsNumeric(dgvTest("TestResult", jj).Value) AndAlso dgvTest("TLowerRange", jj).Value <> dgvTest("TUpperRange", jj).Value Then
+                        If Val(dgvTest("TestResult", jj).Value) < dgvTest("TLowerRange", jj).Value OrElse Val(dgvTest("TestResult", jj).Value) > dgvTest("TUpperRange", jj).Value Then
+                            dgvTest("TestResult", jj).Style.ForeColor = Color.Red
+                        End If
+                    End If
+                    If IsNumeric(dgvTest("TestResult", jj).Value) Then dgvTest("TestResult", jj).Value = RetValue(dgvTest("TestResult", jj).Value, dgvTest("TResultInteger", jj).Tag, dgvTest("TResultDecimal", jj).Tag)
+                End If
+                If NewFml <> "" Then
+                    ' The formatted result shown in the grid, not the raw value, is put into the
+                    ' formula before it is evaluated as [R2Fml].
+                    NewFml = NewFml.Replace("[" & Trim(dgvTest.Rows(jj).Cells("TestCode").Value) & "]", dgvTest.Rows(jj).Cells("TestResult").Value)
+                    HCalc.ExecuteStatement("[R2Fml]=" & NewFml)
+                    dgvTest.Rows(jj).Cells("TestResult2").Value = Math.Round(HCalc.Eval("[R2Fml]"), CInt(dgvTest("TResultDecimal", jj).Value))
+                End If
+            End If
+        Next
+    End Sub
+    Private Sub txtDoctor_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDoctor.GotFocus
+        ' The text box is swapped for its grid, and the typed text is copied into the grid's
+        ' search box so the lookup starts from it.
+        txtDoctor.Visible = False : gridDoctor.Visible = True
+        gridDoctor.TextBox1.Text = txtDoctor.Text : gridDoctor.Focus()
+    End Sub
+    Private Sub txtDoctor2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDoctor2.GotFocus
+        txtDoctor2.Visible = False : gridDoctor2.Visible = True
+        gridDoctor2.TextBox1.Text = txtDoctor2.Text
+        gridDoctor2.Focus()
+    End Sub
+    Private Sub txtDoctor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDoctor.KeyDown
+        If e.KeyCode = Windows.Forms.Keys.Up Then txtMobNo.Focus()
+        If e.KeyCode = Windows.Forms.Keys.Down Then
+            ' Down skips the second doctor grid when Doctor2Enabled is False.
+            If Doctor2Enabled = True Then
+                gridDoctor2.Focus()
+            Else
+                txtSearchCatagory.Focus()
+            End If
+        End If
+    End Sub
+    Private Sub txtDoctor2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDoctor2.KeyDown
+        If e.KeyCode = Windows.Forms.Keys.Up Then gridDoctor.TextBox1.Focus()
+        If e.KeyCode = Windows.Forms.Keys.Down Then txtSearchCatagory.Focus()
+    End Sub
+    Private Sub txtDoctor_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDoctor.LostFocus
+        txtDoctor.Visible = False : gridDoctor.Visible = True
+    End Sub
+    Private Sub txtDoctor2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDoctor2.LostFocus
+        txtDoctor2.Visible = False : gridDoctor2.Visible = True
+    End Sub
+    Private Sub btnPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.GotFocus, btnPrint.GotFocus
+        lblPrint.Text = "Press Up Arrow Key For Selection"
+    End Sub
+    Private Sub btnPrint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnCancel.KeyDown, btnPrint.KeyDown
+        If e.KeyCode = Windows.Forms.Keys.Up Then dgvPrint.Focus()
+    End Sub
+    Private Sub pnlPrint_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlPrint.VisibleChanged
+        ' Showing the print panel puts focus on the print button, where Up moves into dgvPrint.
+        If pnlPrint.Visible = True Then btnPrint.Focus()
+    End Sub
+    Private Sub BindControl(ByVal myTable As DataTable)
+        Dim ii As Integer
+        cmbCaseNo.DataBindings.Add("Text", myTable, "CaseNo")
+        dtpDate.DataBindings.Add("Text", myTable, "EntDate")
+        myCurrencyManager = BindingContext(myTable)
+        For ii = 0 To myTable.Rows.Count - 1
+            ' The loop stops at the first row matching the shown case number and date; the
+            ' position then moves to that row.
+            If myTable.Rows(ii)("CaseNo") = cmbCaseNo.Text AndAlso myTable.Rows(ii)("EntDate") = dtpDate.Value Then
+                Exit For
+            End If
+        Next
+        myCurrencyManager.Position = ii
+    End Sub
+
+    Private Sub MoveNext(ByVal myCurrencyManager As System.Windows.Forms.CurrencyManager)
+        ' At either end a message is shown instead of moving.
+        If myCurrencyManager.Position = myCurrencyManager.Count - 1 Then
+            MessageBox.Show("You're at end of the records")
+        Else
+            myCurrencyManager.Position += 1
+        End If
+    End Sub
+    Private Sub MoveFirst(ByVal myCurrencyManager As System.Windows.Forms.CurrencyManager)
+        myCurrencyManager.Position = 0
+    End Sub
+
+    Private Sub MovePrevious(ByVal myCurrencyManager As System.Windows.Forms.CurrencyManager)
+        If myCurrencyManager.Position = 0 Then
+            MessageBox.Show("You're at the beginning of the records.")
+        Else
+            myCurrencyManager.Position -= 1
+        End If
+
+    End Sub
+
+    Private Sub MoveLast(ByVal myCurrencyManager As System.Windows.Forms.CurrencyManager)
+        myCurrencyManager.Position = myCurrencyManager.Count - 1
+    End Sub
+    Private Sub dgvProfileSet_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvProfileSet.MouseDoubleClick
+        Dim ProfileSetId As Integer = 0
+        ProfileSetId = dgvProfileSet("CatagorySetId", dgvProfileSet.CurrentRow.Index).Value
+        AddFromProfileSet(ProfileSetId)
+    End Sub
+    ''' <summary>
+    ''' Int is the minimum number of integer digits and Dec the fixed number of decimals. For 5.2,
+    ''' Int 2 and Dec 2 give "05.20"; Int 0 and Dec 1 give "5.2". When both are 0 the text is
+    ''' returned unchanged.
+    ''' </summary>
+    Private Function RetValue(ByVal Vl As String, ByVal Int As Integer, ByVal Dec As Integer) As String
+        Dim NewVl As String = Vl
+        Dim VlDb As Double = Val(Vl)
+        If Int = 0 AndAlso Dec = 0 Then
+            NewVl = Vl
+        ElseIf Int = 0 AndAlso Dec <> 0 Then
+            NewVl = VlDb.ToString("0." & StrDup(Dec, "0"))
+        ElseIf Int <> 0 AndAlso Dec = 0 Then
+            NewVl = VlDb.ToString(StrDup(Int, "0"))
+        ElseIf Int <> 0 AndAlso Dec <> 0 Then
+            NewVl = VlDb.ToString(StrDup(Int, "0") & "." & StrDup(Dec, "0"))
+        End If
+        Return NewVl
+    End Function
+    Private Sub cmbCollectionType_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCollectionType.GotFocus
+        GotColor(cmbCollectionType)
+    End Sub
+    Private Sub cmbCollectionType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbCollectionType.KeyDown
+        If e.KeyCode = Windows.Forms.Keys.Left Then txtMobNo.Focus()
+        If e.KeyCode = Windows.Forms.Keys.Right Then txtDoctor.Focus()
+    End Sub
+    Private Sub cmbCollectionType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbCollectionType.KeyPress
+        ' Enter moves focus to txtDoctor, and the checks below still run for the same key.
+        If e.KeyChar = Chr(Keys.Enter) Then txtDoctor.Focus()
+        ' Backspace is left to the combo box. C or R fills in the full text, suppresses the typed
+        ' key and moves on to txtMobNo.
+        If Asc(e.KeyChar) = 8 Then
+        ElseIf UCase(e.KeyChar) = "C" OrElse UCase(e.KeyChar) = "R" Then
+            Select Case UCase(e.KeyChar)
+                Case Is = "C" : cmbCollectionType.Text = "SAMPLE COLLECTED" : e.Handled = True
+                Case Is = "R" : cmbCollectionType.Text = "SAMPLE RECEIVED" : e.Handled = True
+            End Select
+            txtMobNo.Focus()
+        End If
+    End Sub
+    Private Sub btnClose2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose2.Click
+        pnlRS232.Hide()
+    End Sub
+    Private Sub dgvRS232_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvRS232.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            e.Handled = True
+            ' CCIData is True only while Update_Data runs, then set back to False.
+            CCIData = True
+            Update_Data()
+            CCIData = False
+        End If
+    End Sub
+End Class

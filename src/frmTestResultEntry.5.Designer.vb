@@ -1,0 +1,52 @@
+Partial Class frmTestResultEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvTest As System.Windows.Forms.DataGridView
+    Friend WithEvents txtNA As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblLabNo As System.Windows.Forms.Label
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
+    Friend WithEvents lblAddress As System.Windows.Forms.Label
+    Friend WithEvents btnPrintBill As System.Windows.Forms.Button
+    Friend WithEvents dgvProfileSet As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlProfileSet As System.Windows.Forms.Panel
+    Friend WithEvents btnCloseSet As System.Windows.Forms.Button
+    Friend WithEvents pnlPrint As System.Windows.Forms.Panel
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents dgvPrint As System.Windows.Forms.DataGridView
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents rtbHematologyData As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblHematologyAnalyser As System.Windows.Forms.Label
+    Private WithEvents txtDoctor As System.Windows.Forms.TextBox
+    Friend WithEvents lblPrint As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblComboLength As System.Windows.Forms.Label
+    Friend WithEvents cmbCollectionType As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlRS232 As System.Windows.Forms.Panel
+    Friend WithEvents dgvRS232 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnClose2 As System.Windows.Forms.Button
+    Friend WithEvents Sr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SeqNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents RDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LabNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Data As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents chkLabNo As System.Windows.Forms.CheckBox
+    Friend WithEvents lblInvoiceNo As System.Windows.Forms.Label
+    Friend WithEvents lblInvoiceColon As System.Windows.Forms.Label
+    Friend WithEvents txtInvoiceNo As System.Windows.Forms.TextBox
+    Friend WithEvents dgvPatientRemovable As System.Windows.Forms.DataGridView
+    Friend WithEvents S_PatientId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_Date As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_CaseNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_PatientName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_PlusMinus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_Test As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_Age As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_AgeType As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_Gender As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_Amount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents S_MobNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvPatient As System.Windows.Forms.DataGridView
+    Friend WithEvents tmrCatagory As System.Windows.Forms.Timer
+End Class

@@ -1,0 +1,54 @@
+Partial Class mdiParent1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TaxMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InwardEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OutwardEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsumptionEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemSettingMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TestImportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RDLCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CollectionReportToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CommissionReportToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GenerateRDLCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SMSSettingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SMSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SMSTextSettingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlCollection As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblCol As System.Windows.Forms.Label
+    Friend WithEvents btnCollection As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblHelp As System.Windows.Forms.Label
+    Friend WithEvents lblPatientRegistered As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnPatientReport As System.Windows.Forms.Button
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblCollection As System.Windows.Forms.Label
+    Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dgvCollection As System.Windows.Forms.DataGridView
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents btnPatientEntry As System.Windows.Forms.Button
+    Friend WithEvents lblTotalPatient As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblPatientDetail As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents NewEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PatientbillToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeChargesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BulkProcessToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendSMSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PatientId As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PlusMinus As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InvoiceNo As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CaseNo As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PatientName As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ReferenceName As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Advance As Windows.Forms.DataGridViewTextBoxColumn
+End Class

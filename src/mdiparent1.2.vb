@@ -1,0 +1,457 @@
+Partial Public Class mdiParent1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ShowCollection()
+        ' This centres the panel in the form's display area. Example: width 1000 and panel 600
+        ' gives x = 200.
+        pnlCollection.Location = New Point((Me.DisplayRectangle.Width - pnlCollection.Width) / 2, (Me.DisplayRectangle.Height - pnlCollection.Height) / 2)
+        pnlCollection.Show()
+        dtpDate.Focus()
+        ' Scrollbars are switched off while rows are rebuilt and turned back on only when data is
+        ' found. An empty day leaves them off.
+        dgvCollection.ScrollBars = ScrollBars.None
+        'Get the data from database '
+        '-------------------------'
+        If SqlData = True Then
+            ' The SQL Server form quotes the date as a string, while the other two use #date#
+            ' literals. The OPD query has no TestId>10 filter, so its category rows can include
+            ' tests the lab queries leave out.
+            sql = "Select distinct D.CatagoryName,A.PatientId,A.InvoiceNo,A.CaseNo,A.PatientName,B.DoctorName,B.ReferenceType,A.PayableAmount,A.Advance,A.Discount,A.DueAmount From MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId  Left Outer Join TrnTestSub C On A.PatientId=C.PatientId Left Outer Join MstCatagory D On C.CatagoryId=D.CatagoryId Where  C.TestId>10 And A.EntDate = '" & OurDateFormat(dtpDate.Value, "yyyy/MM/dd") & "' Order By A.CaseNo,A.PatientId"
+        ElseIf SoftwareType = "OPD" Then
+            sql = "Select distinct D.CatagoryName,A.PatientId,A.InvoiceNo,A.CaseNo,A.PatientName,B.DoctorName,B.ReferenceType,A.PayableAmount,A.Advance,A.Discount,A.DueAmount From (((MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId) Left Outer Join TrnTestSub C On A.PatientId=C.PatientId) Left Outer Join MstCatagory D On C.CatagoryId=D.CatagoryId) Where A.EntDate = #" & OurDateFormat(dtpDate.Value, "yyyy/MM/dd") & "# Order By A.CaseNo,A.PatientId"
+        Else
+            sql = "Select distinct D.CatagoryName,A.PatientId,A.InvoiceNo,A.CaseNo,A.PatientName,B.DoctorName,B.ReferenceType,A.PayableAmount,A.Advance,A.Discount,A.DueAmount From (((MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId) Left Outer Join TrnTestSub C On A.PatientId=C.PatientId) Left Outer Join MstCatagory D On C.CatagoryId=D.CatagoryId) Where C.TestId>10 And A.EntDate = #" & OurDateFormat(dtpDate.Value, "yyyy/MM/dd") & "# Order By A.CaseNo,A.PatientId"
+        End If
+        Dim ds As New DataSet
+        adpCol = DataAdapter(sql)
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        adpCol.Fill(ds)
+        ' The grid is cleared only after the fill has succeeded, so a failed query leaves the
+        ' previous day's rows on screen.
+        If dgvCollection.Rows.Count > 0 Then dgvCollection.Rows.Clear()
+        dgvCollection.Columns("InvoiceNo").Visible = False
+        dgvCollection.Columns("CaseNo").Width = 40
+        dgvCollection.Columns("Amount").Width = 55
+        dgvCollection.Columns("Advance").Width = 45
+        dgvCollection.Columns("Advance").Visible = True
+        dgvCollection.Columns("ReferenceName").Width = 185
+        dgvCollection.Columns("Discount").Visible = False
+
+        If ds.Tables(0).Rows.Count > 0 Then
+            Dim TotalAmount As Double = 0
+            Dim DrName As String = ""
+            Dim PatientId As String = ""
+            Dim PatientId1 As Integer
+            Dim TotalPatient As Integer = 0
+            Dim PatientId2 As Integer
+            '**************************************************************
+            With ds.Tables(0)
+                For i As Integer = 0 To .Rows.Count - 1
+                    With .Rows(i)
+                        DrName = .Item("DoctorName").ToString
+                        ' A DBNull ReferenceType is tested first so it is never compared with "D".
+                        ' Only type "D" gets the "Dr." prefix.
+                        If IsDBNull(.Item("ReferenceType")) Then
+                        ElseIf .Item("ReferenceType") = "D" Then
+                            DrName = "Dr." & DrName
+                        End If
+                        ' Rows for one patient arrive together because the query orders by CaseNo,
+                        ' then PatientId. The first row of each patient adds a "[+]" header row
+                        ' followed by a category row. Later rows for that patient add only
+                        ' category rows. Changing the Order By would split one patient into
+                        ' several headers.
+                        If PatientId <> .Item("PatientId").ToString Then
+                            ' Values are added by position, so they must follow the column order
+                            ' PatientId, PlusMinus, InvoiceNo, CaseNo, PatientName, ReferenceName,
+                            ' Advance, Discount, Amount. DueAmount goes into the Amount column and
+                            ' Advance into the Advance column. The "##,##,##0" pattern drops the
+                            ' decimals.
+                            dgvCollection.Rows.Add(.Item("PatientId").ToString, "[+]", .Item("InvoiceNo").ToString, .Item("CaseNo").ToString, .Item("PatientName").ToString, DrName, Format(.Item("Advance"), "##,##,##0"), .Item("Discount"), Format(.Item("DueAmount"), "##,##,##0"))
+                            ' PayableAmount and the patient count are taken only on the header
+                            ' row, so a patient is counted once however many categories join.
+                            ' Example: one patient with 3 categories and PayableAmount 500 gives 4
+                            ' grid rows, lblTotal 1 and lblCol "Rs.500".
+                            TotalAmount = TotalAmount + Dbl(.Item("PayableAmount").ToString)
+                            TotalPatient = TotalPatient + 1
+                            dgvCollection.Rows.Add(.Item("PatientId").ToString, "", "", "", .Item("CatagoryName").ToString, "", "", "", "")
+                            PatientId1 = dgvCollection.RowCount - 1
+                            ' Category rows always carry an empty PlusMinus, so this test is
+                            ' always true and every category row starts hidden until its header is
+                            ' expanded.
+                            If dgvCollection.Rows(PatientId1).Cells("PlusMinus").Value <> "[+]" Then dgvCollection.Rows(PatientId1).Visible = False
+                        Else
+                            dgvCollection.Rows.Add(.Item("PatientId").ToString, "", "", "", .Item("CatagoryName").ToString, "", "", "", "")
+                            PatientId2 = dgvCollection.RowCount - 1
+                            If dgvCollection.Rows(PatientId2).Cells("PlusMinus").Value <> "[+]" Then dgvCollection.Rows(PatientId2).Visible = False
+                        End If
+                        PatientId = .Item("PatientId").ToString
+                    End With
+                Next
+            End With
+            '**************************************************************
+            lblTotal.Text = TotalPatient
+            dgvCollection.Columns("Amount").DefaultCellStyle.Format = "N0"
+            ' The total is a Double joined to the text without a number format.
+            lblCol.Text = "Rs." & TotalAmount
+            dgvCollection.ScrollBars = ScrollBars.Both
+        Else
+            lblCol.Text = "Rs.0"
+            lblTotal.Text = "0"
+        End If
+    End Sub
+
+    Private Sub dgvCollection_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCollection.CellClick
+        If dgvCollection.Columns.Count > 0 Then
+            If dgvCollection.CurrentCell IsNot Nothing Then
+                ' Only clicks in the PlusMinus column toggle a patient's category rows. Clicks
+                ' elsewhere just select the cell.
+                If dgvCollection.CurrentCell.ColumnIndex = dgvCollection.Columns("PlusMinus").Index Then
+                    DispRecord()
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub DispRecord()
+        If dgvCollection.RowCount > 0 Then
+            ' The cell holds the id as a string and is converted to Integer. The later comparison
+            ' against each row's PatientId relies on that same conversion.
+            Dim PatientId As Integer = dgvCollection.CurrentRow.Cells("PatientId").Value
+            If dgvCollection.CurrentRow.Cells("PlusMinus").Value = "[+]" Then
+                dgvCollection.CurrentRow.Cells("PlusMinus").Style.Font = New Font("Verdana", 10.0F)
+                dgvCollection.CurrentRow.Cells("PlusMinus").Value = "[-]"
+                For i As Integer = 0 To dgvCollection.RowCount - 1
+                    ' Only rows with an empty PlusMinus, the category rows, are shown or hidden.
+                    ' Header rows are skipped, including those of other patients that share the
+                    ' loop. If the current row is itself a category row, neither branch matches
+                    ' and nothing happens.
+                    If dgvCollection.Rows(i).Cells("PlusMinus").Value.length > 0 Then
+                    ElseIf dgvCollection.Rows(i).Cells("PatientId").Value = PatientId Then
+                        dgvCollection.Rows(i).Visible = True
+                    End If
+                Next
+            ElseIf dgvCollection.CurrentRow.Cells("PlusMinus").Value = "[-]" Then
+                dgvCollection.CurrentRow.Cells("PlusMinus").Value = "[+]"
+                dgvCollection.CurrentRow.Cells("PlusMinus").Style.Font = New Font("Verdana", 9.0F)
+                For i As Integer = 0 To dgvCollection.RowCount - 1
+                    If dgvCollection.Rows(i).Cells("PlusMinus").Value.length > 0 Then
+                    ElseIf dgvCollection.Rows(i).Cells("PatientId").Value = PatientId Then
+                        dgvCollection.Rows(i).Visible = False
+                    End If
+                Next
+            End If
+        End If
+    End Sub
+
+    Private Sub dtpDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpDate.KeyPress
+        ' Enter in the date picker moves focus to the grid so keyboard shortcuts can be used at
+        ' once.
+        If e.KeyChar = Chr(13) Then dgvCollection.Focus()
+    End Sub
+
+    Private Sub dtpDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.TextChanged
+        ' The grid reloads on every date change only when the Collection setting is "1". Otherwise
+        ' the panel keeps whatever it last showed.
+        Dim Collection As String = Get_Setting("Collection", "IsEnabled", "", 1, 0, 0, 0, 0)
+        If Collection = "1" Then ShowCollection()
+    End Sub
+
+    Private Sub dgvCollection_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvCollection.KeyDown
+        ' The numeric keypad + and - toggle the current header the same way a click on PlusMinus
+        ' does. Handled stops the grid from processing the key itself.
+        If e.KeyCode = Keys.Add Or e.KeyCode = Keys.Subtract Then
+            e.Handled = True
+            DispRecord()
+        ElseIf e.KeyCode = Keys.E And e.Modifiers = Keys.Control Or e.KeyCode = Keys.F4 Then
+        ElseIf dgvCollection.RowCount > 0 Then
+            If dgvCollection.CurrentRow.Index >= 0 Then
+                If e.KeyCode = Keys.B And e.Modifiers = Keys.Control Then
+                    ' Right 1302 gates bills and right 1301 gates reports throughout this form.
+                    ' The Crystal paths accept "F" or "S" in the right string, while the
+                    ' frmTestReport paths accept only "F".
+                    If ReportFormat = 1 Then
+                        CrystalPatientBill()
+                    Else
+                        frmTestReport.AccessibleDescription = Get_Right(UserCode, 1302)
+                        If frmTestReport.AccessibleDescription.Contains("F") Then
+                            frmTestReport.PatientBill(dgvCollection.CurrentRow.Cells("PatientId").Value)
+                        Else
+                            Deny()
+                        End If
+                    End If
+                ElseIf e.KeyCode = Keys.V And e.Modifiers = Keys.Control Then
+                    If ReportFormat = 1 Then
+                        ' Under ReportFormat 1 a report opens only if this patient has at least
+                        ' one test with a non-empty Result. ExecuteScalar gives Nothing when no
+                        ' row matches.
+                        If ExecuteScalar("Select Top 1 PatientId From TrnTestSub Where TestId > 0 And Result <> '' and  PatientId=" & dgvCollection.CurrentRow.Cells("PatientId").Value) Is Nothing Then
+                            MsgBox("Record Not Found ! ! ! ")
+                            Exit Sub
+                        End If
+                        SelectiveCatagory = ""
+                        CrystalReport()
+                    Else
+                        frmTestReport.AccessibleDescription = Get_Right(UserCode, 1301)
+                        If frmTestReport.AccessibleDescription.Contains("F") Then
+                            frmTestReport.PrintReport(dgvCollection.CurrentRow.Cells("PatientId").Value, "V")
+                        Else
+                            Deny()
+                        End If
+                    End If
+                ElseIf e.KeyCode = Keys.P And e.Modifiers = Keys.Control Then
+                    If ReportFormat = 1 Then
+                        If ExecuteScalar("Select Top 1 PatientId From TrnTestSub Where TestId > 0 And Result <> '' and  PatientId=" & dgvCollection.CurrentRow.Cells("PatientId").Value) Is Nothing Then
+                            MsgBox("Record Not Found ! ! ! ")
+                            Exit Sub
+                        End If
+                        SelectiveCatagory = ""
+                        CrystalReport()
+                    Else
+                        frmTestReport.AccessibleDescription = Get_Right(UserCode, 1301)
+                        If frmTestReport.AccessibleDescription.Contains("F") Then
+                            frmTestReport.PrintReport(dgvCollection.CurrentRow.Cells("PatientId").Value, "V")
+                        Else
+                            Deny()
+                        End If
+                    End If
+                ElseIf e.KeyCode = Keys.S And e.Modifiers = Keys.Control Then
+                    If IsSMS = "Y" Then
+                        frmReport.SendSms(dgvCollection.CurrentRow.Cells("PatientId").Value)
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub CrystalReport()
+        frmReport.AccessibleName = "PatientReport"
+        frmReport.AccessibleDescription = Get_Right(UserCode, 1301)
+        ' Tag, AccessibleName and MdiParent are set before the rights check, so they change even
+        ' when access is denied.
+        frmReport.Tag = dgvCollection.CurrentRow.Cells("PatientId").Value
+        frmReport.MdiParent = Me
+        If frmReport.AccessibleDescription.Contains("F") OrElse frmReport.AccessibleDescription.Contains("S") Then
+            ' With ShowPreview set to "1" the report form is shown. Any other value calls
+            ' PatientReport without showing the form.
+            If Get_Setting("ShowPreview", "IsEnabled", "", 1, 0, 0, 0, 0) = "1" Then
+                frmReport.Show()
+            Else
+                frmReport.PatientReport()
+            End If
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub CrystalPatientBill()
+        frmReport.AccessibleName = "PatientBill"
+        frmReport.AccessibleDescription = Get_Right(UserCode, 1302)
+        frmReport.Tag = dgvCollection.CurrentRow.Cells("PatientId").Value
+        frmReport.MdiParent = Me
+        If frmReport.AccessibleDescription.Contains("F") OrElse frmReport.AccessibleDescription.Contains("S") Then
+            frmReport.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub btnPatientEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPatientEntry.Click
+        NewEntry()
+    End Sub
+
+    Private Sub btnPatientReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPatientReport.Click
+        frmTestReport.MdiParent = Me
+        frmTestReport.AccessibleDescription = Get_Right(UserCode, 1301)
+        frmTestReport.StartPosition = FormStartPosition.CenterScreen
+        If frmTestReport.AccessibleDescription.Contains("F") Then
+            frmTestReport.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub ViewReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewReportToolStripMenuItem.Click
+        If dgvCollection.RowCount > 0 Then
+            If dgvCollection.CurrentRow.Index >= 0 Then
+                If ReportFormat = 1 Then
+                    If ExecuteScalar("Select Top 1 PatientId From TrnTestSub Where TestId > 0 And Result <> '' and  PatientId=" & dgvCollection.CurrentRow.Cells("PatientId").Value) Is Nothing Then
+                        MsgBox("Record Not Found ! ! ! ")
+                        Exit Sub
+                    End If
+                    SelectiveCatagory = ""
+                    CrystalReport()
+                Else
+                    frmTestReport.AccessibleDescription = Get_Right(UserCode, 1301)
+                    If frmTestReport.AccessibleDescription.Contains("F") Then
+                        frmTestReport.PrintReport(dgvCollection.CurrentRow.Cells("PatientId").Value, "V")
+                    Else
+                        Deny()
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub NewEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewEntryToolStripMenuItem.Click
+        NewEntry()
+    End Sub
+
+    Private Sub EditEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditEntryToolStripMenuItem.Click
+        If dgvCollection.RowCount > 0 Then
+            If dgvCollection.CurrentRow.Index >= 0 Then
+                If SoftwareType = "OPD" Then
+                    frmOPDEntry.MdiParent = Me
+                    frmOPDEntry.StartPosition = FormStartPosition.CenterScreen
+                    frmOPDEntry.AccessibleDescription = Get_Right(UserCode, 1201)
+                    frmOPDEntry.EntryEditing = True
+                    ' The date and CaseNo tag are assigned before Show so they are already present
+                    ' when the entry form loads.
+                    frmOPDEntry.dtpDate.Value = dtpDate.Value
+                    frmOPDEntry.cmbCaseNo.Tag = dgvCollection.CurrentRow.Cells("CaseNo").Value
+                    If frmOPDEntry.AccessibleDescription.Contains("F") Then
+                        frmOPDEntry.Show()
+                    Else
+                        ' On denial the method exits before the EDIT mode and patient id are
+                        ' written, so the entry form is never put into edit mode.
+                        Deny()
+                        Exit Sub
+                    End If
+                    frmOPDEntry.lblmode.Text = "EDIT"
+                    ' The id is written before Tag is set to "Search", and both are written after
+                    ' the form is shown.
+                    frmOPDEntry.txtId.Text = dgvCollection.CurrentRow.Cells("PatientId").Value
+                    frmOPDEntry.txtId.Tag = "Search"
+                Else
+                    frmTestResultEntry.MdiParent = Me
+                    frmTestResultEntry.StartPosition = FormStartPosition.CenterScreen
+                    frmTestResultEntry.AccessibleDescription = Get_Right(UserCode, 1201)
+                    frmTestResultEntry.EntryEditing = True
+                    frmTestResultEntry.dtpDate.Value = dtpDate.Value
+                    frmTestResultEntry.cmbCaseNo.Tag = dgvCollection.CurrentRow.Cells("CaseNo").Value
+                    If frmTestResultEntry.AccessibleDescription.Contains("F") Then
+                        frmTestResultEntry.Show()
+                    Else
+                        Deny()
+                        Exit Sub
+                    End If
+                    frmTestResultEntry.lblmode.Text = "EDIT"
+                    frmTestResultEntry.txtId.Text = dgvCollection.CurrentRow.Cells("PatientId").Value
+                    frmTestResultEntry.txtId.Tag = "Search"
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub PatientBillToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientbillToolStripMenuItem1.Click
+        If dgvCollection.RowCount > 0 Then
+            If dgvCollection.CurrentRow.Index >= 0 Then
+                CrystalPatientBill()
+            End If
+        End If
+    End Sub
+
+    Private Sub PrintReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintReportToolStripMenuItem.Click
+        If dgvCollection.RowCount > 0 Then
+            If dgvCollection.CurrentRow.Index >= 0 Then
+                If ReportFormat = 1 Then
+                    If ExecuteScalar("Select Top 1 PatientId From TrnTestSub Where TestId > 0 And Result <> '' and  PatientId=" & dgvCollection.CurrentRow.Cells("PatientId").Value) Is Nothing Then
+                        MsgBox("Record Not Found ! ! ! ")
+                        Exit Sub
+                    End If
+                    ' Only this print path closes the shared connection before the report runs.
+                    ' ShowCollection reopens it when it finds it closed.
+                    cn.Close()
+                    SelectiveCatagory = ""
+                    CrystalReport()
+                Else
+                    frmTestReport.AccessibleDescription = Get_Right(UserCode, 1301)
+                    If frmTestReport.AccessibleDescription.Contains("F") Then
+                        frmTestReport.PrintReport(dgvCollection.CurrentRow.Cells("PatientId").Value, "V")
+                    Else
+                        Deny()
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub NewEntry()
+        If SoftwareType = "OPD" Then
+            frmOPDEntry.AccessibleDescription = Get_Right(UserCode, 1201)
+            frmOPDEntry.MdiParent = Me
+            frmOPDEntry.StartPosition = FormStartPosition.CenterScreen
+            If frmOPDEntry.AccessibleDescription.Contains("F") Then
+                frmOPDEntry.Show()
+            Else
+                Deny()
+            End If
+        Else
+            'LAB
+            frmTestResultEntry.AccessibleDescription = Get_Right(UserCode, 1201)
+            frmTestResultEntry.MdiParent = Me
+            frmTestResultEntry.StartPosition = FormStartPosition.CenterScreen
+            If frmTestResultEntry.AccessibleDescription.Contains("F") Then
+                frmTestResultEntry.Show()
+            Else
+                Deny()
+            End If
+        End If
+    End Sub
+
+    Private Sub dgvCollection_CellMousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvCollection.CellMouseDown
+        ' A right click moves the current cell to the clicked row. The context menu actions read
+        ' CurrentRow, so they act on the row under the mouse.
+        If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then ' When Clicked With RIGHT Mouse Button
+            dgvCollection.Rows(e.RowIndex).Selected = True
+            ' Cells(1) is the PlusMinus column.
+            dgvCollection.CurrentCell = dgvCollection.Rows(e.RowIndex).Cells(1)
+        End If
+    End Sub
+
+    Private Sub MstTestGroupToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MstTestGroupToolStripMenuItem.Click
+        FrmTestGroupMaster.AccessibleDescription = Get_Right(UserCode, 1103)
+        FrmTestGroupMaster.MdiParent = Me
+        FrmTestGroupMaster.StartPosition = FormStartPosition.CenterScreen
+        If FrmTestGroupMaster.AccessibleDescription.Contains("F") Then
+            FrmTestGroupMaster.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub TestMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestMasterToolStripMenuItem.Click
+        ' Tag is cleared before every open so a value left by an earlier use does not carry over.
+        FrmTestMaster.Tag = ""
+        FrmTestMaster.AccessibleDescription = Get_Right(UserCode, 1101)
+        FrmTestMaster.MdiParent = Me
+        FrmTestMaster.StartPosition = FormStartPosition.CenterScreen
+        If FrmTestMaster.AccessibleDescription.Contains("F") Then
+            FrmTestMaster.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub UnitMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitMasterToolStripMenuItem.Click
+        frmUnitMaster.AccessibleDescription = Get_Right(UserCode, 1106)
+        frmUnitMaster.MdiParent = Me
+        frmUnitMaster.StartPosition = FormStartPosition.CenterScreen
+        If frmUnitMaster.AccessibleDescription.Contains("F") Then
+            frmUnitMaster.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub UserMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UserMasterToolStripMenuItem.Click
+        FrmUserMaster.AccessibleDescription = Get_Right(UserCode, 1110)
+        FrmUserMaster.MdiParent = Me
+        FrmUserMaster.StartPosition = FormStartPosition.CenterScreen
+        If FrmUserMaster.AccessibleDescription.Contains("F") Then
+            FrmUserMaster.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
+End Class
