@@ -20,10 +20,10 @@ Public Class CompanyDetails
         Dim i As Integer = 0
 
         If ADminlog = True Then
-            sql = "select CmpNme,per1,per2,CmpNo from CompanyMaster"
+            sql = "select CmpNme,per1,per2,CmpNo from MstCmp"
 
         Else
-            sql = "SELECT DISTINCT CompanyMaster.CmpNmE, CompanyMaster.Per1, CompanyMaster.Per2, CompanyMaster.CmpNo FROM  CompanyMaster "
+            sql = "SELECT DISTINCT MstCmp.CmpNmE, MstCmp.Per1, MstCmp.Per2, MstCmp.CmpNo FROM  MstCmp "
 
 
         End If

@@ -13,6 +13,7 @@ Partial Public Class FrmTestMaster
     Private WithEvents txtInteger As System.Windows.Forms.TextBox
     Private WithEvents txtHematologyInteger As System.Windows.Forms.TextBox
     Private WithEvents lblGoToNext As System.Windows.Forms.Label
+    Private adpFml As Common.DbDataAdapter
 
     Private Sub FrmTestMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.Tag = "Help" Then

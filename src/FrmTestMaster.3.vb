@@ -4,6 +4,13 @@ Imports System.Data.OleDb
 Partial Public Class FrmTestMaster
     Inherits System.Windows.Forms.Form
 
+    ' The saved test's values, handed to the result entry row when the form was opened for help.
+    Private T_TestId As Integer
+    Private T_TestCode, T_PrintingName, T_Unit, T_Unit2, T_Value, T_NORT, T_PrintInReport, T_Formula, T_Display As String
+    Private T_ResultInteger, T_ResultDecimal, T_HInteger, T_HDecimal, T_GoToNext As String
+    Private T_Cost As Double
+    Private T_UnitIfNumeric, T_Compulsory, T_AbNormal As CheckState
+
     Private Sub ProcessData()
         Dim recaffected As Integer = 0
         ConCommit.Close()

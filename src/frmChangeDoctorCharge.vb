@@ -96,11 +96,12 @@ Public Class frmChangeDoctorCharge
     Else
       Exit Sub
     End If
-    If dgv1.CurrentCell.ColumnIndex = dgv1.Columns("doctor charges").Index Then
+    ' Mono finds grid columns by exact name, so the name is spelt as the query's alias.
+    If dgv1.CurrentCell.ColumnIndex = dgv1.Columns("Doctor Charges").Index Then
     Else
       Exit Sub
     End If
-    If dgv1.CurrentCell Is Nothing Then dgv1.CurrentCell = dgv1.Rows(0).Cells("doctor charges")
+    If dgv1.CurrentCell Is Nothing Then dgv1.CurrentCell = dgv1.Rows(0).Cells("Doctor Charges")
 
     Dim x, y As Integer
     ' The row is remembered so that Enter in txtCharges writes back to this row, even if the

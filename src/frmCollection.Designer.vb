@@ -259,7 +259,8 @@ Partial Class frmCollection
         '
         'dtpDate
         '
-        Me.dtpDate.CalendarMonthBackground = System.Drawing.Color.Transparent
+        ' Windows paints a transparent month background as white; Mono's calendar refuses a transparent colour.
+        Me.dtpDate.CalendarMonthBackground = System.Drawing.Color.White
         Me.dtpDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom

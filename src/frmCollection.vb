@@ -189,8 +189,9 @@ Public Class frmCollection
 
     ''' <summary>
     ''' This fires on every change of the picker's text, so each date change reloads the grid.
+    ''' Mono's picker raises no TextChanged when its value changes, so ValueChanged is joined too.
     ''' </summary>
-    Private Sub dtpDate_TextChanged(sender As Object, e As EventArgs) Handles dtpDate.TextChanged
+    Private Sub dtpDate_TextChanged(sender As Object, e As EventArgs) Handles dtpDate.TextChanged, dtpDate.ValueChanged
         ShowCollection()
     End Sub
 

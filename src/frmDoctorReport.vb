@@ -216,7 +216,7 @@ Public Class frmDoctorReport
     End Sub
 
     Private Sub btnViewLastReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewLastReport.Click
-        PrintReport(CInt(""), "V")
+        PrintReport(0, "V")
 
     End Sub
     Private Sub grdDoctorName_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdDoctorName.TKeyPress
@@ -227,8 +227,11 @@ Public Class frmDoctorReport
 
     End Sub
 
+    ''' <summary>
+    ''' The grid already follows the filters, so Show saves the entered charges and writes the page.
+    ''' </summary>
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
-
+        PrintReport(0, "G")
     End Sub
 
     Public Sub PrintReport(ByVal Id As Integer, ByVal GenerateOrView As String)
@@ -446,9 +449,10 @@ Public Class frmDoctorReport
 
     ''' <summary>
     ''' Every filter change reloads the rows and recalculates, except while the form is still
-    ''' loading.
+    ''' loading. Mono's pickers raise no TextChanged when their value changes, so ValueChanged is
+    ''' joined too.
     ''' </summary>
-    Private Sub TextChange_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDueAmount.CheckedChanged, rdbTotalCharge.CheckedChanged, rdbTotalProfit.CheckedChanged, dtpTo.TextChanged, dtpFrom.TextChanged
+    Private Sub TextChange_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDueAmount.CheckedChanged, rdbTotalCharge.CheckedChanged, rdbTotalProfit.CheckedChanged, dtpTo.TextChanged, dtpFrom.TextChanged, dtpTo.ValueChanged, dtpFrom.ValueChanged
         If LoadingData = False Then
             ShowData()
             Cal_Total()

@@ -3,7 +3,7 @@ Partial Public Class frmProfileMaster
 
     Dim entno As Integer
     Dim rowid As String
-    Dim Catds As DataSet
+    Dim Catds As New DataSet
     Private WithEvents dgv1 As System.Windows.Forms.DataGridView
 
     Private Sub ProcessData(ByVal e As System.EventArgs)

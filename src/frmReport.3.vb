@@ -11,7 +11,6 @@ Imports System.Net.Mail
 Partial Public Class frmReport
     Inherits System.Windows.Forms.Form
 
-    Dim DoctorName As String
 
     Private Sub DoMail(ByVal sender As Object, ByVal e As System.EventArgs)
         If IsEmail = "Y" Then
@@ -149,9 +148,11 @@ Partial Public Class frmReport
                     mail.To.Add(mailAr(i))
                 Next
                 mail.Subject = Subject
+                ' An empty body, as .NET sends by default; Mono's SmtpClient fails on a missing one.
+                mail.Body = ""
                 mail.Attachments.Add(New Attachment(Sfile))
                 mail.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
-                mail.ReplyTo = New MailAddress(MailId)
+                mail.ReplyToList.Add(MailId)
                 SmtpMail.Send(mail)
                 mail.Dispose()
                 Kill(Sfile)

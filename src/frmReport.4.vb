@@ -1,6 +1,6 @@
 Imports System.Runtime
 Imports System.Runtime.InteropServices.Marshal
-Imports System.Data.OleDb.OleDbDataReader
+'Imports System.Data.OleDb.OleDbDataReader
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Management
 
@@ -17,11 +17,11 @@ Partial Public Class frmReport
         Dim RegValue As String = Get_Setting("TestReport", "BoxLine", "", 1, CrFormat, 0, 0, 0)
 
         If RegValue = "B" Then
-            crReport = New CrTestReportPerfect
+            crReport = New Copy_of_CrTestReportPerfect
         ElseIf RegValue = "L" Then
             crReport = New CrTestReport2
         Else
-            crReport = New CrTestReport
+            crReport = New CrTestReportUma
         End If
 
         crReport.Load(Application.StartupPath & "\CrTest.rpt")
@@ -819,6 +819,44 @@ nextKk:
             ExecuteNonQuery("Update MstPatient Set ReportPrinted='Y' Where PatientId=" & Tag)
             SelectiveCatagory = ""
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads a font as the settings forms store it ("text-align:Center; font-family:Arial;
+    ''' font-size:15pt; font-weight:bold; text-decoration:underline; font-style:italic;
+    ''' color:#000000") into Usf. A part that is not there stays empty.
+    ''' </summary>
+    Private Sub Fnt(ByVal FontString As String)
+        Usf = New Module1.usrFont
+        For Each Part As String In FontString.Split(";")
+            If Not Part.Contains(":") Then Continue For
+            Dim Value As String = Part.Split(":")(1).Trim
+            Select Case Part.Split(":")(0).Trim.ToUpper
+                Case "TEXT-ALIGN"
+                    Select Case Value.ToUpper
+                        Case "LEFT" : Usf.fAlign = Alignment.LeftAlign
+                        Case "RIGHT" : Usf.fAlign = Alignment.RightAlign
+                        Case "CENTER" : Usf.fAlign = Alignment.HorizontalCenterAlign
+                    End Select
+                Case "FONT-FAMILY" : Usf.fName = Value
+                Case "FONT-SIZE" : Usf.fSize = Val(Value.ToUpper.Replace("PT", ""))
+                Case "FONT-WEIGHT" : If Value.ToUpper = "BOLD" Then Usf.fStyle = Usf.fStyle Or FontStyle.Bold
+                Case "FONT-STYLE" : If Value.ToUpper = "ITALIC" Then Usf.fStyle = Usf.fStyle Or FontStyle.Italic
+                Case "TEXT-DECORATION" : Usf.fULine = (Value.ToUpper = "UNDERLINE")
+                Case "COLOR" : Usf.fColor = ColorTranslator.FromHtml(Value)
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts a font read by Fnt on a report object. A font that was never saved (no name or size)
+    ''' leaves the report's own.
+    ''' </summary>
+    Private Sub SetFont(ByVal Obj As Object, ByVal F As Module1.usrFont)
+        If F.fName = "" OrElse F.fSize <= 0 Then Exit Sub
+        Obj.ApplyFont(New Font(F.fName, F.fSize, If(F.fULine, F.fStyle Or FontStyle.Underline, F.fStyle)))
+        Obj.Color = F.fColor
+        Obj.ObjectFormat.HorizontalAlignment = F.fAlign
     End Sub
 
 End Class

@@ -89,7 +89,7 @@ Partial Public Class frmReport
             First = ds.Tables("TestGroup").Rows(kk)
             ' When a profile set is marked to print by name, its set name and set cost replace the
             ' profile's own name and cost on the bill line.
-            If First.Item("PrintProfileSetNameInBill") = True Then
+            If Not IsDBNull(First.Item("PrintProfileSetNameInBill")) AndAlso First.Item("PrintProfileSetNameInBill") = True Then
                 First("GroupName") = First("CatagorySetName")
                 First("CatCharge") = First("CatSetCharge")
             Else

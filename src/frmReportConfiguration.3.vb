@@ -163,8 +163,10 @@ Partial Public Class frmReportConfiguration
                                ByVal Description As String, ByVal DataType As String, ByVal Length As Decimal, ByVal Dec As Integer, _
                                ByVal Format As String, ByVal Alignment As String, ByVal Group As Integer, ByVal GroupTotal As String, _
                                ByVal LastTotal As String, ByVal Repeat As String, ByVal GroupBreak As String)
-        dgv.Rows.Add(TableName, TableShortName, FieldName, Description, DataType, Length, Dec, Format, Alignment, Group, GroupTotal, _
-                     LastTotal, Repeat, GroupBreak)
+        ' The pickers have no Group Break column. Windows drops a value past the last column, but
+        ' Mono refuses it, so only as many values as the grid has columns are added.
+        dgv.Rows.Add(New Object() {TableName, TableShortName, FieldName, Description, DataType, Length, Dec, Format, Alignment, Group, GroupTotal, _
+                     LastTotal, Repeat, GroupBreak}.Take(dgv.ColumnCount).ToArray())
     End Sub
     ''' <summary>
     ''' Reads the column list of one table through the open connection and maps each provider type

@@ -303,4 +303,86 @@ Partial Public Class frmReportConfiguration
         If lblmode.Text = "VIEW" Then Exit Sub
         ActiveCellGroup()
     End Sub
+    ''' <summary>
+    ''' Puts the editor for the current report column over its cell: the list for alignment,
+    ''' totals and repeat, the text box for description, length, decimals and format. The other
+    ''' columns come from the field pickers and are not edited. The Leave handlers write it back.
+    ''' </summary>
+    Private Sub ActiveCell()
+        If dgvReport.CurrentCell Is Nothing Then Exit Sub
+        Select Case dgvReport.Columns(dgvReport.CurrentCell.ColumnIndex).Name
+            Case "RDescription", "RLength", "RDecimal", "RFormat"
+                CellEditor(dgvReport, txtReport, cmbReport, Nothing)
+            Case "RAlignment"
+                CellEditor(dgvReport, txtReport, cmbReport, {"Left", "Right", "Center"})
+            Case "RGroupTotal", "RLastTotal"
+                CellEditor(dgvReport, txtReport, cmbReport, {"None", "Sum", "Count", "Average"})
+            Case "RRepeat"
+                CellEditor(dgvReport, txtReport, cmbReport, {"Y", "N"})
+            Case Else
+                txtReport.Visible = False
+                cmbReport.Visible = False
+        End Select
+    End Sub
+    ''' <summary>
+    ''' The same for the group grid. Font columns are set through the Format button's font dialog.
+    ''' </summary>
+    Private Sub ActiveCellGroup()
+        If dgvGroup.CurrentCell Is Nothing Then Exit Sub
+        Select Case dgvGroup.Columns(dgvGroup.CurrentCell.ColumnIndex).Name
+            Case "GDescription", "GDecimal", "GFormat", "GP1HeaderDescription", "GP2HeaderDescription", "GS1HeaderDescription", _
+                 "GS2HeaderDescription", "GP1FooterDescription", "GP2FooterDescription", "GS1FooterDescription", "GS2FooterDescription"
+                CellEditor(dgvGroup, txtGroup, cmbGroup, Nothing)
+            Case "GAlignment"
+                CellEditor(dgvGroup, txtGroup, cmbGroup, {"Left", "Right", "Center"})
+            Case "GGroupBreak", "GVisible"
+                CellEditor(dgvGroup, txtGroup, cmbGroup, {"Y", "N"})
+            Case Else
+                txtGroup.Visible = False
+                cmbGroup.Visible = False
+        End Select
+    End Sub
+    ''' <summary>
+    ''' Shows the text box, or the list filled with Items, over the grid's current cell with the
+    ''' cell's value. Both sit in the grid's panel, so the cell rectangle is offset by the grid's
+    ''' position, as txtTitle is placed over dgvTitle.
+    ''' </summary>
+    Private Sub CellEditor(ByVal dgv As DataGridView, ByVal txt As TextBox, ByVal cmb As ComboBox, ByVal Items() As String)
+        Dim Editor As Control = txt
+        If Items Is Nothing Then
+            cmb.Visible = False
+            txt.Text = Convert.ToString(dgv.CurrentCell.Value)
+        Else
+            txt.Visible = False
+            cmb.Items.Clear()
+            cmb.Items.AddRange(Items)
+            cmb.SelectedItem = Convert.ToString(dgv.CurrentCell.Value)
+            Editor = cmb
+        End If
+        Dim Rec As Rectangle = dgv.GetCellDisplayRectangle(dgv.CurrentCell.ColumnIndex, dgv.CurrentCell.RowIndex, False)
+        Editor.Size = dgv.CurrentCell.Size
+        Editor.Location = New Point(Rec.Left + dgv.Left, Rec.Top + dgv.Top)
+        Editor.Visible = True
+        Editor.Focus()
+    End Sub
+    ''' <summary>
+    ''' Sr is the column order that Save writes and Show sorts by, so it is renumbered 1..n
+    ''' whenever rows change state, as after an add, a removal or a move up or down.
+    ''' </summary>
+    Private Sub dgvReport_RowStateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowStateChangedEventArgs) Handles dgvReport.RowStateChanged
+        If FormLoaded = False Then Exit Sub
+        For I As Integer = 0 To dgvReport.Rows.Count - 1
+            dgvReport.Rows(I).Cells("Sr").Value = I + 1
+        Next I
+    End Sub
+    ''' <summary>
+    ''' In the group grid Sr is also the group order that Save writes, so moving a group row up
+    ''' makes it an outer group.
+    ''' </summary>
+    Private Sub dgvGroup_RowStateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowStateChangedEventArgs) Handles dgvGroup.RowStateChanged
+        If FormLoaded = False Then Exit Sub
+        For I As Integer = 0 To dgvGroup.Rows.Count - 1
+            dgvGroup.Rows(I).Cells("Sr").Value = I + 1
+        Next I
+    End Sub
 End Class

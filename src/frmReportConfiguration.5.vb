@@ -97,7 +97,7 @@ Partial Public Class frmReportConfiguration
                     GrpBreakFlag = True
                     If DetailSummary = "SMR" Then
                         If .Cells("RFieldName").Value = "CaseNo" AndAlso .Cells("RFormat").Value.ToString().Trim() = "" Then
-                            PatientFld = .Cells("RTableShortName").Value.ToString.Trim + "." + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                            PatientFld = .Cells("RTableShortName").Value.ToString.Trim + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                             sql = "Insert Into MstReportConfigurationSub " & _
                                  "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                  "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -114,7 +114,7 @@ Partial Public Class frmReportConfiguration
                         If .Cells("RDataType").Value = "DateTime" Then
                             If .Cells("RFormat").Value.ToString().Contains("MMM") Then
                                 If .Cells("RFormat").Value.ToString().Contains("dd") Then
-                                    PatientFld = .Cells("RTableShortName").Value.ToString.Trim + "." + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                    PatientFld = .Cells("RTableShortName").Value.ToString.Trim + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                     sql = "Insert Into MstReportConfigurationSub " & _
                                      "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                      "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -126,7 +126,7 @@ Partial Public Class frmReportConfiguration
                                     ExecuteNonQuery(sql)
                                     GrpBreakFlag = False
                                 Else
-                                    PatientFld = .Cells("RTableShortName").Value.ToString.Trim + "." + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                    PatientFld = .Cells("RTableShortName").Value.ToString.Trim + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                     sql = "Insert Into MstReportConfigurationSub " & _
                                      "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                      "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -139,7 +139,7 @@ Partial Public Class frmReportConfiguration
                                     GrpBreakFlag = False
                                 End If
                             ElseIf .Cells("RFormat").Value.ToString().Contains("d") Then
-                                PatientFld = .Cells("RTableShortName").Value.ToString.Trim + "." + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                PatientFld = .Cells("RTableShortName").Value.ToString.Trim + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                 sql = "Insert Into MstReportConfigurationSub " & _
                                  "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                  "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -163,7 +163,7 @@ Partial Public Class frmReportConfiguration
                         chkStaffExpenses.Checked = True
                         chkStaffExpenses.Enabled = True
                     Else
-                        PatientFld = .Cells("RTableShortName").Value.ToString.Trim + "." + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "01"
+                        PatientFld = .Cells("RTableShortName").Value.ToString.Trim + .Cells("RFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "01"
                     End If
 
                     sql = "Insert Into MstReportConfigurationSub " & _
@@ -189,7 +189,7 @@ Partial Public Class frmReportConfiguration
                     GrpBreakFee = True
                     If DetailSummary = "DTL" Then
                         If .Cells("GFieldName").Value = "CaseNo" AndAlso .Cells("GFormat").Value.ToString().Trim() = "" Then
-                            PatientFld = .Cells("GTableShortName").Value.ToString.Trim + "." + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                            PatientFld = .Cells("GTableShortName").Value.ToString.Trim + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                             sql = "Insert Into MstReportConfigurationGroup " &
                               "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," &
                               "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " &
@@ -204,7 +204,7 @@ Partial Public Class frmReportConfiguration
                         If .Cells("GDataType").Value = "DateTime" Then
                             If .Cells("GFormat").Value.ToString().Contains("MMM") Then
                                 If .Cells("GFormat").Value.ToString().Contains("dd") Then
-                                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + "." + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                     sql = "Insert Into MstReportConfigurationGroup " & _
                                      "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," &
                                      "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " &
@@ -216,7 +216,7 @@ Partial Public Class frmReportConfiguration
                                     ExecuteNonQuery(sql)
                                     GrpBreakFee = False
                                 Else
-                                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + "." + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                     sql = "Insert Into MstReportConfigurationGroup " & _
                                      "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                      "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -229,7 +229,7 @@ Partial Public Class frmReportConfiguration
                                     GrpBreakFee = False
                                 End If
                             ElseIf .Cells("GFormat").Value.ToString().Contains("d") Then
-                                PatientFld = .Cells("GTableShortName").Value.ToString.Trim + "." + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                                PatientFld = .Cells("GTableShortName").Value.ToString.Trim + .Cells("GFieldName").Value.ToString.Trim + "1" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                                 sql = "Insert Into MstReportConfigurationGroup " & _
                                  "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," & _
                                  "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " & _
@@ -246,7 +246,7 @@ Partial Public Class frmReportConfiguration
                     GrpBres = .Cells("GGroupBreak").Value
                     If GrpBreakFee = False Then GrpBres = "N"
 
-                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + "." + .Cells("GFieldName").Value.ToString.Trim + "0" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
+                    PatientFld = .Cells("GTableShortName").Value.ToString.Trim + .Cells("GFieldName").Value.ToString.Trim + "0" + Strings.Right("00" & Str(.Cells("Sr").Value).Trim, 2) + "00"
                     sql = "Insert Into MstReportConfigurationGroup " & _
                         "(CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description," &
                         "DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) " &

@@ -244,7 +244,9 @@ Partial Public Class frmReportConfiguration
 
     End Sub
     Private Sub dgvTitle_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTitle.SelectionChanged
-        If FormLoaded = False Then Exit Sub
+        ' Mono clears the selection while the closing form disposes its grids, and the field grids
+        ' are gone by then.
+        If FormLoaded = False OrElse Disposing Then Exit Sub
         ' The CurrentRow check guards the Cells lookup below.
         If dgvTitle.CurrentCell Is Nothing OrElse _
             dgvTitle.CurrentRow.Index < 0 Then Exit Sub

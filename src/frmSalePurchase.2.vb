@@ -115,7 +115,7 @@ Partial Public Class frmSalePurchase
         End With
 
         With dgvTaxSetting
-            .Columns("TaxSr").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("TaxSR").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             .Columns("TaxName").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             .Columns("Oper").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             .Columns("Percentage").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

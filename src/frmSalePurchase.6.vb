@@ -32,7 +32,7 @@ Partial Public Class frmSalePurchase
 
         rd = ExecuteReader(sql)
         If rd.Read Then
-            txtId.Text = Ent_No
+            txtId.Text = Ent_No : EntNo = Ent_No
             ' Book and party come through outer joins and ToString, so an account with no match
             ' shows as empty text.
             grdDayBook.TextBox1.Text = rd.Item("BookName").ToString
@@ -193,7 +193,7 @@ Partial Public Class frmSalePurchase
                 Case Else
                     col_name = "None"
             End Select
-            dgvItem.Rows.Add(Str(i), ItmDs.Tables(0).Rows(0)("ItemCode"), rd.Item("ItemId"), ItmDs.Tables(0).Rows(0)("ItemName"), rd.Item("Unit"), rd.Item("Pieces"), rd.Item("Quantity"), rd.Item("Rate"), col_name, rd.Item("Amount"))
+            dgvItem.Rows.Add(Str(i), ItmDs.Tables(0).Rows(0)("ItemCode"), rd.Item("ItemId"), ItmDs.Tables(0).Rows(0)("ItemName"), rd.Item("Unit"), rd.Item("Pieces"), rd.Item("Quantity"), rd.Item("Rate"), col_name, Nothing, Nothing, Nothing, Nothing, Nothing, rd.Item("Amount"))
             i = i + 1
         Loop
         rd.Close()

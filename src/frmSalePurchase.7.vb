@@ -16,9 +16,9 @@ Partial Public Class frmSalePurchase
             CmdCommit.Transaction = Trans
             CmdCommit.Connection = ConCommit
             Try
-                CmdCommit.CommandText = "Delete From TrnSalePurchase Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'"
-                CmdCommit.CommandText = "Delete From TrnSalePurchaseSub Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'"
-                CmdCommit.CommandText = "Delete From TrnLedger Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'"
+                CmdCommit.CommandText = "Delete From TrnSalePurchase Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'" : CmdCommit.ExecuteNonQuery()
+                CmdCommit.CommandText = "Delete From TrnSalePurchaseSub Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'" : CmdCommit.ExecuteNonQuery()
+                CmdCommit.CommandText = "Delete From TrnLedger Where EntNo=" & txtId.Text & " And EntType='" & Me.Tag & "'" : CmdCommit.ExecuteNonQuery()
                 Trans.Commit()
                 MsgBox("Record Deleted Sucessfully")
                 Clear()

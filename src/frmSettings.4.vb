@@ -1,5 +1,5 @@
 Imports CrystalDecisions.CrystalReports.Engine
-Imports Interop
+'Imports Interop
 Imports System.Data.SqlClient
 Imports Microsoft.Reporting.WinForms
 
@@ -320,7 +320,7 @@ Partial Public Class frmSettings
                 ' The stored colour is shown as the text box's back colour. FromHtml reads forms
                 ' such as "#FF0000" or a colour name; text it cannot parse throws.
                 txtCLabName.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbALabName.SelectedItem = fAlgn
+                cmbALabName.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'Address
                 SetFont("TestReport", "Address", Fmt)
@@ -350,7 +350,7 @@ Partial Public Class frmSettings
                     chkIAddress.Checked = False
                 End If
                 txtCAddress.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbAAddress.SelectedItem = fAlgn
+                cmbAAddress.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'Phone
                 SetFont("TestReport", "Phone", Fmt)
@@ -380,7 +380,7 @@ Partial Public Class frmSettings
                     chkIPhone.Checked = False
                 End If
                 txtCPhone.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbAPhone.SelectedItem = fAlgn
+                cmbAPhone.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'ProfileName
                 SetFont("TestReport", "Profile", Fmt)
@@ -410,7 +410,7 @@ Partial Public Class frmSettings
                     chkIProfileName.Checked = False
                 End If
                 txtCProfileName.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbAProfileName.SelectedItem = fAlgn
+                cmbAProfileName.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'TestGroupName
                 SetFont("TestReport", "TestGroup", Fmt)
@@ -440,7 +440,7 @@ Partial Public Class frmSettings
                     chkIGroupName.Checked = False
                 End If
                 txtCGroupName.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbAGroupName.SelectedItem = fAlgn
+                cmbAGroupName.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'TestGroupSubName
                 SetFont("TestReport", "TestSubGroup", Fmt)
@@ -470,7 +470,7 @@ Partial Public Class frmSettings
                     chkISubGroupName.Checked = False
                 End If
                 txtCSubGroupName.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbASubGroupName.SelectedItem = fAlgn
+                cmbASubGroupName.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'TestHeading
                 SetFont("TestReport", "TestHeading", Fmt)
@@ -500,7 +500,7 @@ Partial Public Class frmSettings
                     chkITestHeading.Checked = False
                 End If
                 txtCTestHeading.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbATestHeading.SelectedItem = fAlgn
+                cmbATestHeading.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'TestName
                 SetFont("TestReport", "TestName", Fmt)
@@ -530,7 +530,7 @@ Partial Public Class frmSettings
                     chkITestName.Checked = False
                 End If
                 txtCTestName.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbATestName.SelectedItem = fAlgn
+                cmbATestName.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
 
                 'AbnormalValue
                 SetFont("TestReport", "AbnormalValue", Fmt)
@@ -560,7 +560,7 @@ Partial Public Class frmSettings
                     chkIAbnormalValue.Checked = False
                 End If
                 txtCAbnormalValue.BackColor = ColorTranslator.FromHtml(fColr)
-                cmbAAbnormalValue.SelectedItem = fAlgn
+                cmbAAbnormalValue.SelectedItem = StrConv(fAlgn, VbStrConv.ProperCase)
                 ' Upload settings are read with 0 in place of Fmt, so one value is shared by every
                 ' report format. The same holds for UploadMessage and SetAsDefault.
                 Dim AskBeforeUploading As String = Get_Setting("TestReport", "UploadReport", "", 1, 0, 0, 0, 0)

@@ -1,6 +1,9 @@
 Imports System.Drawing.Imaging
 
 Public Class frmTestReport
+    Dim AdpResult, DtsAdap As System.Data.Common.DbDataAdapter
+    ' The patient whose report was opened last, for View Last Report.
+    Dim id As Integer
 
     ''' <summary>
     ''' Only Enter opens anything. Tag "Bill" shows the bill form; otherwise ReportFormat 1 uses the
@@ -286,6 +289,7 @@ Public Class frmTestReport
 
         Dim ReportName As String = Profilename & "\"
         RegistrationId = Id
+        Me.id = Id
         sql = " Select A.CatagoryId,A.TestGroupId,A.TestId,A.Result,B.IsSubGroup From TrnTestSub A Left Outer Join MstTest B on A.TestId=B.TestId Where  A.PatientId = " & RegistrationId & " Order By A.Sr"
         Dim DtsPatient As New DataSet
         AdpResult = DataAdapter(sql)
@@ -994,6 +998,7 @@ Public Class frmTestReport
     ''' SelectiveCatagory is cleared first.
     ''' </summary>
     Private Sub CrystalReport(ByVal id As Integer)
+        Me.id = id
         SelectiveCatagory = ""
         frmReport.AccessibleName = "PatientReport"
         frmReport.AccessibleDescription = Get_Right(UserCode, 1301)
@@ -1014,7 +1019,7 @@ Public Class frmTestReport
                 CrystalReport(id)
             End If
         Else
-            PrintReport("", "V")
+            PrintReport(id, "V")
         End If
 
     End Sub

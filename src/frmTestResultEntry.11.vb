@@ -84,6 +84,100 @@ NextRecord:
         EnterResult()
     End Sub
 
+    ''' <summary>
+    ''' Opens the entry box over the current row of the test grid: txtCost over the Cost cell when
+    ''' that is the current column, otherwise txtResult over the Result cell. The row's result,
+    ''' range, unit, remarks, keys and digit settings go into the fields that btnOk_Click,
+    ''' UpdateData and MaxLength work from. A text test with a list of values (Tvalue) is entered
+    ''' through the cmbResult list (TxtOrCmb "C").
+    ''' </summary>
+    Private Sub EnterResult()
+        If dgvTest.CurrentCell Is Nothing Then Exit Sub
+        ' A heading row (no test) takes only a cost, as in CurrentCellChanged.
+        If Val(dgvTest.CurrentRow.Cells("TestId").Value & "") = 0 AndAlso dgvTest.Columns(dgvTest.CurrentCell.ColumnIndex).Name <> "TestCost" Then Exit Sub
+        dgvRow = dgvTest.CurrentRow.Index
+        txtResult.Visible = False : cmbResult.Visible = False : txtCost.Visible = False
+        With dgvTest.Rows(dgvRow)
+            txtResult.Text = .Cells("TestResult").Value & ""
+            txtResult2.Text = .Cells("TestResult2").Value & ""
+            txtNAR = .Cells("NA").Value & ""
+            txtNormalRangeR = .Cells("TestRange").Value & ""
+            txtUnitNameR = .Cells("Unit").Value & ""
+            txtRemarksR = .Cells("TRemarks").Value & ""
+            txtLowerRangeR = .Cells("TLowerRange").Value & ""
+            txtUpperRangeR = .Cells("TUpperRange").Value & ""
+            txtMinRangeR = .Cells("TMinRange").Value & ""
+            txtMaxRangeR = .Cells("TMaxRange").Value & ""
+            txtCatagoryId = .Cells("CatagoryId").Value & ""
+            txtTestGroupId = .Cells("TestGroupId").Value & ""
+            txtRevision = .Cells("Revision").Value & ""
+            txtTestId = .Cells("TestId").Value & ""
+            txtCost.Text = Dbl(.Cells("TestCost").Value)
+            chkValidation.Checked = (.Cells("TValidation").Value & "" = "True")
+            txtResult.AccessibleDescription = Val(.Cells("TResultDecimal").Value & "")
+            txtResult.Tag = Val(.Cells("TResultInteger").Value & "")
+            TxtOrCmb = IIf(.Cells("NORT").Value & "" = "T" AndAlso .Cells("Tvalue").Value & "" <> "", "C", "T")
+        End With
+        Dim Box As TextBox = IIf(dgvTest.Columns(dgvTest.CurrentCell.ColumnIndex).Name = "TestCost", txtCost, txtResult)
+        PlaceBox(Box)
+        Box.Visible = True
+        Box.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Lays the entry box over its cell (Cost for txtCost, Result for txtResult) of row dgvRow. The
+    ''' cell rectangle is relative to the grid, so the grid's own position is added.
+    ''' </summary>
+    Private Sub PlaceBox(ByVal Box As TextBox)
+        Dim Cell As Rectangle = dgvTest.GetCellDisplayRectangle(dgvTest.Columns(IIf(Box Is txtCost, "TestCost", "TestResult")).Index, dgvRow, False)
+        Box.Location = New Point(Cell.Left + dgvTest.Left, Cell.Top + dgvTest.Top)
+        Box.Width = Cell.Width
+        Box.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Opens result entry on the first test at or after grid row r, passing over profile and group
+    ''' headings, sub group headings and hidden rows. F2 passes a profile's RowNo, which is the row
+    ''' just below its heading.
+    ''' </summary>
+    Private Sub TestFocus(ByVal r As Integer)
+        Do While r < dgvTest.RowCount
+            If Val(dgvTest("TestId", r).Value & "") > 0 AndAlso dgvTest("IsSubGroup", r).Value & "" <> "Y" AndAlso dgvTest.Rows(r).Visible Then Exit Do
+            r += 1
+        Loop
+        If r >= dgvTest.RowCount Then Exit Sub
+        dgvTest.Focus()
+        dgvTest.CurrentCell = dgvTest("TestResult", r)
+        EnterResult()
+    End Sub
+
+    Private Sub dgvTest_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTest.GotFocus
+        ' The heading above the grid names the profile of the current test.
+        If dgvTest.CurrentRow IsNot Nothing Then btnCatagoryName.Text = dgvTest.CurrentRow.Cells("CatagoryName").Value & ""
+    End Sub
+
+    Private Sub dgvTest_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvTest.KeyDown
+        ' Enter opens the current test for entry. Escape, which the form leaves to the grid, goes on
+        ' to Save.
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            EnterResult()
+        ElseIf e.KeyCode = Keys.Escape Then
+            btnSave.Focus()
+        End If
+    End Sub
+
+    Private Sub dgvTest_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgvTest.Scroll
+        ' An open entry box, with its frame, follows its cell while the grid scrolls.
+        If txtResult.Visible Then PlaceBox(txtResult) : txtResult_VisibleChanged(sender, e)
+        If txtCost.Visible Then PlaceBox(txtCost)
+    End Sub
+
+    Private Sub dgvTest_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvTest.RowsRemoved
+        ' Removing rows moves the profile headings, so the profile grid's RowNo is worked out again.
+        If LoadingData = False Then RefreshRow()
+    End Sub
+
     Sub Normal_Range(ByVal Tid As Integer, ByVal MFC As String)
         sql = "Select TestFor,AgeRange,AgeFrom,AgeTo,DefaultValue,Cost,Remarks,TextRange,DefaultValuePaste,GoToNext, " _
              & "CNormalRange,CLowerRange,CUpperRange,CMinRange,CMaxRange,CValidation, " _

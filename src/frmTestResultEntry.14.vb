@@ -130,6 +130,81 @@ Partial Public Class frmTestResultEntry
         LoadingData = False
     End Sub
 
+    ''' <summary>
+    ''' Shows the saved patient Id: the details and amounts from MstPatient (the codes the save
+    ''' writes turned back into the lists' texts) and then the profile, group and test rows with
+    ''' their results from TrnTestSub in their saved order, through Add_Result with AddResult set so
+    ''' the stored results and costs are taken.
+    ''' </summary>
+    Private Sub Fill_Patientdata(ByVal Id As Long)
+        sql = "Select A.*,B.DoctorName,C.DoctorName As DoctorName2,D.CollectionmanName From ((MstPatient A " & _
+            "Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId) Left Outer Join MstDoctor C On A.DoctorId2=C.DoctorId) " & _
+            "Left Outer Join MstCollectionman D On A.CollectionmanId=D.CollectionmanId Where A.PatientId=@Id"
+        Dim Patient As DataTable = ReadRows(sql, Id)
+        If Patient.Rows.Count = 0 Then Exit Sub
+        With Patient.Rows(0)
+            txtId.Text = Id
+            lblmode.Text = "EDIT"
+            dtpDate.Value = .Item("EntDate")
+            cmbCaseNo.Text = .Item("CaseNo").ToString
+            txtInvoiceNo.Text = .Item("InvoiceNo").ToString
+            txtPatientName.Text = .Item("PatientName").ToString
+            txtAddress.Text = .Item("Address").ToString
+            txtMobNo.Text = .Item("MobNo").ToString
+            ' A blank age part stays blank, as the save stores it as Null.
+            txtAge.Text = IIf(IsDBNull(.Item("Age")), "", Val(.Item("Age").ToString))
+            txtMonths.Text = IIf(IsDBNull(.Item("Months")), "", Val(.Item("Months").ToString))
+            txtDays.Text = IIf(IsDBNull(.Item("Days")), "", Val(.Item("Days").ToString))
+            cmbAgeType.SelectedIndex = Math.Max(0, "YMDN".IndexOf(.Item("AgeType").ToString))
+            cmbGender.SelectedIndex = IIf(.Item("Gender").ToString = "F", 1, 0)
+            cmbCollectionType.SelectedIndex = IIf(.Item("CollectionType").ToString = "R", 1, 0)
+            cmbChargeType.SelectedIndex = Math.Max(0, "PLFU".IndexOf(.Item("ChargeType").ToString))
+            txtDoctor.Text = .Item("DoctorName").ToString
+            txtDoctor2.Text = .Item("DoctorName2").ToString
+            gridDoctor.Visible = False : txtDoctor.Visible = True
+            gridDoctor2.Visible = False : txtDoctor2.Visible = True
+            gridCollectionman.TextBox1.Text = .Item("CollectionmanName").ToString
+            txtCharge.Text = Dbl(.Item("Cost")).ToString("N0", info)
+            txtDiscPer.Text = Dbl(.Item("DiscPer"))
+            txtDiscount.Text = Dbl(.Item("Discount")).ToString("N0", info)
+            txtServiceChargePer.Text = Dbl(.Item("ServiceChargePer"))
+            txtServiceCharge.Text = Dbl(.Item("ServiceCharge")).ToString("N0", info)
+            txtPayableAmount.Text = Dbl(.Item("PayableAmount")).ToString("N0", info)
+            txtAdvance.Text = Dbl(.Item("Advance")).ToString("N0", info)
+            txtDueAmount.Text = Dbl(.Item("DueAmount")).ToString("N0", info)
+            txtExpenses.Text = Dbl(.Item("Expenses")).ToString("N0", info)
+            cmbPageBreak.SelectedItem = IIf(.Item("PageBreak").ToString = "Y", "YES", "NO")
+        End With
+
+        sql = "Select A.CatagoryId,A.TestGroupId,A.Revision,A.TestId,A.Result,A.Result2,A.Cost,A.NA,A.CatagorySetId," & _
+            "D.CatagoryName,D.PrintingName As CatPrintingName,C.PrintingName,B.TestCode,B.PrintingName As TestName,B.Cost As TestCost," & _
+            "B.Unit,B.Unit As Unit2,B.IsSubGroup,B.Tvalue,B.PrintInReport,B.Formula,B.Display,B.ResultInteger,B.ResultDecimal,B.NORT," & _
+            "B.HematologyAnalyser,B.HematologyCalculation,B.HematologyInteger,B.HematologyDecimal,B.UnitIfNumeric,B.DefaultValuePaste," & _
+            "B.DefaultValue,B.AbNormal,B.Compulsory,B.GoToNext From ((TrnTestSub A Left Outer Join MstTest B On A.TestId=B.TestId) " & _
+            "Left Outer Join MstTestGroup C On A.TestGroupId=C.TestGroupId And A.Revision=C.Revision) " & _
+            "Left Outer Join MstCatagory D On A.CatagoryId=D.CatagoryId Where A.PatientId=@Id Order By A.Sr"
+        Dim Tests As DataTable = ReadRows(sql, Id)
+        ' Heading rows have no MstTest row; Add_Result reads these flags as Booleans.
+        For Each Test As DataRow In Tests.Rows
+            For Each Flag As String In New String() {"UnitIfNumeric", "DefaultValuePaste", "AbNormal", "Compulsory"}
+                If IsDBNull(Test(Flag)) Then Test(Flag) = False
+            Next
+        Next
+        AddResult = True
+        Add_Result(Tests.CreateDataReader)
+        AddResult = False
+    End Sub
+
+    ''' <summary>
+    ''' The rows of a query in which @Id stands for Id.
+    ''' </summary>
+    Private Function ReadRows(ByVal Query As String, ByVal Id As Object) As DataTable
+        Dim Adp As DbDataAdapter = DataAdapter(Query)
+        AddParameter(Adp.SelectCommand, "@Id", Id)
+        ReadRows = New DataTable
+        Adp.Fill(ReadRows)
+    End Function
+
     Private Sub cmbResult_GotFocus(sender As Object, e As EventArgs) Handles cmbResult.GotFocus
         cmbResult.DroppedDown = True
         cmbResult.DropDownStyle = ComboBoxStyle.DropDown
@@ -257,6 +332,29 @@ Partial Public Class frmTestResultEntry
         dgvSearch.Focus()
     End Sub
 
+    Private Sub dgvSearch_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSearch.DoubleClick
+        ' Opens the picked patient by its id, whatever its lab number, and closes the search.
+        If dgvSearch.CurrentRow Is Nothing Then Exit Sub
+        txtId.Text = dgvSearch.CurrentRow.Cells("PatientId").Value
+        pnlSearch.Visible = False
+        LoadData(dgvSearch.CurrentRow.Cells("EntDate").Value, dgvSearch.CurrentRow.Cells("CaseNo").Value & "", True, txtId.Text)
+        AskForResultSave = False : AskForPatientSave = False
+        If dgvTest.RowCount > 0 Then TestFocus(0) Else txtPatientName.Focus()
+    End Sub
+
+    Private Sub dgvSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            dgvSearch_DoubleClick(sender, e)
+        End If
+    End Sub
+
+    Private Sub btnExit2_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnExit2.Click
+        ' Search cleared the entry, so leaving it without a pick starts a new one.
+        pnlSearch.Visible = False
+        btnNew_Click(sender, e)
+    End Sub
+
     Private Sub chkPatientName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles chkPatientName.KeyPress
         ' Enter moves focus through the search fields in screen order. Both radio buttons of a
         ' pair lead to the same next field.
@@ -355,6 +453,33 @@ Partial Public Class frmTestResultEntry
             CndWhere = CndWhere & " And  A.PatientId In (Select PatientId From TrnTestSub Where CatagoryId = " & gridProfileName.RetCode & ")"
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Lists in dgvSearch the patients that the search panel's filters (GenerateWhere) let through,
+    ''' by date and lab number; Enter or a double click opens one.
+    ''' </summary>
+    Private Sub SearchRecord()
+        GenerateWhere()
+        sql = "Select A.PatientId,A.EntDate,A.CaseNo,A.PatientName,A.Age,A.AgeType,A.Gender,A.MobNo,B.DoctorName As ReferenceBy," & _
+            "A.PayableAmount,A.DueAmount From MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId " & CndWhere & " Order By A.EntDate,A.CaseNo"
+        adp = DataAdapter(sql)
+        Dim Found As New DataTable
+        adp.Fill(Found)
+        dgvSearch.DataSource = Found
+        dgvControl(dgvSearch)
+        dgvSearch.Columns("PatientId").Visible = False
+        dgvSearch.Columns("EntDate").HeaderText = "Date"
+        dgvSearch.Columns("EntDate").DefaultCellStyle.Format = "dd/MM/yyyy"
+        dgvSearch.Columns("CaseNo").HeaderText = IIf(MultiLab, "Case No.", "Lab No.")
+        dgvSearch.Columns("PatientName").HeaderText = "Patient Name"
+        dgvSearch.Columns("PatientName").Width = 250
+        dgvSearch.Columns("AgeType").HeaderText = ""
+        dgvSearch.Columns("MobNo").HeaderText = "Mobile No."
+        dgvSearch.Columns("ReferenceBy").HeaderText = "Reference By"
+        dgvSearch.Columns("ReferenceBy").Width = 200
+        dgvSearch.Columns("PayableAmount").HeaderText = "Charge"
+        dgvSearch.Columns("DueAmount").HeaderText = "Due"
     End Sub
 
     ''' <summary>

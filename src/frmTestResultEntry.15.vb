@@ -34,6 +34,177 @@ Partial Public Class frmTestResultEntry
         End If
     End Sub
 
+    Private Sub dgvCatagory_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgvCatagory.MouseClick
+        ' A click on the tick picks or drops the profile. MouseUp then commits the tick and shows
+        ' the ticks again from CatSel.
+        If dgvCatagory.CurrentCell IsNot Nothing AndAlso dgvCatagory.CurrentCell.ColumnIndex = dgvCatagory.Columns("CatChk").Index Then SelectProfile(dgvCatagory.CurrentRow.Index)
+    End Sub
+
+    Private Sub dgvCatagory_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgvCatagory.MouseDown
+        ' The right button offers the profile sets.
+        If e.Button = MouseButtons.Right Then ShowProfileSet()
+    End Sub
+
+    Private Sub dgvCatagory_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvCatagory.KeyDown
+        ' As lblCatagory says: Enter picks or drops the profile, Esc goes on to the charges (F2, for
+        ' result entry, is the form's). Up from the first row goes back to the search box.
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            If dgvCatagory.CurrentRow IsNot Nothing Then SelectProfile(dgvCatagory.CurrentRow.Index)
+        ElseIf e.KeyCode = Keys.Escape Then
+            e.Handled = True
+            MoveFocus(dgvCatagory, 1)
+        ElseIf e.KeyCode = Keys.Up AndAlso (dgvCatagory.CurrentRow Is Nothing OrElse dgvCatagory.CurrentRow.Index = 0) Then
+            txtSearchCatagory.Focus()
+        End If
+    End Sub
+
+    Private Sub dgvCatagory_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles dgvCatagory.KeyPress
+        ' Space picks like Enter; typing a name carries on in the search box.
+        If e.KeyChar = " "c AndAlso dgvCatagory.CurrentRow IsNot Nothing Then
+            e.Handled = True
+            SelectProfile(dgvCatagory.CurrentRow.Index)
+        ElseIf Char.IsLetterOrDigit(e.KeyChar) Then
+            e.Handled = True
+            txtSearchCatagory.Focus()
+            txtSearchCatagory.Text &= e.KeyChar
+            txtSearchCatagory.SelectionStart = txtSearchCatagory.Text.Length
+        End If
+    End Sub
+
+    Private Sub dgvCatagory_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvCatagory.KeyUp
+        ' Moving through the profiles brings a picked profile's tests into view, as a click does.
+        If LoadingData = False AndAlso dgvCatagory.CurrentRow IsNot Nothing AndAlso dgvCatagory("RowNo", dgvCatagory.CurrentRow.Index).Value > 0 Then
+            dgvTest.FirstDisplayedScrollingRowIndex = dgvCatagory("RowNo", dgvCatagory.CurrentRow.Index).Value - 1
+            btnCatagoryName.Text = dgvTest.Rows(dgvCatagory("RowNo", dgvCatagory.CurrentRow.Index).Value - 1).Cells("CatagoryName").Value & ""
+        End If
+    End Sub
+
+    Private Sub dgvCatagory_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvCatagory.CellEnter
+        ' The rate of the profile under the cursor.
+        txtCatCost.Text = Dbl(dgvCatagory("CatCost", e.RowIndex).Value).ToString("N0", info)
+    End Sub
+
+    Private Sub dgvCatagory_CellLeave(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvCatagory.CellLeave
+        txtCatCost.Text = "0"
+    End Sub
+
+    Private Sub dgvCatagory_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCatagory.GotFocus
+        ' The key help under the grid blinks while the grid has the focus.
+        tmrCatagory.Start()
+    End Sub
+
+    Private Sub dgvCatagory_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCatagory.LostFocus
+        tmrCatagory.Stop()
+        lblCatagory.ForeColor = Color.MediumBlue
+    End Sub
+
+    ''' <summary>
+    ''' Picks the profile of row r of the profile grid, adding its tests to the test grid and its
+    ''' charges to DtCharge, or drops a picked one with its test rows and charges. The bound row is
+    ''' taken first, because the list re-sorts picked profiles to the top as CatSel changes.
+    ''' </summary>
+    Private Sub SelectProfile(ByVal r As Integer)
+        Dim Cat As DataRow = CType(dgvCatagory.Rows(r).DataBoundItem, DataRowView).Row
+        If Val(Cat("CatSel").ToString) = 1 Then
+            For i As Integer = dgvTest.RowCount - 1 To 0 Step -1
+                If Val(dgvTest("CatagoryId", i).Value & "") = Cat("CatId") Then dgvTest.Rows.RemoveAt(i)
+            Next
+            For Each Charge As DataRow In DtCharge.Select("CatagoryId=" & Cat("CatId"))
+                DtCharge.Rows.Remove(Charge)
+            Next
+            Cat("CatSel") = 0 : Cat("CatSetId") = 0
+        Else
+            Cat("CatSel") = 1
+            AddNewProfile = True
+            AddProfileTest(Cat("CatId"), Cat("CatName").ToString, Dbl(Cat("CatCost")), Dbl(Cat("CatLabCharge")), Dbl(Cat("CatUrgentCharge")), Dbl(Cat("CatExpenses")), Dbl(Cat("CatCommission")), Dbl(Cat("CatDiscount")), Cat("CatPrintingName").ToString, 0)
+            AddNewProfile = False
+        End If
+        AskForPatientSave = True : AskForResultSave = True
+        RefreshRow()
+        Cal_Charge()
+        RefreshChkBox()
+    End Sub
+
+    ''' <summary>
+    ''' The tick column is not part of the bound profile list, so after each change (which re-sorts
+    ''' the list) the pending edit is committed and every tick is set again from CatSel.
+    ''' </summary>
+    Private Sub RefreshChkBox()
+        dgvCatagory.EndEdit()
+        If TypeOf dgvCatagory.DataSource Is DataTable Then BindingContext(dgvCatagory.DataSource).EndCurrentEdit()
+        For Each Cat As DataGridViewRow In dgvCatagory.Rows
+            Cat.Cells("CatChk").Value = (Val(Cat.Cells("CatSel").Value & "") = 1)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Notes against each profile (RowNo) where its heading row stands in the test grid, counted
+    ''' from 1, or 0 when it is not there, as LoadData does on loading. Only changed values are
+    ''' written, since each write re-sorts the list.
+    ''' </summary>
+    Private Sub RefreshRow()
+        If Not DsCatagory.Tables.Contains("Catagory") Then Exit Sub
+        For Each Cat As DataRow In DsCatagory.Tables("Catagory").Rows
+            Dim No As Integer = 0
+            For RowNo As Integer = 0 To dgvTest.RowCount - 1
+                If Val(dgvTest("TestId", RowNo).Value & "") = 0 AndAlso Val(dgvTest("TestGroupId", RowNo).Value & "") = 0 AndAlso Val(dgvTest("CatagoryId", RowNo).Value & "") = Cat("CatId") Then
+                    No = RowNo + 1
+                    Exit For
+                End If
+            Next
+            If Val(Cat("RowNo").ToString) <> No Then Cat("RowNo") = No
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists the active profile sets; Enter or a double click on one adds its profiles
+    ''' (AddFromProfileSet).
+    ''' </summary>
+    Private Sub ShowProfileSet()
+        sql = "Select CatagorySetId,CatagorySetName As [Profile Set] From MstCatagorySet Where IsActive<>0 Order By CatagorySetName"
+        adp = DataAdapter(sql)
+        Dim Sets As New DataTable
+        adp.Fill(Sets)
+        dgvProfileSet.DataSource = Sets
+        dgvProfileSet.Columns("CatagorySetId").Visible = False
+        dgvProfileSet.Columns("Profile Set").Width = dgvProfileSet.Width - 5
+        pnlProfileSet.Visible = True
+        pnlProfileSet.BringToFront()
+        dgvProfileSet.Focus()
+    End Sub
+
+    Private Sub txtSearchCatagory_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSearchCatagory.TextChanged
+        ' The profile list shows the names that begin with the typed text ("[" and quotes taken
+        ' literally, as the lookups do).
+        If Not DsCatagory.Tables.Contains("Catagory") Then Exit Sub
+        DsCatagory.Tables("Catagory").DefaultView.RowFilter = "CatName Like '" & Replace(Replace(txtSearchCatagory.Text, "[", "[[]"), "'", "''") & "%'"
+        RefreshChkBox()
+    End Sub
+
+    Private Sub txtSearchCatagory_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearchCatagory.KeyDown
+        If e.KeyCode = Keys.Down Then dgvCatagory.Focus()
+        If e.KeyCode = Keys.Up Then MoveFocus(txtSearchCatagory, -1)
+    End Sub
+
+    Private Sub txtSearchCatagory_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSearchCatagory.KeyPress
+        ' Enter goes to the found profiles, where Enter picks one.
+        If e.KeyChar = Chr(13) Then
+            e.Handled = True
+            dgvCatagory.Focus()
+        End If
+    End Sub
+
+    Private Sub txtSearchCatagory_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearchCatagory.KeyUp
+        ' F3 offers the profile sets, as F3 offers help in the lookups.
+        If e.KeyCode = Keys.F3 Then ShowProfileSet()
+    End Sub
+
+    Private Sub btnCatagoryName_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles btnCatagoryName.TextChanged
+        ' With no profile to name, the heading keeps the form's title.
+        If btnCatagoryName.Text = "" Then btnCatagoryName.Text = "Test Result Entry"
+    End Sub
+
     Private Sub btnCloseSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseSet.Click
         pnlProfileSet.Visible = False
         txtSearchCatagory.Focus()
@@ -152,6 +323,31 @@ NextCatagory:
         pnlProfileSet.Visible = False
         txtSearchCatagory.Focus()
 
+    End Sub
+
+    ''' <summary>
+    ''' Adds a picked profile to the end of the test grid: its heading row (TestGroupId and TestId 0,
+    ''' laid out as Add_Result shows a saved one, with the profile's charges in the charge columns
+    ''' and the set id in the TestGroupId tag for the save), then each test group of the profile,
+    ''' in its order, with its tests (Add_Test). The charges go into DtCharge; Cal_Charge leaves out
+    ''' those of a profile taken in a profile set, whose own row carries the charge.
+    ''' </summary>
+    Private Sub AddProfileTest(ByVal C_Id As Integer, ByVal C_Name As String, ByVal C_Cost As Double, ByVal C_LabCharge As Double, ByVal C_UrgentCharge As Double, ByVal C_Expenses As Double, ByVal C_Commission As Double, ByVal C_Discount As Double, ByVal C_PrintingName As String, ByVal SetId As Integer)
+        Dim r As Integer = dgvTest.RowCount
+        dgvTest.Rows.Add(New String() {"False", " ", C_Id, 0, 0, 0, "", C_PrintingName, " ", "", "", "", "", "", "", "", "", C_Cost, C_LabCharge, C_UrgentCharge, C_Expenses, C_Commission, C_Discount, "", "", "", C_Name, 0, 0, 0, 0, False, ""})
+        With dgvTest.Rows(r)
+            .Cells("TestGroupId").Tag = SetId
+            .DefaultCellStyle.ForeColor = Color.Green
+            .DefaultCellStyle.BackColor = Color.PeachPuff
+            .Cells("TestName").Style.Font = New Font("Courier New", 12, FontStyle.Bold)
+            .Cells("TestName").Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .Cells("PlusMinus").Value = "[+]"
+            .Cells("PlusMinus").Tag = "+"
+        End With
+        For Each Grp As DataRow In ReadRows("Select TestGroupId,Revision From MstCatagorySub Where CatagoryId=@Id Order By Sr", C_Id).Rows
+            Add_Test(C_Id, C_Name, Grp("TestGroupId"), Val(Grp("Revision").ToString))
+        Next
+        DtCharge.Rows.Add(SetId, C_Id, C_Cost, C_LabCharge, C_UrgentCharge, C_Expenses, C_Discount, C_Commission, 0)
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click

@@ -408,6 +408,132 @@ Partial Public Class frmTestResultEntry
             txtMobNo.Focus()
         End If
     End Sub
+
+    ''' <summary>
+    ''' Moves from an entry box to the next one (Step 1) or the one before (Step -1) in the order
+    ''' they stand on the form, passing over those hidden or switched off: date, lab number,
+    ''' patient, age, gender, mobile, collection, references, profiles, charges, Save.
+    ''' </summary>
+    Private Sub MoveFocus(ByVal Ctrl As Object, ByVal [Step] As Integer)
+        Dim Order() As Control = {dtpDate, cmbCaseNo, txtInvoiceNo, txtPatientName, txtAddress, txtAge, txtMonths, txtDays, cmbAgeType, cmbGender, txtMobNo, cmbCollectionType, txtDoctor, txtDoctor2, txtSearchCatagory, dgvCatagory, gridCollectionman, cmbChargeType, txtCharge, txtDiscPer, txtDiscount, txtServiceChargePer, txtServiceCharge, txtPayableAmount, txtAdvance, txtDueAmount, txtExpenses, btnSave}
+        Dim i As Integer = Array.IndexOf(Order, Ctrl)
+        If i < 0 Then Exit Sub
+        Do
+            i += [Step]
+        Loop While i > 0 AndAlso i < Order.Length - 1 AndAlso Not (Order(i).Visible AndAlso Order(i).Enabled)
+        If i >= 0 AndAlso i < Order.Length Then Order(i).Focus()
+    End Sub
+
+    Private Sub Entry_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAgeType.GotFocus, cmbCaseNo.GotFocus, cmbChargeType.GotFocus, cmbGender.GotFocus, dtpDate.GotFocus, txtAdvance.GotFocus, txtAge.GotFocus, txtCharge.GotFocus, txtDays.GotFocus, txtDiscPer.GotFocus, txtDiscount.GotFocus, txtDueAmount.GotFocus, txtExpenses.GotFocus, txtMobNo.GotFocus, txtMonths.GotFocus, txtPatientName.GotFocus, txtPayableAmount.GotFocus, txtSearchCatagory.GotFocus, txtServiceCharge.GotFocus, txtServiceChargePer.GotFocus, gridDoctor.TGotFocus, gridDoctor2.TGotFocus
+        ' The due amount keeps the colour that tells whether anything is due.
+        If sender IsNot txtDueAmount Then GotColor(sender)
+        If TypeOf sender Is TextBox Then sender.SelectAll()
+    End Sub
+
+    Private Sub Entry_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbChargeType.LostFocus, dtpDate.LostFocus, txtAdvance.LostFocus, txtCharge.LostFocus, txtDiscPer.LostFocus, txtDiscount.LostFocus, txtExpenses.LostFocus, txtPayableAmount.LostFocus, txtSearchCatagory.LostFocus, txtServiceCharge.LostFocus, txtServiceChargePer.LostFocus
+        LostColor(sender)
+    End Sub
+
+    Private Sub Entry_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtpDate.KeyPress, txtAddress.KeyPress, txtAdvance.KeyPress, txtAge.KeyPress, txtCatCost.KeyPress, txtCharge.KeyPress, txtDays.KeyPress, txtDiscPer.KeyPress, txtDiscount.KeyPress, txtDueAmount.KeyPress, txtInvoiceNo.KeyPress, txtMobNo.KeyPress, txtMonths.KeyPress, txtPayableAmount.KeyPress, txtServiceCharge.KeyPress, txtServiceChargePer.KeyPress
+        ' Number boxes take digits only, and amounts, percentages and ages one decimal point too.
+        ' Enter goes on to the next box.
+        If sender Is txtMobNo OrElse sender Is txtInvoiceNo Then
+            e.KeyChar = Chr(onlynum(Asc(e.KeyChar)))
+        ElseIf TypeOf sender Is TextBox AndAlso sender IsNot txtAddress Then
+            e.KeyChar = Chr(onlynumber(Asc(e.KeyChar), sender))
+        End If
+        If e.KeyChar = Chr(13) Then
+            e.Handled = True
+            MoveFocus(sender, 1)
+        End If
+    End Sub
+
+    Private Sub Entry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbAgeType.KeyDown, cmbCaseNo.KeyDown, cmbChargeType.KeyDown, cmbGender.KeyDown, txtAdvance.KeyDown, txtAge.KeyDown, txtCharge.KeyDown, txtDiscPer.KeyDown, txtDiscount.KeyDown, txtDueAmount.KeyDown, txtExpenses.KeyDown, txtMobNo.KeyDown, txtPayableAmount.KeyDown, txtServiceCharge.KeyDown, txtServiceChargePer.KeyDown
+        ' Up and Down move between the boxes. In a list Up and Down pick the item, so there Left and
+        ' Right move on, as in the collection type. The expenses box has no KeyPress, so Enter is
+        ' taken here.
+        If TypeOf sender Is ComboBox AndAlso sender IsNot cmbCaseNo Then
+            If e.KeyCode = Keys.Left Then MoveFocus(sender, -1)
+            If e.KeyCode = Keys.Right Then MoveFocus(sender, 1)
+        Else
+            If e.KeyCode = Keys.Up Then MoveFocus(sender, -1)
+            If e.KeyCode = Keys.Down Then MoveFocus(sender, 1)
+        End If
+        If sender Is txtExpenses AndAlso e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            MoveFocus(sender, 1)
+        End If
+    End Sub
+
+    Private Sub Combo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbAgeType.KeyPress, cmbChargeType.KeyPress, cmbGender.KeyPress
+        ' Enter goes on; a letter picks the first item that begins with it (M for Male, F.O.C. by F
+        ' ...), and nothing else can be typed.
+        If e.KeyChar = Chr(13) Then
+            MoveFocus(sender, 1)
+        ElseIf Asc(e.KeyChar) <> 8 AndAlso sender.FindString(e.KeyChar.ToString) >= 0 Then
+            sender.SelectedIndex = sender.FindString(e.KeyChar.ToString)
+        End If
+        If Asc(e.KeyChar) <> 8 Then e.Handled = True
+    End Sub
+
+    Private Sub cmbCaseNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbCaseNo.KeyPress
+        ' Enter opens the patient under the typed lab number of the date, or a new entry under it.
+        ' With Change Lab No ticked the number is only changed for the entry on screen.
+        e.KeyChar = Chr(onlynum(Asc(e.KeyChar)))
+        If e.KeyChar = Chr(13) Then
+            e.Handled = True
+            If chkChangeLabNo.Checked = False Then
+                LoadData(dtpDate.Value, cmbCaseNo.Text, False, "")
+                AskForResultSave = False
+                AskForPatientSave = False
+            End If
+            MoveFocus(cmbCaseNo, 1)
+        End If
+    End Sub
+
+    Private Sub cmbCaseNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCaseNo.TextChanged
+        If ResultFormLoaded AndAlso chkChangeLabNo.Checked Then AskForPatientSave = True
+    End Sub
+
+    Private Sub cmbCaseNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCaseNo.LostFocus
+        cmbCaseNo.BackColor = Color.LightCyan
+    End Sub
+
+    Private Sub dtpDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.TextChanged
+        ' Loading or paging sets the date itself; only the user's change is to be saved.
+        If ResultFormLoaded AndAlso LoadingData = False AndAlso PageUpPageDown = False Then AskForPatientSave = True
+    End Sub
+
+    Private Sub dtpDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.Leave
+        ' A new entry takes the next lab (and invoice) number of the date chosen, as numbers may run
+        ' by date or by month.
+        If ResultFormLoaded AndAlso UCase(txtId.Text) = "NEW" AndAlso chkChangeLabNo.Checked = False Then
+            cmbCaseNo.Text = New_LabNo_Or_Invoice("CaseNo", dtpDate.Value)
+            If InvoiceNoRequire AndAlso InvoiceNoOnEveryBill Then txtInvoiceNo.Text = New_LabNo_Or_Invoice("InvoiceNo", dtpDate.Value)
+        End If
+    End Sub
+
+    Private Sub txtPatientName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPatientName.TextChanged
+        If EntryEditing = False OrElse ResultFormLoaded = True Then AskForPatientSave = True
+        ' While a name is typed, earlier patients of that name are offered under it (Down goes into
+        ' the list, Enter there takes one).
+        If txtPatientName.Focused Then
+            If txtPatientName.Text.Trim <> "" Then SearchPatient()
+            pnlPatient.Visible = txtPatientName.Text.Trim <> "" AndAlso dgvPatient.RowCount > 0
+        End If
+    End Sub
+
+    Private Sub txtPatientName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPatientName.KeyPress
+        If e.KeyChar = Chr(13) Then
+            e.Handled = True
+            pnlPatient.Visible = False
+            MoveFocus(txtPatientName, 1)
+        End If
+    End Sub
+
+    Private Sub txtPatientName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPatientName.Leave
+        If dgvPatient.Focused = False Then pnlPatient.Visible = False
+    End Sub
     Private Sub btnClose2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose2.Click
         pnlRS232.Hide()
     End Sub

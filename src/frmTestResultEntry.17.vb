@@ -41,9 +41,10 @@ Partial Public Class frmTestResultEntry
 
     Private Sub gridDoctor_TLostFocus(sender As Object, e As System.EventArgs) Handles gridDoctor.TLostFocus
         LostColor(gridDoctor.TextBox1)
-        ' The grid is swapped back to the text box only when focus has left the grid for good.
-        ' Moving into its own list controls keeps it open.
+        ' The grid is swapped back to the text box, which takes the name chosen, only when focus
+        ' has left the grid for good. Moving into its own list controls keeps it open.
         If gridDoctor.dgvNew.Focused = False AndAlso gridDoctor.DataGridView1.Focused = False Then
+            txtDoctor.Text = gridDoctor.TextBox1.Text
             gridDoctor.Visible = False
             txtDoctor.Visible = True
         End If
@@ -52,6 +53,7 @@ Partial Public Class frmTestResultEntry
     Private Sub gridDoctor2_TLostFocus(sender As Object, e As System.EventArgs) Handles gridDoctor2.TLostFocus
         LostColor(gridDoctor2.TextBox1)
         If gridDoctor2.dgvNew.Focused = False AndAlso gridDoctor2.DataGridView1.Focused = False Then
+            txtDoctor2.Text = gridDoctor2.TextBox1.Text
             gridDoctor2.Visible = False
             txtDoctor2.Visible = True
         End If
@@ -385,7 +387,7 @@ Partial Public Class frmTestResultEntry
         ' code leave the advance alone. For example, payable 500 and due 120 give an advance of
         ' 380, rounded to whole units.
         If txtDueAmount.Focused Then
-            txtAdvance.Text = Val(txtPayableAmount.Text) - Val(txtDueAmount.Text)
+            txtAdvance.Text = Dbl(txtPayableAmount.Text) - Dbl(txtDueAmount.Text)
             txtAdvance.Text = Math.Round(Dbl(txtAdvance.Text), 0).ToString("N0", info)
         End If
     End Sub
@@ -414,6 +416,84 @@ Partial Public Class frmTestResultEntry
         Else
             sender.Text = "0"
         End If
+    End Sub
+
+    Private Sub Amount_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAdvance.TextChanged, txtCharge.TextChanged, txtDiscPer.TextChanged, txtDiscount.TextChanged, txtPayableAmount.TextChanged, txtServiceCharge.TextChanged, txtServiceChargePer.TextChanged
+        If EntryEditing = False OrElse ResultFormLoaded = True Then AskForPatientSave = True
+        ' Only the user's typing works the bill out again; the boxes filled by code leave it alone.
+        If sender.Focused Then Cal_Amount(sender)
+    End Sub
+
+    Private Sub Amount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAdvance.Validating, txtCatCost.Validating, txtCharge.Validating, txtDiscPer.Validating, txtDiscount.Validating, txtDueAmount.Validating, txtExpenses.Validating, txtPayableAmount.Validating, txtServiceCharge.Validating, txtServiceChargePer.Validating
+        ' Amounts are shown in whole units with group separators, as the due box shows the paid
+        ' amount; percentages as plain numbers.
+        If sender Is txtDiscPer OrElse sender Is txtServiceChargePer Then
+            sender.Text = Dbl(sender.Text)
+        Else
+            sender.Text = Math.Round(Dbl(sender.Text), 0).ToString("N0", info)
+        End If
+    End Sub
+
+    Private Sub cmbChargeType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbChargeType.SelectedIndexChanged
+        ' Each charge type bills its own rate of the profiles (patient, lab or urgent); F.O.C. none.
+        If ResultFormLoaded AndAlso LoadingData = False Then Cal_Charge()
+    End Sub
+
+    ''' <summary>
+    ''' Totals into txtCharge the picked profiles' charges in DtCharge, at the rate of the charge
+    ''' type (F.O.C. bills nothing), and their expenses into txtExpenses, then works the bill out
+    ''' again (Cal_Amount). A profile taken in a profile set is left out, as the set's own row
+    ''' carries its charge. When DtCharge is empty (Ctrl+U clears it) it is first filled afresh
+    ''' from the picked profiles' present rates, with a row for each profile set among them.
+    ''' </summary>
+    Private Sub Cal_Charge()
+        If DtCharge.Rows.Count = 0 AndAlso DsCatagory.Tables.Contains("Catagory") Then
+            Dim Sets As New List(Of Integer)
+            For Each Cat As DataRow In DsCatagory.Tables("Catagory").Rows
+                If Val(Cat("CatSel").ToString) <> 1 Then Continue For
+                DtCharge.Rows.Add(Val(Cat("CatSetId").ToString), Cat("CatId"), Dbl(Cat("CatCost")), Dbl(Cat("CatLabCharge")), Dbl(Cat("CatUrgentCharge")), Dbl(Cat("CatExpenses")), Dbl(Cat("CatDiscount")), Dbl(Cat("CatCommission")), 0)
+                If Val(Cat("CatSetId").ToString) > 0 AndAlso Not Sets.Contains(Val(Cat("CatSetId").ToString)) Then Sets.Add(Val(Cat("CatSetId").ToString))
+            Next
+            For Each SetId As Integer In Sets
+                For Each CatSet As DataRow In ReadRows("Select * From MstCatagorySet Where CatagorySetId=@Id", SetId).Rows
+                    DtCharge.Rows.Add(SetId, 0, Dbl(CatSet("Cost")), Dbl(CatSet("LabCharge")), Dbl(CatSet("UrgentCharge")), Dbl(CatSet("Expenses")), Dbl(CatSet("Discount")), 0, 0)
+                Next
+            Next
+        End If
+        Dim Rate As String = "Cost"
+        If cmbChargeType.Text = "Lab Charge" Then Rate = "LabCharge"
+        If cmbChargeType.Text = "Urgent Charge" Then Rate = "UrgentCharge"
+        Dim Charge As Double = 0, Expenses As Double = 0
+        For Each Row As DataRow In DtCharge.Rows
+            If Val(Row("CatagorySetId").ToString) > 0 AndAlso Val(Row("CatagoryId").ToString) > 0 Then Continue For
+            If cmbChargeType.Text <> "F.O.C." Then Charge += Dbl(Row(Rate))
+            Expenses += Dbl(Row("Expenses"))
+        Next
+        txtCharge.Text = Charge.ToString("N0", info)
+        txtExpenses.Text = Expenses.ToString("N0", info)
+        Cal_Amount(txtCharge)
+    End Sub
+
+    ''' <summary>
+    ''' Works the bill out again after a change in the box Changed. Discount and service charge are
+    ''' taken on the total charge: a percentage gives its amount and an amount its percentage; a
+    ''' payable amount typed in gives the discount. Payable is charge less discount plus service
+    ''' charge, and due is payable less the amount paid. For example a charge of 1,000 with 10 %
+    ''' discount and 300 paid gives payable 900 and due 600.
+    ''' </summary>
+    Private Sub Cal_Amount(ByVal Changed As Object)
+        Dim Charge As Double = Dbl(txtCharge.Text)
+        If Changed Is txtDiscount OrElse Changed Is txtPayableAmount Then
+            If Changed Is txtPayableAmount Then txtDiscount.Text = (Charge + Dbl(txtServiceCharge.Text) - Dbl(txtPayableAmount.Text)).ToString("N0", info)
+            txtDiscPer.Text = IIf(Charge = 0, 0, Math.Round(Dbl(txtDiscount.Text) * 100 / Charge, 2))
+        ElseIf Changed Is txtServiceCharge Then
+            txtServiceChargePer.Text = IIf(Charge = 0, 0, Math.Round(Dbl(txtServiceCharge.Text) * 100 / Charge, 2))
+        ElseIf Changed IsNot txtAdvance Then
+            txtDiscount.Text = (Charge * Dbl(txtDiscPer.Text) / 100).ToString("N0", info)
+            txtServiceCharge.Text = (Charge * Dbl(txtServiceChargePer.Text) / 100).ToString("N0", info)
+        End If
+        If Changed IsNot txtPayableAmount Then txtPayableAmount.Text = (Charge - Dbl(txtDiscount.Text) + Dbl(txtServiceCharge.Text)).ToString("N0", info)
+        txtDueAmount.Text = (Dbl(txtPayableAmount.Text) - Dbl(txtAdvance.Text)).ToString("N0", info)
     End Sub
 
     Private Sub txtResult_TextChanged(sender As Object, e As System.EventArgs) Handles txtResult.TextChanged

@@ -6,7 +6,6 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmTestResultEntry
     Inherits System.Windows.Forms.Form
 
-    Public Delegate Sub SetTextCallback(ByVal [text] As String)
 
 
 #Region "Report"
@@ -35,6 +34,28 @@ Partial Public Class frmTestResultEntry
 
     End Sub
 
+    ''' <summary>
+    ''' Prints the bill through frmReport, as the report is printed: an unsaved patient or pending
+    ''' changes are saved first, and a refused save prints nothing.
+    ''' </summary>
+    Private Sub btnPrintBill_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnPrintBill.Click
+        SelectivePrintPatientId = txtId.Text
+        If (UCase(txtId.Text) = "NEW") OrElse AskForResultSave OrElse AskForPatientSave Then
+            btnSave_Click(sender, e)
+            AskForResultSave = False : AskForPatientSave = False
+            If QuitFromSave Then Exit Sub
+        End If
+        frmReport.AccessibleName = "PatientBill"
+        frmReport.AccessibleDescription = Get_Right(UserCode, 1302)
+        frmReport.Tag = SelectivePrintPatientId
+        frmReport.MdiParent = mdiParent1
+        If frmReport.AccessibleDescription.Contains("F") OrElse frmReport.AccessibleDescription.Contains("S") Then
+            frmReport.Show()
+        Else
+            Deny()
+        End If
+    End Sub
+
 #End Region
 
 #Region "ItemSelection"
@@ -53,6 +74,24 @@ Partial Public Class frmTestResultEntry
         Else
             AskForPatientSave = True
         End If
+    End Sub
+
+    Private Sub gridDoctor_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles gridDoctor.TKeyPress
+        ' Enter takes the name (the lookup has put its first match in) and goes on.
+        If e.KeyChar = Chr(13) Then MoveFocus(txtDoctor, 1)
+    End Sub
+
+    Private Sub gridDoctor2_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles gridDoctor2.TKeyPress
+        If e.KeyChar = Chr(13) Then MoveFocus(txtDoctor2, 1)
+    End Sub
+
+    Private Sub gridDoctor_TKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridDoctor.TKeyDown
+        ' Down goes into the lookup's list while one is open under the text, else on to the next box.
+        If gridDoctor.DataGridView1.Visible = False AndAlso gridDoctor.dgvNew.Visible = False Then MoveFocus(txtDoctor, 1)
+    End Sub
+
+    Private Sub gridDoctor2_TKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridDoctor2.TKeyDown
+        If gridDoctor2.DataGridView1.Visible = False AndAlso gridDoctor2.dgvNew.Visible = False Then MoveFocus(txtDoctor2, 1)
     End Sub
 
 #End Region

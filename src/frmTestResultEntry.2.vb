@@ -64,6 +64,8 @@ Partial Public Class frmTestResultEntry
     Private BioChemistryExist As Boolean = False
     Private SelectivePrintPatientId As String = ""
     Private NewLabGenerated As Boolean = False
+    Private DrCost, RangeDr As System.Data.Common.DbDataReader
+    Private AdpCatagory As System.Data.Common.DbDataAdapter
 
     ''' <summary>
     ''' InitializeComponent builds the designer's controls, so any code that touches them has to

@@ -99,6 +99,47 @@ Public Class frmUploadFile
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Sends each report the patient report queued in MstUploadReport (UploadStatus 'P') to the
+    ''' folder named by the TestReport settings UploadPath (an ftp:// address ending in "/"),
+    ''' UploadUser and UploadPassword, replacing a copy already there, and marks it 'U' with the
+    ''' time. A report that fails stays pending for the next tick. With UploadMessage "Y" each
+    ''' upload ends with its message.
+    ''' </summary>
+    Public Sub UploadReport()
+        Dim UploadPath As String = Get_Setting("TestReport", "UploadPath", "", 1, 0, 0, 0, 0)
+        Dim FTPUser As String = Get_Setting("TestReport", "UploadUser", "", 1, 0, 0, 0, 0)
+        Dim FTPPass As String = Get_Setting("TestReport", "UploadPassword", "", 1, 0, 0, 0, 0)
+        Dim ShowMessage As Boolean = Get_Setting("TestReport", "UploadMessage", "", 1, 0, 0, 0, 0) = "Y"
+        If UploadPath = "" Then Exit Sub
+        ' The upload has its own connection, so a form's open reader on cn is left alone.
+        Dim Pending As New DataTable
+        Dim UpAdp = factory.CreateDataAdapter()
+        UpAdp.SelectCommand = ConFtpUpload.CreateCommand()
+        UpAdp.SelectCommand.CommandText = "Select PatientId,ReportFileName,HtmlFileName From MstUploadReport Where UploadStatus='P'"
+        UpAdp.Fill(Pending)
+        For Each Row As DataRow In Pending.Rows
+            Dim FileName As String = Row("HtmlFileName").ToString, FullFileName As String = Row("ReportFileName").ToString
+            Try
+                If fCheckfile(FileName, FullFileName, UploadPath, FTPUser, FTPPass) Then fDeletefile(FileName, FullFileName, UploadPath, FTPUser, FTPPass)
+                If ShowMessage Then
+                    UploadFile(FullFileName, UploadPath & FileName, FTPUser, FTPPass)
+                Else
+                    fUploadfile(FileName, FullFileName, UploadPath, FTPUser, FTPPass)
+                End If
+            Catch ex As Exception
+                Continue For
+            End Try
+            If fCheckfile(FileName, FullFileName, UploadPath, FTPUser, FTPPass) Then
+                Dim UpCmd As Object = ConFtpUpload.CreateCommand()
+                UpCmd.CommandText = "Update MstUploadReport Set UploadStatus='U',UploadDateTime=Now() Where PatientId=@PatientId"
+                UpCmd.Parameters.AddWithValue("@PatientId", Row("PatientId"))
+                If ConFtpUpload.State = ConnectionState.Closed Then ConFtpUpload.Open()
+                UpCmd.ExecuteNonQuery()
+            End If
+        Next
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
     End Sub

@@ -1,5 +1,6 @@
 Public Class gridtxt1
     Dim Gds As New DataSet
+    Dim Gda As Common.DbDataAdapter
     Dim grp, tsql, dbnm As String        'Utility Veriable
     Dim hgt, wth As Integer              'Utility Veriable
     Dim con As String                    'Utility Veriable
@@ -484,6 +485,17 @@ Public Class gridtxt1
                         frmiun.Tag = "Help"
                         If frmiun.AccessibleDescription.Contains("F") = True Then
                             frmiun.Show()
+                        Else
+                            Deny()
+                        End If
+                    Case "FRMPROFILENOTEMASTER"
+                        Dim FNote As New frmProfileNoteMaster
+                        FNote.MdiParent = My.Forms.mdiParent1
+                        FNote.StartPosition = FormStartPosition.CenterScreen
+                        FNote.Tag = "Help"
+                        FNote.AccessibleDescription = Get_Right(UserCode, 1104)
+                        If FNote.AccessibleDescription.Contains("F") = True Then
+                            FNote.Show()
                         Else
                             Deny()
                         End If

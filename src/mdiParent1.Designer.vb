@@ -961,7 +961,6 @@ Partial Class mdiParent1
         '
         'dtpDate
         '
-        Me.dtpDate.CalendarMonthBackground = System.Drawing.Color.Transparent
         Me.dtpDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom

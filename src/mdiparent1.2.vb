@@ -454,4 +454,374 @@ Partial Public Class mdiParent1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Opens a form as the menu handlers above do: the user's rights on MenuId go into its
+    ''' AccessibleDescription, and without the F letter it is refused.
+    ''' </summary>
+    Private Sub OpenForm(ByVal Frm As Form, ByVal MenuId As Integer, Optional ByVal FormTag As Object = Nothing)
+        If FormTag IsNot Nothing Then Frm.Tag = FormTag
+        Frm.AccessibleDescription = Get_Right(UserCode, MenuId)
+        Frm.MdiParent = Me
+        Frm.StartPosition = FormStartPosition.CenterScreen
+        If Frm.AccessibleDescription.Contains("F") Then
+            Frm.Show()
+            Frm.BringToFront()
+        Else
+            Deny()
+        End If
+    End Sub
+
+    Private Sub mdiParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The settings every form reads, loaded once after sign-in (empty counts as on, as the
+        ' Application setting screen reads them).
+        ChargeOn = Get_Setting("Application", "ChargeOn", "", 1, 0, 0, 0, 0)
+        LabNoSeries = Get_Setting("Application", "LabNo", "", 1, 0, 0, 0, 0)
+        ProfileSortOrder = Get_Setting("Application", "ProfileSortOrder", "", 1, 0, 0, 0, 0)
+        DoctorSortOrder = Get_Setting("Application", "DoctorSortOrder", "", 1, 0, 0, 0, 0)
+        RateDisplay = Get_Setting("RateDisplay", "IsEnabled", "", 1, 0, 0, 0, 0)
+        InvoiceNoRequire = "|1".Contains(Get_Setting("Application", "InvoiceNo", "", 1, 0, 0, 0, 0))
+        InvoiceNoOnEveryBill = "|1".Contains(Get_Setting("Application", "InvoiceOnEveryBill", "", 1, 0, 0, 0, 0))
+        NewProfile = "|1".Contains(Get_Setting("NewProfile", "YesNo", "", 1, 0, 0, 0, 0))
+        HematologyData = Get_Setting("Hematology", "IsEnabled", "", 1, 0, 0, 0, 0) = "1"
+        ReportFormat = Val(Get_Setting("TestReport", "ReportFormat", "1", 1, 0, 0, 0, 0))
+        ' A menu the user has no F (form) right on is hidden.
+        Dim Menus As Object() = {TestMasterToolStripMenuItem, 1101, SubGroupMasterToolStripMenuItem, 1102, MstTestGroupToolStripMenuItem, 1103, _
+            InvestigationCatagoryMasterToolStripMenuItem, 1104, ProfileSToolStripMenuItem, 1105, UnitMasterToolStripMenuItem, 1106, _
+            DoctorMasterToolStripMenuItem, 1107, LabMasterToolStripMenuItem, 1108, RateMasterToolStripMenuItem, 1109, UserMasterToolStripMenuItem, 1110, _
+            CompanyMasterToolStripMenuItem, 1111, AccountMasterToolStripMenuItem, 1112, ItemMasterToolStripMenuItem, 1113, TaxMasterToolStripMenuItem, 1114, _
+            TestResultEntryVedicToolStripMenuItem, 1201, OPDEntryToolStripMenuItem, 1201, PurchaseEntryToolStripMenuItem, 1202, _
+            TestReportToolStripMenuItem, 1301, PatientBillToolStripMenuItem, 1302, CollectionReportToolStripMenuItem, 1303, CommissionReportToolStripMenuItem, 1304, _
+            SettingToolStripMenuItem, 1401, SetSystemDateToolStripMenuItem, 1402, BackupDatabaseToolStripMenuItem, 1403, UserRightsToolStripMenuItem, 1404}
+        For i As Integer = 0 To Menus.Length - 1 Step 2
+            If Not Get_Right(UserCode, Menus(i + 1)).Contains("F") Then CType(Menus(i), ToolStripMenuItem).Visible = False
+        Next
+    End Sub
+
+    Private Sub mdiParent1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Setting the date raises dtpDate.TextChanged, which shows the day's collection when enabled.
+        dtpDate.Value = Date.Today
+        If Get_Setting("Collection", "IsEnabled", "", 1, 0, 0, 0, 0) = "1" Then
+            ShowCollection()
+            TimerRefresh.Enabled = True
+        Else
+            pnlCollection.Hide()
+        End If
+    End Sub
+
+    Private Sub mdiParent1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' The keys lblHelp names: Ctrl+N new entry, Ctrl+E or F4 edit entry.
+        If e.KeyCode = Keys.N And e.Modifiers = Keys.Control Then
+            NewEntry()
+        ElseIf (e.KeyCode = Keys.E And e.Modifiers = Keys.Control) Or e.KeyCode = Keys.F4 Then
+            EditEntryToolStripMenuItem_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub mdiParent1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The login window stays hidden behind the main window, so closing this one ends the program.
+        NotifyIcon1.Visible = False
+        Application.Exit()
+    End Sub
+
+    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
+        Show()
+        WindowState = FormWindowState.Maximized
+        Activate()
+    End Sub
+
+    Private Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerRefresh.Tick
+        ' The collection is shown again only when a patient was added or removed for its date.
+        Dim Count As String = ExecuteScalar("Select Count(*) From MstPatient Where EntDate=" & IIf(SqlData, "'", "#") & OurDateFormat(dtpDate.Value, "yyyy/MM/dd") & IIf(SqlData, "'", "#")).ToString
+        If pnlCollection.Visible AndAlso Not pnlPrint.Visible AndAlso Count <> lblPatientDetail.Tag Then
+            lblPatientDetail.Tag = Count
+            ShowCollection()
+        End If
+    End Sub
+
+    Private Sub dgvCollection_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvCollection.MouseDoubleClick
+        EditEntryToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub LogOffToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogOffToolStripMenuItem.Click
+        For Each Child As Form In MdiChildren
+            Child.Close()
+        Next
+        TimerRefresh.Enabled = False
+        Hide()
+        frmLogin.Show()
+        frmLogin.txtuserid.Focus()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
+    End Sub
+
+#Region "Selective print"
+    Private Sub PrintReportSelectiveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintReportSelectiveToolStripMenuItem.Click
+        If dgvCollection.RowCount = 0 OrElse dgvCollection.CurrentRow Is Nothing Then Exit Sub
+        SelectivePrintPatientId = dgvCollection.CurrentRow.Cells("PatientId").Value
+        lblPatient.Text = ExecuteScalar("Select PatientName From MstPatient Where PatientId=" & Val(SelectivePrintPatientId)) & ""
+        dgvPrint.Rows.Clear()
+        BioChemistryExist = False
+        ' The patient's profiles, as in the patient entry's print panel: bio-chemistry profiles are
+        ' also offered together as one "Bio - Chemistry" row with id 000000.
+        rd = ExecuteReader("select B.CatagoryId,B.CatagoryName,B.BioChemistry From TrnTestSub A Left Outer Join MstCatagory B On A.CatagoryId =B.CatagoryId Where A.CatagoryId>0 And A.TestGroupId=0 And  A.PatientId=" & Val(SelectivePrintPatientId))
+        Do While rd.Read
+            Dim Bio As Boolean = "-1|1|True".Split("|"c).Contains(rd.Item("BioChemistry").ToString)
+            If Bio Then BioChemistryExist = True
+            dgvPrint.Rows.Add(Not Bio, rd.Item("CatagoryId"), rd.Item("CatagoryName"), IIf(Bio, "1", "0"))
+        Loop
+        rd.Close()
+        If BioChemistryExist Then dgvPrint.Rows.Add(True, "000000", "Bio - Chemistry", "0")
+        pnlPrint.Show()
+        dgvPrint.Focus()
+    End Sub
+
+    Private Sub pnlPrint_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlPrint.VisibleChanged
+        If pnlPrint.Visible Then
+            pnlPrint.BringToFront()
+            lblPrint.Text = "Press Up Arrow Key For Selection"
+        Else
+            dgvCollection.Focus()
+        End If
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        SelectiveCatagory = ""
+        For j As Integer = 0 To dgvPrint.RowCount - 1
+            If dgvPrint("Chk1", j).Value Then SelectiveCatagory &= IIf(SelectiveCatagory = "", "", ",") & dgvPrint("ProfileId", j).Value
+        Next
+        pnlPrint.Hide()
+        If SelectiveCatagory <> "" Then CrystalReport()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        pnlPrint.Hide()
+    End Sub
+
+    Private Sub PrintButtons_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.GotFocus, btnCancel.GotFocus
+        GotColor(sender)
+    End Sub
+
+    Private Sub PrintButtons_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.LostFocus, btnCancel.LostFocus
+        sender.BackColor = SystemColors.Control
+    End Sub
+
+    Private Sub PrintButtons_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnPrint.KeyDown, btnCancel.KeyDown
+        If e.KeyCode = Keys.Up Then dgvPrint.Focus()
+        If e.KeyCode = Keys.Escape Then pnlPrint.Hide()
+        If e.KeyCode = Keys.Right And sender Is btnPrint Then btnCancel.Focus()
+        If e.KeyCode = Keys.Left And sender Is btnCancel Then btnPrint.Focus()
+    End Sub
+
+    Private Sub dgvPrint_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPrint.GotFocus
+        lblPrint.Text = "Press Enter to Select / Deselect"
+    End Sub
+
+    Private Sub dgvPrint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPrint.KeyDown
+        If dgvPrint.RowCount = 0 Then Exit Sub
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            TogglePrintRow(dgvPrint.CurrentRow.Index)
+            If dgvPrint.CurrentRow.Index = dgvPrint.RowCount - 1 Then btnPrint.Focus()
+        ElseIf e.KeyCode = Keys.Down AndAlso dgvPrint.CurrentRow.Index = dgvPrint.RowCount - 1 Then
+            btnPrint.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            pnlPrint.Hide()
+        End If
+    End Sub
+
+    Private Sub dgvPrint_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvPrint.MouseClick
+        If dgvPrint.CurrentCell IsNot Nothing AndAlso dgvPrint.Columns(dgvPrint.CurrentCell.ColumnIndex).Name = "Chk1" Then TogglePrintRow(dgvPrint.CurrentRow.Index)
+    End Sub
+
+    ''' <summary>
+    ''' Ticks or clears a row. While the combined bio-chemistry row is ticked its single
+    ''' bio-chemistry profiles can't be, and ticking it clears them.
+    ''' </summary>
+    Private Sub TogglePrintRow(ByVal Row As Integer)
+        Dim ParentChk As Boolean = False
+        For i As Integer = 0 To dgvPrint.RowCount - 1
+            If dgvPrint("ProfileId", i).Value = "000000" Then ParentChk = dgvPrint("Chk1", i).Value
+        Next
+        If dgvPrint("Chk1", Row).Value Then
+            dgvPrint("Chk1", Row).Value = False
+        ElseIf Not (ParentChk AndAlso dgvPrint("BioChem", Row).Value = "1") Then
+            dgvPrint("Chk1", Row).Value = True
+            If dgvPrint("ProfileId", Row).Value = "000000" Then
+                For j As Integer = 0 To dgvPrint.RowCount - 1
+                    If dgvPrint("BioChem", j).Value = "1" Then dgvPrint("Chk1", j).Value = False
+                Next
+            End If
+        End If
+    End Sub
+
+    Private Sub SendSMSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SendSMSToolStripMenuItem.Click
+        If dgvCollection.RowCount > 0 AndAlso dgvCollection.CurrentRow IsNot Nothing AndAlso IsSMS = "Y" Then frmReport.SendSms(dgvCollection.CurrentRow.Cells("PatientId").Value)
+    End Sub
+#End Region
+
+#Region "Menus"
+    Private Sub TestResultEntryVedicToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestResultEntryVedicToolStripMenuItem.Click
+        NewEntry()
+    End Sub
+
+    Private Sub OPDEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OPDEntryToolStripMenuItem.Click
+        OpenForm(frmOPDEntry, 1201)
+    End Sub
+
+    Private Sub SubGroupMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubGroupMasterToolStripMenuItem.Click
+        OpenForm(FrmSubGroupMaster, 1102)
+    End Sub
+
+    Private Sub ProfileMaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InvestigationCatagoryMasterToolStripMenuItem.Click, ProfileMasterToolStripMenuItem.Click
+        OpenForm(frmProfileMaster, 1104, "")
+    End Sub
+
+    Private Sub ProfileSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileSToolStripMenuItem.Click
+        OpenForm(frmProfileMaster, 1105, "")
+    End Sub
+
+    Private Sub ProfileNoteMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileNoteMasterToolStripMenuItem.Click
+        OpenForm(frmProfileNoteMaster, 1104)
+    End Sub
+
+    Private Sub UnitMasterToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitMasterToolStripMenuItem1.Click
+        ' The accounts menu's units are the item units, in a window of their own.
+        OpenForm(New frmUnitMaster With {.UnitTable = "MstItemUnit"}, 1106)
+    End Sub
+
+    Private Sub RateMaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RateMasterToolStripMenuItem.Click, RateMasterToolStripMenuItem1.Click
+        OpenForm(frmRateMaster, 1109)
+    End Sub
+
+    Private Sub ReferenceMaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DoctorMasterToolStripMenuItem.Click, ReferenceMasterToolStripMenuItem.Click
+        OpenForm(frmDoctorMaster, 1107)
+    End Sub
+
+    Private Sub LabMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabMasterToolStripMenuItem.Click
+        OpenForm(FrmLabMaster, 1108)
+    End Sub
+
+    Private Sub CompanyMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyMasterToolStripMenuItem.Click
+        OpenForm(CompanyDetails, 1111)
+    End Sub
+
+    Private Sub AccountMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountMasterToolStripMenuItem.Click
+        OpenForm(frmAccountMaster, 1112)
+    End Sub
+
+    Private Sub ItemMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemMasterToolStripMenuItem.Click
+        OpenForm(frmItemMaster, 1113)
+    End Sub
+
+    Private Sub SMSTextSettingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSTextSettingToolStripMenuItem.Click
+        OpenForm(frmTestSMSText, 1401)
+    End Sub
+
+    Private Sub PurchaseEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PurchaseEntryToolStripMenuItem.Click
+        OpenForm(New frmSalePurchase, 1202, "PUR")
+    End Sub
+
+    Private Sub InwardEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InwardEntryToolStripMenuItem.Click
+        OpenForm(New frmSalePurchase, 1202, "INW")
+    End Sub
+
+    Private Sub OutwardEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutwardEntryToolStripMenuItem.Click
+        OpenForm(New frmSalePurchase, 1202, "OUT")
+    End Sub
+
+    Private Sub ConsumptionEntryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConsumptionEntryToolStripMenuItem.Click
+        OpenForm(New frmSalePurchase, 1202, "CON")
+    End Sub
+
+    Private Sub PatientReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestReportToolStripMenuItem.Click, PatientReportToolStripMenuItem.Click
+        frmTestReport.Tag = ""
+        btnPatientReport_Click(sender, e)
+    End Sub
+
+    Private Sub PatientBillToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PatientBillToolStripMenuItem.Click
+        OpenForm(frmTestReport, 1302, "Bill")
+    End Sub
+
+    Private Sub CollectionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem.Click, CollectionReportToolStripMenuItem2.Click
+        OpenForm(frmCollection, 1303)
+    End Sub
+
+    Private Sub CommissionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommissionReportToolStripMenuItem.Click, CommissionReportToolStripMenuItem2.Click
+        OpenForm(frmDoctorReport, 1304)
+    End Sub
+
+    Private Sub CollectionReportToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem1.Click
+        frmComCol.lblTitle.Tag = "Collection"
+        OpenForm(frmComCol, 1303)
+    End Sub
+
+    Private Sub CommissionReportToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommissionReportToolStripMenuItem1.Click
+        frmComCol.lblTitle.Tag = "Commission"
+        OpenForm(frmComCol, 1304)
+    End Sub
+
+    Private Sub ChangeChargesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeChargesToolStripMenuItem.Click
+        OpenForm(frmChangeDoctorCharge, 1304)
+    End Sub
+
+    Private Sub GenerateRDLC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GenerateRDLCToolStripMenuItem.Click, RDLCToolStripMenuItem.Click
+        OpenForm(frmReportConfiguration, 1401)
+    End Sub
+
+    Private Sub ApplicationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplicationToolStripMenuItem.Click
+        OpenForm(frmApplicationSetting, 1401)
+    End Sub
+
+    Private Sub PatientReportSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PatientReportToolStripMenuItem1.Click, GroupFooterSettingToolStripMenuItem1.Click
+        OpenForm(frmPatientReportSetting, 1401)
+    End Sub
+
+    Private Sub PatientBillToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PatientBillToolStripMenuItem2.Click
+        OpenForm(frmPatientBillSetting, 1401)
+    End Sub
+
+    Private Sub SettingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingToolStripMenuItem.Click
+        OpenForm(frmSettings, 1401, "A")
+    End Sub
+
+    Private Sub SMSSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSSettingToolStripMenuItem.Click, SMSSettingToolStripMenuItem1.Click
+        OpenForm(frmSMSSetting, 1401)
+    End Sub
+
+    Private Sub MailSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MailSettingToolStripMenuItem.Click, EMailSettingToolStripMenuItem.Click
+        OpenForm(FrmMail, 1401)
+    End Sub
+
+    Private Sub UserRights_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UserRightsToolStripMenuItem.Click, UserRightsToolStripMenuItem1.Click
+        OpenForm(frmUserRights, 1404)
+    End Sub
+
+    Private Sub SetSystemDate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetSystemDateToolStripMenuItem.Click, SetSystemDateToolStripMenuItem1.Click
+        OpenForm(frmChangeDate, 1402)
+    End Sub
+
+    Private Sub BackupDatabaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackupDatabaseToolStripMenuItem.Click
+        OpenForm(frmBackup, 1403)
+    End Sub
+
+    Private Sub RS232ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RS232ToolStripMenuItem.Click
+        OpenForm(frmRS232, 1401)
+    End Sub
+
+    Private Sub TransferDatabaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransferDatabaseToolStripMenuItem.Click
+        OpenForm(frmTransferDatabase, 1403)
+    End Sub
+
+    Private Sub TestImportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestImportToolStripMenuItem.Click
+        OpenForm(frmTestImport, 1101)
+    End Sub
+
+    Private Sub SMS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSToolStripMenuItem.Click, BulkProcessToolStripMenuItem.Click
+        OpenForm(frmSMS, 1401)
+    End Sub
+
+#End Region
+
 End Class

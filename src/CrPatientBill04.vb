@@ -1,0 +1,15 @@
+'''<summary>
+'''The report class. Its layout is the .rpt that the caller loads beside the program; the sections
+'''and objects are reached by name, so no section properties are written here.
+'''</summary>
+Public Class CrPatientBill04
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "CrPatientBill04.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+End Class
