@@ -139,7 +139,7 @@ Module Module1
             Case "MSTLAB" : Users = {"MstPatient.LabId"}
             Case "MSTTEST" : Users = {"TrnTestSub.TestId", "MstTestGroupSub.TestId"}
             Case "MSTCATAGORY" : Users = {"TrnTestSub.CatagoryId", "MstCatagorySetSub.CatagoryId"}
-            Case "MSTACCOUNT" : Users = {"TrnSalePurchase.AccountId"}
+            Case "MSTACCOUNT", "ACCOUNTMASTER" : Users = {"TrnSalePurchase.PartyId", "TrnSalePurchase.BookId"}
         End Select
         For Each U As String In Users
             Dim Part As String() = U.Split("."c)
@@ -266,13 +266,19 @@ Module Module1
         Return 0
     End Function
 
-    ''' <summary>Enter moves on to the next control.</summary>
+    ''' <summary>Enter moves on to the next control, as Tab does.</summary>
     Public Sub key13(ByVal KeyAscii As Integer)
-        If KeyAscii = 13 Then SendKeys.Send("{TAB}")
+        If KeyAscii = 13 Then MoveFocus(True)
     End Sub
 
     Public Sub keyShiftTab()
-        SendKeys.Send("+{TAB}")
+        MoveFocus(False)
+    End Sub
+
+    Private Sub MoveFocus(ByVal Forward As Boolean)
+        Dim f As Form = Form.ActiveForm
+        If f IsNot Nothing AndAlso f.ActiveMdiChild IsNot Nothing Then f = f.ActiveMdiChild
+        If f IsNot Nothing Then f.SelectNextControl(f.ActiveControl, Forward, True, True, True)
     End Sub
 
     Public Sub GotColor(ByVal Ctrl As Control)

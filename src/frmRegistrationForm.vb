@@ -82,7 +82,9 @@ Public Class frmRegistrationForm
     End Sub
 
     Private Sub frmRegistrationForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' The login window hid itself to open this form; it comes back to sign in again or cancel.
+        ' The login window hid itself to open this form; it comes back to sign in again or cancel,
+        ' unless the program is ending.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         frmLogin.Show()
         frmLogin.txtuserid.Focus()
     End Sub

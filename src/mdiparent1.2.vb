@@ -556,6 +556,22 @@ Partial Public Class mdiParent1
         Close()
     End Sub
 
+    Private Sub BulkProcessToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BulkProcessToolStripMenuItem.Click
+        ' Sends the SMS that the reports released (TrnSMS rows still pending).
+        OpenForm(frmSMS, 1401)
+        If frmSMS.Visible Then frmSMS.BulkProcess()
+    End Sub
+
+    Private Sub TimerUploadReport_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerUploadReport.Tick
+        ' Reports are queued for upload under the Automatic ("A") and Ask ("E") modes only; under
+        ' any other the timer stays stopped, as the setting screens leave it.
+        TimerUploadReport.Stop()
+        If "A|E".Split("|"c).Contains(Get_Setting("TestReport", "UploadReport", "", 1, 0, 0, 0, 0)) Then
+            frmUploadFile.UploadReport()
+            TimerUploadReport.Start()
+        End If
+    End Sub
+
 #Region "Selective print"
     Private Sub PrintReportSelectiveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintReportSelectiveToolStripMenuItem.Click
         If dgvCollection.RowCount = 0 OrElse dgvCollection.CurrentRow Is Nothing Then Exit Sub
@@ -818,7 +834,7 @@ Partial Public Class mdiParent1
         OpenForm(frmTestImport, 1101)
     End Sub
 
-    Private Sub SMS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSToolStripMenuItem.Click, BulkProcessToolStripMenuItem.Click
+    Private Sub SMS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSToolStripMenuItem.Click
         OpenForm(frmSMS, 1401)
     End Sub
 
