@@ -276,9 +276,12 @@ Module Module1
     End Sub
 
     Private Sub MoveFocus(ByVal Forward As Boolean)
-        Dim f As Form = Form.ActiveForm
-        If f IsNot Nothing AndAlso f.ActiveMdiChild IsNot Nothing Then f = f.ActiveMdiChild
-        If f IsNot Nothing Then f.SelectNextControl(f.ActiveControl, Forward, True, True, True)
+        ' The form holding the focus; an MDI child before the main window around it.
+        Dim Holder As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.ContainsFocus AndAlso (Holder Is Nothing OrElse Holder.IsMdiContainer) Then Holder = f
+        Next
+        If Holder IsNot Nothing Then Holder.SelectNextControl(Holder.ActiveControl, Forward, True, True, True)
     End Sub
 
     Public Sub GotColor(ByVal Ctrl As Control)

@@ -454,6 +454,8 @@ Partial Public Class mdiParent1
         End If
     End Sub
 
+    Private LoggingOff As Boolean
+
     ''' <summary>
     ''' Opens a form as the menu handlers above do: the user's rights on MenuId go into its
     ''' AccessibleDescription, and without the F letter it is refused.
@@ -518,9 +520,10 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub mdiParent1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The login window stays hidden behind the main window, so closing this one ends the program.
+        ' The login window stays hidden behind the main window, so closing this one ends the program,
+        ' unless the user is logging off.
         NotifyIcon1.Visible = False
-        Application.Exit()
+        If Not LoggingOff Then Application.Exit()
     End Sub
 
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
@@ -530,12 +533,27 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerRefresh.Tick
-        ' The collection is shown again only when a patient was added or removed for its date.
+        ' The collection is shown again, while no other window is open over it, only when a patient
+        ' was added or removed for its date.
         Dim Count As String = ExecuteScalar("Select Count(*) From MstPatient Where EntDate=" & IIf(SqlData, "'", "#") & OurDateFormat(dtpDate.Value, "yyyy/MM/dd") & IIf(SqlData, "'", "#")).ToString
-        If pnlCollection.Visible AndAlso Not pnlPrint.Visible AndAlso Count <> lblPatientDetail.Tag Then
+        If pnlCollection.Visible AndAlso Not pnlPrint.Visible AndAlso ActiveMdiChild Is Nothing AndAlso Count <> lblPatientDetail.Tag Then
             lblPatientDetail.Tag = Count
             ShowCollection()
         End If
+    End Sub
+
+    Private Sub mdiParent1_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+        ' The panel lies on the main window above its child windows: it steps aside while one is
+        ' open and comes back, brought up to date, when the last one closes.
+        If ActiveMdiChild IsNot Nothing Then
+            pnlCollection.Hide()
+            RemoveHandler ActiveMdiChild.FormClosed, AddressOf MdiChild_FormClosed
+            AddHandler ActiveMdiChild.FormClosed, AddressOf MdiChild_FormClosed
+        End If
+    End Sub
+
+    Private Sub MdiChild_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+        If MdiChildren.All(Function(c) c Is sender OrElse Not c.Visible) AndAlso Get_Setting("Collection", "IsEnabled", "", 1, 0, 0, 0, 0) = "1" Then ShowCollection()
     End Sub
 
     Private Sub dgvCollection_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvCollection.MouseDoubleClick
@@ -543,11 +561,9 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub LogOffToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogOffToolStripMenuItem.Click
-        For Each Child As Form In MdiChildren
-            Child.Close()
-        Next
-        TimerRefresh.Enabled = False
-        Hide()
+        ' The main window is closed, so the next sign-in builds it anew with that user's menus.
+        LoggingOff = True
+        Close()
         frmLogin.Show()
         frmLogin.txtuserid.Focus()
     End Sub
@@ -751,7 +767,7 @@ Partial Public Class mdiParent1
         OpenForm(New frmSalePurchase, 1202, "CON")
     End Sub
 
-    Private Sub PatientReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestReportToolStripMenuItem.Click, PatientReportToolStripMenuItem.Click
+    Private Sub PatientReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestReportToolStripMenuItem.Click
         frmTestReport.Tag = ""
         btnPatientReport_Click(sender, e)
     End Sub
@@ -760,12 +776,26 @@ Partial Public Class mdiParent1
         OpenForm(frmTestReport, 1302, "Bill")
     End Sub
 
-    Private Sub CollectionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem.Click, CollectionReportToolStripMenuItem2.Click
+    Private Sub CollectionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem.Click
         OpenForm(frmCollection, 1303)
     End Sub
 
-    Private Sub CommissionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommissionReportToolStripMenuItem.Click, CommissionReportToolStripMenuItem2.Click
+    Private Sub CommissionReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommissionReportToolStripMenuItem.Click
+        frmDoctorReport.lblTitle.Tag = "Commission"
         OpenForm(frmDoctorReport, 1304)
+    End Sub
+
+    ' The Reports submenu shows the reports configured for each report type (Generate RDLC).
+    Private Sub CollectionReportToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem2.Click
+        OpenForm(New frmReportConfiguration, 1303, "CLR")
+    End Sub
+
+    Private Sub CommissionReportToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommissionReportToolStripMenuItem2.Click
+        OpenForm(New frmReportConfiguration, 1304, "CMR")
+    End Sub
+
+    Private Sub PatientReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PatientReportToolStripMenuItem.Click
+        OpenForm(New frmReportConfiguration, 1301, "PTR")
     End Sub
 
     Private Sub CollectionReportToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionReportToolStripMenuItem1.Click
@@ -783,7 +813,7 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub GenerateRDLC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GenerateRDLCToolStripMenuItem.Click, RDLCToolStripMenuItem.Click
-        OpenForm(frmReportConfiguration, 1401)
+        OpenForm(New frmReportConfiguration, 1401, "CLR")
     End Sub
 
     Private Sub ApplicationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplicationToolStripMenuItem.Click

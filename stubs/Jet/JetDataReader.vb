@@ -236,8 +236,9 @@ Namespace Jet
             t.Columns.Add("ColumnOrdinal", GetType(Integer))
             t.Columns.Add("DataType", GetType(Type))
             t.Columns.Add("AllowDBNull", GetType(Boolean))
+            t.Columns.Add("ColumnSize", GetType(Integer))
             For i As Integer = 0 To _names.Length - 1
-                t.Rows.Add(_names(i), i, _types(i), True)
+                t.Rows.Add(_names(i), i, _types(i), True, -1)
             Next
             Return t
         End Function

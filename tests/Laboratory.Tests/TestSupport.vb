@@ -54,4 +54,22 @@ Friend Module TestSupport
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' A fresh database whose company is registered (the test begins behind the registration check),
+    ''' with ADMIN made by the CLEAR / DATA command, signed in with the main window open.
+    ''' </summary>
+    Public Function SignedIn() As mdiParent1
+        FreshDatabase()
+        SignIn("CLEAR", "DATA")
+        ExecuteNonQuery("Update MstCmp Set CmpNmE='Test Lab RENNOTO' Where CdCmp=1")
+        SignIn("ADMIN", "123")
+        Return Forms.mdiParent1
+    End Function
+
+    ''' <summary>Logs off, so that the next sign-in builds a new main window.</summary>
+    Public Sub LogOff()
+        If Forms.mdiParent1.Visible Then Forms.mdiParent1.LogOffToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+    End Sub
+
 End Module
