@@ -501,7 +501,7 @@ Partial Public Class frmTestResultEntry
 
     Private Sub AddProfile()
         txtSearchCatagory.Text = ""
-        If dgvCatagory.RowCount > 0 Then dgvCatagory.DataSource = ""
+        If dgvCatagory.RowCount > 0 Then dgvCatagory.DataSource = Nothing
 
         If ProfileSortOrder = "Alphabatic" Then
             ' CatSel, RowNo and CatSetId start at 0 here and are filled in by the form afterwards.
