@@ -52,9 +52,9 @@ Partial Public Class frmTestResultEntry
 
                         ' Rows marked for display get the computed value only in ApproxResult. It
                         ' is not written to TestResult or pushed into the script engine.
-                        dgvTest("ApproxResult", Counter).Value = Math.Round(Rslt.Eval(dgvTest.Item("Formula", Counter).Value), dgvTest("TResultDecimal", Counter).Value)
+                        dgvTest("ApproxResult", Counter).Value = Math.Round(Rslt.Eval(dgvTest.Item("Formula", Counter).Value), CInt(Val(dgvTest("TResultDecimal", Counter).Value)))
                     Else
-                        dgvTest("TestResult", Counter).Value = Math.Round(Rslt.Eval(dgvTest.Item("Formula", Counter).Value), dgvTest("TResultDecimal", Counter).Value)
+                        dgvTest("TestResult", Counter).Value = Math.Round(Rslt.Eval(dgvTest.Item("Formula", Counter).Value), CInt(Val(dgvTest("TResultDecimal", Counter).Value)))
                         dgvTest("TestResult", Counter).Value = RetValue(dgvTest("TestResult", Counter).Value, dgvTest("TResultInteger", Counter).Value, dgvTest("TResultDecimal", Counter).Value)
                         ' Storing the new value in the script engine as [code] lets later formulas
                         ' in this same pass see it. A blank result is stored as 0. Rows are
@@ -275,7 +275,7 @@ Partial Public Class frmTestResultEntry
         ' Rows tagged "1" take their abnormal flag from the matching option. Empty or unmatched
         ' text leaves the flag A. A matching option line must contain a CR, or reading its flag
         ' throws.
-        If dgvTest.Item("TValue", dgvRow).Tag = "1" Then
+        If dgvTest.Item("Tvalue", dgvRow).Tag = "1" Then
             Dim strArr() As String = dgvTest.Item("Tvalue", dgvRow).Value.ToString.Split(ControlChars.Lf)
             Dim strSplit() As String, ChkValue As Boolean
             ChkValue = True

@@ -341,6 +341,7 @@ Partial Public Class frmTestResultEntry
                 If .IsOpen = False Then
                     Try
                         .Open()
+                        SerialEvents.Watch(SerialPort1)
                         lblHematologyAnalyser.Visible = True
                     Catch ex As Exception
                         lblHematologyAnalyser.Visible = False

@@ -1,0 +1,301 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports Laboratory
+
+''' <summary>
+''' Patient Report and Patient Bill through the Crystal Reports stand-in, the report settings and
+''' mailing a report (issue 9).
+''' </summary>
+Public Class ReportTests
+
+    Private Shared ReadOnly Today As String = "#" & Format(Date.Today, "yyyy/MM/dd") & "#"
+
+    ''' <summary>
+    ''' Two patients of today, shaped the way Patient Entry writes them: Ravi Kumar (lab no. 7)
+    ''' with CBC (Haemogram with a low Haemoglobin, a sub group with a result and one without, an
+    ''' ESR group) and a pending Sugar; Other Person (lab no. 8) with a Sugar result.
+    ''' </summary>
+    Private Shared Sub EnterPatients()
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Degree,Email,MobileNo,Commission,IsActive) Values (11,'Sharma','D','MD','sharma@clinic.test','',0,True)")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,ExistNote,BioChemistry) Values (1,'CBC','Complete Blood Count',500,'N',0)")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,ExistNote,BioChemistry) Values (2,'Sugar','Blood Sugar',100,'N',0)")
+        For Each g As String In {"1,0,'Haemogram','Haemogram'", "2,0,'Glucose','Glucose'", "3,0,'ESR','ESR'"}
+            ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName) Values (" & g & ")")
+        Next
+        For Each t As String In {"11,'Haemoglobin','N'", "12,'Total WBC Count','N'", "13,'Fasting Blood Sugar','N'", "14,'Differential Count','Y'", "15,'Neutrophils','N'", "16,'Platelet Indices','Y'", "17,'MPV','N'", "18,'ESR 1st Hour','N'"}
+            Dim p As String() = t.Split(","c)
+            ExecuteNonQuery("Insert Into MstTest (TestId,TestName,PrintingName,PrintInReport,IsSubGroup,NorT) Values (" & p(0) & "," & p(1) & "," & p(1) & ",-1," & p(2) & ",'N')")
+        Next
+        Patient(1, 7, "Ravi Kumar", 600, 60, 540, 200, {"1,0,0,'','',0,0,'',''", "1,1,0,'','',0,0,'',''", "1,1,11,'g/dL','13 - 17',13,17,'11.2',''",
+            "1,1,12,'/cumm','4000 - 11000',4000,11000,'7000',''", "1,1,14,'','',0,0,'',''", "1,1,15,'%','40 - 75',40,75,'60','A'", "1,1,16,'','',0,0,'',''",
+            "1,1,17,'fL','7 - 11',7,11,'',''", "1,3,0,'','',0,0,'',''", "1,3,18,'mm/hr','',0,0,'25',''", "2,0,0,'','',0,0,'',''", "2,2,0,'','',0,0,'',''",
+            "2,2,13,'mg/dL','70 - 110',70,110,'',''"})
+        ExecuteNonQuery("Insert Into TrnCharges (PatientId,CatagorySetId,CatagoryId,Cost) Values (1,0,1,500)")
+        ExecuteNonQuery("Insert Into TrnCharges (PatientId,CatagorySetId,CatagoryId,Cost) Values (1,0,2,100)")
+        Patient(2, 8, "Other Person", 100, 0, 100, 100, {"2,0,0,'','',0,0,'',''", "2,2,0,'','',0,0,'',''", "2,2,13,'mg/dL','70 - 110',70,110,'99.9',''"})
+        ExecuteNonQuery("Insert Into TrnCharges (PatientId,CatagorySetId,CatagoryId,Cost) Values (2,0,2,100)")
+    End Sub
+
+    Private Shared Sub Patient(ByVal Id As Integer, ByVal CaseNo As Integer, ByVal Name As String, ByVal Cost As Integer, ByVal Discount As Integer, ByVal Payable As Integer, ByVal Advance As Integer, ByVal Rows As String())
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,PatientType,CaseNo,InvoiceNo,PatientName,MobNo,Age,Months,Days,AgeType,Gender,CollectionType,DoctorId,DoctorId2,Cost,DiscPer,Discount,ServiceChargePer,ServiceCharge,PayableAmount,DoctorCharge,Advance,DueAmount,Expenses,PageBreak,PUserId,RUserId,ReportPrinted) Values (" &
+                        Id & "," & Today & ",'O'," & CaseNo & ",0,'" & Name & "','9800000001',30,0,0,'Y','M','C',11,0," & Cost & ",10," & Discount & ",0,0," & Payable & "," & Payable & "," & Advance & "," & (Payable - Advance) & ",0,'N',10001,10001,'N')")
+        ExecuteNonQuery("Insert Into TrnTest (PatientId) Values (" & Id & ")")
+        For r As Integer = 0 To Rows.Length - 1
+            ExecuteNonQuery("Insert Into TrnTestSub (PatientId,Sr,CatagoryId,TestGroupId,TestId,UnitName,NormalRange,LowerRange,UpperRange,Result,NA,Revision,Cost,CatagorySetId) Values (" & Id & "," & (r + 1) & "," & Rows(r) & ",0,0,0)")
+        Next
+    End Sub
+
+    ''' <summary>Lets the forms' Shown and other posted events run.</summary>
+    Private Shared Sub Pump(Optional ByVal Ms As Integer = 300)
+        Dim Until As Date = Now.AddMilliseconds(Ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < Until
+    End Sub
+
+    ''' <summary>Calls a form's event handler with the event args, as the event would.</summary>
+    Private Shared Sub Raise(ByVal Target As Object, ByVal Handler As String, ByVal ParamArray Args() As Object)
+        Target.GetType().GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, Args)
+    End Sub
+
+    ''' <summary>
+    ''' Opens Report > Patient Report (or Patient Bill) from the main window and presses Enter on
+    ''' the patient's row, as the user does; returns the report window that opens.
+    ''' </summary>
+    Private Shared Function OpenReport(ByVal Main As mdiParent1, ByVal Name As String, Optional ByVal Bill As Boolean = False) As frmReport
+        If Bill Then Main.PatientBillToolStripMenuItem.PerformClick() Else Main.TestReportToolStripMenuItem.PerformClick()
+        Pump()
+        Dim List As frmTestReport = Forms.frmTestReport
+        Dim Row As DataGridViewRow = List.dgv1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PatientName").Value) = Name)
+        List.dgv1.CurrentCell = Row.Cells("PatientName")
+        Raise(List, "dgv1_KeyDown", List.dgv1, New KeyEventArgs(Keys.Enter))
+        Pump()
+        Return Forms.frmReport
+    End Function
+
+    ''' <summary>
+    ''' Exports the report shown in the viewer to a PDF file, as the report window's own export
+    ''' does, and reads the file's text back, one line per row of the report's data.
+    ''' </summary>
+    Private Shared Function Export(ByVal Report As frmReport) As List(Of String)
+        Dim Doc As ReportDocument = Report.crvReport.ReportSource
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "labreport-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Doc.ExportOptions.ExportDestinationType = ExportDestinationType.DiskFile
+        Doc.ExportOptions.ExportFormatType = ExportFormatType.PortableDocFormat
+        Doc.ExportOptions.DestinationOptions = New DiskFileDestinationOptions With {.DiskFileName = FileName}
+        Doc.Export()
+        Dim Lines As List(Of String) = PdfLines(File.ReadAllBytes(FileName))
+        File.Delete(FileName)
+        Return Lines
+    End Function
+
+    ''' <summary>The text lines of a PDF the stand-in writes (long lines wrapped at 128 are joined again).</summary>
+    Private Shared Function PdfLines(ByVal Pdf As Byte()) As List(Of String)
+        Dim Lines As New List(Of String), Wrapped As String = ""
+        For Each m As Match In Regex.Matches(Text.Encoding.GetEncoding(28591).GetString(Pdf), "^\((.*)\) '$", RegexOptions.Multiline)
+            Dim Line As String = Regex.Replace(m.Groups(1).Value, "\\(.)", "$1")
+            If Line.Length = 128 Then Wrapped &= Line : Continue For
+            Lines.Add(Wrapped & Line)
+            Wrapped = ""
+        Next
+        Return Lines
+    End Function
+
+    <Fact>
+    Public Sub PatientReportExportsThatPatientsTestsAndResults()
+        Dim Main As mdiParent1 = SignedIn()
+        EnterPatients()
+        Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
+        Assert.True(Report.Visible)
+        Dim Lines As List(Of String) = Export(Report)
+        Assert.Contains(Lines, Function(l) l.Contains("Ravi Kumar"))
+        Assert.Contains(Lines, Function(l) l.Contains("Haemoglobin") AndAlso l.Contains("13 - 17") AndAlso l.Contains("11.2"))
+        Assert.Contains(Lines, Function(l) l.Contains("Neutrophils") AndAlso l.Contains(" 60 "))
+        Assert.Contains(Lines, Function(l) l = "CaseNo = '00007'")
+        Assert.DoesNotContain(Lines, Function(l) l.Contains("Other Person") OrElse l.Contains("99.9"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub PatientBillExportsItsCharges()
+        Dim Main As mdiParent1 = SignedIn()
+        EnterPatients()
+        Dim Lines As List(Of String) = Export(OpenReport(Main, "Ravi Kumar", True))
+        Assert.Equal("Report: CrPatientBill04.rpt", Lines(0))
+        ' Charges on Test Profile: one line per profile with its charge, then the amounts.
+        Assert.Contains(Lines, Function(l) l.Contains("| CBC | 1 | 500 |"))
+        Assert.Contains(Lines, Function(l) l.Contains("| Sugar | 1 | 100 |"))
+        Assert.Contains(Lines, Function(l) l.StartsWith("1 | Ravi Kumar") AndAlso l.Contains("| 600 | 60 | 10 | 0 | 0 | 540 | 200 | 340 |"))
+        Assert.DoesNotContain(Lines, Function(l) l.Contains("Other Person"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub ReportSettingSavedIsReadBackIntoTheReport()
+        Dim Main As mdiParent1 = SignedIn()
+        EnterPatients()
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
+        Assert.Equal("1", Setting.cmbReportFormat.Text)
+        Setting.txtPrefixLabNo.Text = "yy-0000"
+        Setting.rtbHeader1.Text = "Dr. A. Pathologist, MD"
+        Setting.chkHeader1.Checked = True
+        Setting.chkHeader2.Checked = False
+        Setting.txtNTestName.Text = "DejaVu Sans"
+        Setting.txtSTestName.Text = "11"
+        Setting.cmbBoxLine.SelectedIndex = 1
+        Setting.btnSave.PerformClick()
+        Assert.Contains("Setting Successfully Saved for Test Report", Messages)
+        Setting.Close()
+
+        Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
+        Dim Doc As ReportDocument = Report.crvReport.ReportSource
+        Assert.IsType(Of CrTestReport2)(Doc)
+        Assert.Equal("'" & Format(Date.Today, "yy") & "-0007'", Doc.DataDefinition.FormulaFields("CaseNo").Text)
+        Assert.Equal("'DejaVu Sans'", Doc.DataDefinition.FormulaFields("TFName").Text)
+        Assert.Equal("'11'", Doc.DataDefinition.FormulaFields("TFSize").Text)
+        Assert.False(Doc.ReportDefinition.Sections("PageHeaderSection7").SectionFormat.EnableSuppress)
+        Assert.True(Doc.ReportDefinition.Sections("PageHeaderSection8").SectionFormat.EnableSuppress)
+        Assert.Contains(Export(Report), Function(l) l.StartsWith("Ravi Kumar") AndAlso l.Contains("Dr. A. Pathologist, MD"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub ReportMailedReachesTheMailServerWithTheReportAttached()
+        Dim Main As mdiParent1 = SignedIn()
+        EnterPatients()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "labmail-" & Guid.NewGuid().ToString("N"))
+        Dim Port As Integer
+        Using Server As Process = StartSmtp(Folder, Port)
+            Try
+                Main.MailSettingToolStripMenuItem.PerformClick()
+                Pump()
+                Dim Mail As FrmMail = Forms.FrmMail
+                Mail.txtMailId.Text = "lab@lab.test"
+                Mail.txtMailPassword.Text = "s3cret"
+                Mail.txtSenderName.Text = "Test Lab"
+                Mail.txtSmtpHost.Text = "127.0.0.1"
+                Mail.txtSmtpPort.Text = Port.ToString
+                Mail.chkSmtpSsl.Checked = False
+                Mail.chkMailId1.Checked = True
+                Mail.txtMailId1.Text = "desk@lab.test"
+                Mail.chkReferenceDoctor.Checked = True
+                Mail.btnSave.PerformClick()
+                Mail.Close()
+
+                Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
+                ToolButton(Report, "Mail").PerformClick()
+                Pump()
+                Assert.Contains("Mail Sent", Messages)
+            Finally
+                Server.Kill()
+            End Try
+        End Using
+        Dim Message As String = File.ReadAllText(Directory.GetFiles(Folder, "*.eml").Single())
+        Assert.Contains("X-Envelope-To: desk@lab.test, sharma@clinic.test", Message)
+        Assert.Contains("X-Auth-User: lab@lab.test", Message)
+        Assert.Contains("Subject: Ravi Kumar", Message)
+        Dim Attachment As Match = Regex.Match(Message, "filename=KLAB_" & Format(Date.Today, "yyyyMMdd") & "7\.Pdf\r?\n\r?\n([A-Za-z0-9+/=\r\n]+)")
+        Assert.True(Attachment.Success)
+        Dim Lines As List(Of String) = PdfLines(Convert.FromBase64String(Attachment.Groups(1).Value))
+        Assert.Contains(Lines, Function(l) l.Contains("Haemoglobin") AndAlso l.Contains("11.2"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub ReportDatasetMarksHeadingsThatHaveResultsBeneath()
+        Dim Main As mdiParent1 = SignedIn()
+        EnterPatients()
+        Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
+        Dim Test As DataTable = CType(GetType(frmReport).GetField("dtsPatient", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Report), DataSet).Tables("Test")
+        Dim Heading = Function(Kind As String, Name As String) Test.Rows.Cast(Of DataRow).Single(Function(r) r("IsSubGroup") = Kind AndAlso
+            Name = CStr(If(Kind = "C", r("CatagoryName"), If(Kind = "G", r("TestGroupName"), r("TestName")))))("Result")
+        ' A profile, group or sub group heading is kept (marked) only when a result lies beneath it
+        ' before the next heading of its level.
+        Assert.Equal("zzzzz", Heading("C", "Complete Blood Count"))
+        Assert.Equal("zzzzz", Heading("G", "Haemogram"))
+        Assert.Equal("zzzzz", Heading("Y", "Differential Count"))
+        Assert.Equal("", Heading("Y", "Platelet Indices"))
+        Assert.Equal("zzzzz", Heading("G", "ESR"))
+        Assert.Equal("", Heading("C", "Blood Sugar"))
+        Assert.Equal("", Heading("G", "Glucose"))
+        ' Results themselves are left as entered, and the database is not touched.
+        Assert.Equal("11.2", Heading("N", "Haemoglobin"))
+        Assert.Equal("", ExecuteScalar("Select Result From TrnTestSub Where PatientId=1 And CatagoryId=1 And TestGroupId=0 And TestId=0"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub HtmlReportMarksResultsOutsideTheirRangeOrMarkedAbnormal()
+        SignedIn()
+        EnterPatients()
+        Set_Setting("TestReport", "ReportFormat", "2", 1)
+        LogOff()
+        SignIn("ADMIN", "123")
+        Dim Browser As New Timer With {.Interval = 50}
+        Dim Shown As String = ""
+        AddHandler Browser.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.OfType(Of FrmBrowser).ToList()
+                                         Shown = f.Text
+                                         f.Close()
+                                     Next
+                                 End Sub
+        Browser.Start()
+        Try
+            OpenReport(Forms.mdiParent1, "Ravi Kumar")
+        Finally
+            Browser.Stop()
+        End Try
+        Assert.Equal(iERepoFileName, Shown)
+        Dim Html As String() = File.ReadAllLines(iERepoFileName.Replace("\", "/"))
+        Dim ResultOf = Function(Test As String) Html(Array.FindIndex(Html, Function(l) l.Contains(">" & Test & "<")) + 1)
+        Assert.Contains("'TRDIF' >11.2<", ResultOf("Haemoglobin"))
+        Assert.Contains("'TNAME' >7000<", ResultOf("Total WBC Count"))
+        Assert.Contains("'TRDIF' >60<", ResultOf("Neutrophils"))
+        Assert.Contains("'TNAME' >25<", ResultOf("ESR 1st Hour"))
+        Assert.DoesNotContain(Html, Function(l) l.Contains(">MPV<"))
+        LogOff()
+    End Sub
+
+    ''' <summary>A button the report window put on the viewer's tool bar.</summary>
+    Private Shared Function ToolButton(ByVal Report As frmReport, ByVal Text As String) As ToolStripItem
+        Return Report.crvReport.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).First(Function(i) i.Text = Text)
+    End Function
+
+    ''' <summary>
+    ''' Starts the SMTP stand-in (stubs/Smtp, built first when it is not yet) on a free port of
+    ''' 127.0.0.1, storing what it receives in Folder, and waits until it listens.
+    ''' </summary>
+    Private Shared Function StartSmtp(ByVal Folder As String, ByRef Port As Integer) As Process
+        Dim Stub As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Smtp"))
+        Dim Exe As String = Path.Combine(Stub, "bin/Debug/net48/SmtpStandIn.exe")
+        If Not File.Exists(Exe) Then
+            Using Build As Process = Process.Start(New ProcessStartInfo("dotnet", "build """ & Path.Combine(Stub, "Smtp.vbproj") & """ -nologo -v q") With {.UseShellExecute = False})
+                Build.WaitForExit()
+            End Using
+        End If
+        Dim Probe As New TcpListener(IPAddress.Loopback, 0)
+        Probe.Start()
+        Port = CType(Probe.LocalEndpoint, IPEndPoint).Port
+        Probe.Stop()
+        Dim Server As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & " """ & Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        For i As Integer = 1 To 100
+            Try
+                Using c As New TcpClient("127.0.0.1", Port)
+                End Using
+                Return Server
+            Catch ex As SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Server.Kill()
+        Throw New TimeoutException("The SMTP stand-in did not start.")
+    End Function
+
+End Class
