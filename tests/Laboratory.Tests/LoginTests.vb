@@ -30,6 +30,7 @@ Public Class LoginTests
         Assert.Equal(10001, UserCode)
         Assert.True(Forms.mdiParent1.Visible)
         Assert.True(ADminlog)
+        LogOff()
     End Sub
 
     <Fact>
@@ -39,6 +40,7 @@ Public Class LoginTests
         SignIn("ADMIN", "123")
         Assert.True(Forms.frmRegistrationForm.Visible)
         Assert.False(Forms.mdiParent1.Visible)
+        Forms.frmRegistrationForm.Close()
     End Sub
 
 End Class

@@ -40,9 +40,21 @@ Public Class ReportTests
         ExecuteNonQuery("Insert Into TrnCharges (PatientId,CatagorySetId,CatagoryId,Cost) Values (2,0,2,100)")
     End Sub
 
+    ''' <summary>
+    ''' Signs in with the patients entered. The login window sets the dd/MM/yyyy date format the program
+    ''' parses its dates with only when it first loads, and the test runner resets the culture before
+    ''' each test, so it is set again here by the login window's own code.
+    ''' </summary>
+    Private Shared Function Start() As mdiParent1
+        Dim Main As mdiParent1 = SignedIn()
+        GetType(frmLogin).GetMethod("ChangeDateFormat", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Forms.frmLogin, Nothing)
+        EnterPatients()
+        Return Main
+    End Function
+
     Private Shared Sub Patient(ByVal Id As Integer, ByVal CaseNo As Integer, ByVal Name As String, ByVal Cost As Integer, ByVal Discount As Integer, ByVal Payable As Integer, ByVal Advance As Integer, ByVal Rows As String())
         ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,PatientType,CaseNo,InvoiceNo,PatientName,MobNo,Age,Months,Days,AgeType,Gender,CollectionType,DoctorId,DoctorId2,Cost,DiscPer,Discount,ServiceChargePer,ServiceCharge,PayableAmount,DoctorCharge,Advance,DueAmount,Expenses,PageBreak,PUserId,RUserId,ReportPrinted) Values (" &
-                        Id & "," & Today & ",'O'," & CaseNo & ",0,'" & Name & "','9800000001',30,0,0,'Y','M','C',11,0," & Cost & ",10," & Discount & ",0,0," & Payable & "," & Payable & "," & Advance & "," & (Payable - Advance) & ",0,'N',10001,10001,'N')")
+                        Id & "," & Today & ",'O'," & CaseNo & ",0,'" & Name & "','9800000001',30,0,0,'Y','M','C',11,0," & Cost & "," & (Discount * 100 \ Cost) & "," & Discount & ",0,0," & Payable & "," & Payable & "," & Advance & "," & (Payable - Advance) & ",0,'N',10001,10001,'N')")
         ExecuteNonQuery("Insert Into TrnTest (PatientId) Values (" & Id & ")")
         For r As Integer = 0 To Rows.Length - 1
             ExecuteNonQuery("Insert Into TrnTestSub (PatientId,Sr,CatagoryId,TestGroupId,TestId,UnitName,NormalRange,LowerRange,UpperRange,Result,NA,Revision,Cost,CatagorySetId) Values (" & Id & "," & (r + 1) & "," & Rows(r) & ",0,0,0)")
@@ -97,7 +109,7 @@ Public Class ReportTests
     ''' <summary>The text lines of a PDF the stand-in writes (long lines wrapped at 128 are joined again).</summary>
     Private Shared Function PdfLines(ByVal Pdf As Byte()) As List(Of String)
         Dim Lines As New List(Of String), Wrapped As String = ""
-        For Each m As Match In Regex.Matches(Text.Encoding.GetEncoding(28591).GetString(Pdf), "^\((.*)\) '$", RegexOptions.Multiline)
+        For Each m As Match In Regex.Matches(Text.Encoding.GetEncoding(28591).GetString(Pdf), "\(((?:\\.|[^\\)])*)\) '")
             Dim Line As String = Regex.Replace(m.Groups(1).Value, "\\(.)", "$1")
             If Line.Length = 128 Then Wrapped &= Line : Continue For
             Lines.Add(Wrapped & Line)
@@ -106,39 +118,42 @@ Public Class ReportTests
         Return Lines
     End Function
 
+    ''' <summary>The rows of one table of the exported report, each as column name → value.</summary>
+    Private Shared Function Table(ByVal Lines As List(Of String), ByVal Name As String) As List(Of Dictionary(Of String, String))
+        Dim At As Integer = Lines.IndexOf("[" & Name & "]")
+        Dim Columns As String() = Lines(At + 1).Split({" | "}, StringSplitOptions.None)
+        Return Lines.Skip(At + 2).TakeWhile(Function(l) l <> "").Select(Function(l) Columns.Zip(l.Split({" | "}, StringSplitOptions.None), Function(c, v) New KeyValuePair(Of String, String)(c, v)).ToDictionary(Function(p) p.Key, Function(p) p.Value)).ToList()
+    End Function
+
     <Fact>
     Public Sub PatientReportExportsThatPatientsTestsAndResults()
-        Dim Main As mdiParent1 = SignedIn()
-        EnterPatients()
+        Dim Main As mdiParent1 = Start()
         Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
         Assert.True(Report.Visible)
         Dim Lines As List(Of String) = Export(Report)
-        Assert.Contains(Lines, Function(l) l.Contains("Ravi Kumar"))
-        Assert.Contains(Lines, Function(l) l.Contains("Haemoglobin") AndAlso l.Contains("13 - 17") AndAlso l.Contains("11.2"))
-        Assert.Contains(Lines, Function(l) l.Contains("Neutrophils") AndAlso l.Contains(" 60 "))
-        Assert.Contains(Lines, Function(l) l = "CaseNo = '00007'")
-        Assert.DoesNotContain(Lines, Function(l) l.Contains("Other Person") OrElse l.Contains("99.9"))
+        Assert.Equal("Ravi Kumar", Table(Lines, "Patient").Single()("PatientName"))
+        Assert.Equal({"Haemoglobin 13 - 17 11.2", "Total WBC Count 4000 - 11000 7000", "Neutrophils 40 - 75 60", "MPV 7 - 11 ", "ESR 1st Hour  25", "Fasting Blood Sugar 70 - 110 "},
+                     Table(Lines, "Test").Where(Function(r) r("IsSubGroup") = "N").Select(Function(r) r("TestName") & " " & r("NormalRange") & " " & r("Result")).ToArray())
+        Assert.Contains("CaseNo = '00007'", Lines)
         LogOff()
     End Sub
 
     <Fact>
     Public Sub PatientBillExportsItsCharges()
-        Dim Main As mdiParent1 = SignedIn()
-        EnterPatients()
+        Dim Main As mdiParent1 = Start()
         Dim Lines As List(Of String) = Export(OpenReport(Main, "Ravi Kumar", True))
         Assert.Equal("Report: CrPatientBill04.rpt", Lines(0))
         ' Charges on Test Profile: one line per profile with its charge, then the amounts.
-        Assert.Contains(Lines, Function(l) l.Contains("| CBC | 1 | 500 |"))
-        Assert.Contains(Lines, Function(l) l.Contains("| Sugar | 1 | 100 |"))
-        Assert.Contains(Lines, Function(l) l.StartsWith("1 | Ravi Kumar") AndAlso l.Contains("| 600 | 60 | 10 | 0 | 0 | 540 | 200 | 340 |"))
-        Assert.DoesNotContain(Lines, Function(l) l.Contains("Other Person"))
+        Assert.Equal({"CBC 500", "Sugar 100"}, Table(Lines, "TestGroup").Select(Function(r) r("GroupName") & " " & r("CatCharge")).ToArray())
+        Dim Bill As Dictionary(Of String, String) = Table(Lines, "Patient").Single()
+        Assert.Equal("Ravi Kumar", Bill("PatientName"))
+        Assert.Equal({"600", "60", "540", "200", "340"}, {Bill("Cost"), Bill("Discount"), Bill("PayableAmount"), Bill("Advance"), Bill("DueAmount")})
         LogOff()
     End Sub
 
     <Fact>
     Public Sub ReportSettingSavedIsReadBackIntoTheReport()
-        Dim Main As mdiParent1 = SignedIn()
-        EnterPatients()
+        Dim Main As mdiParent1 = Start()
         Main.PatientReportToolStripMenuItem1.PerformClick()
         Pump()
         Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
@@ -162,19 +177,18 @@ Public Class ReportTests
         Assert.Equal("'11'", Doc.DataDefinition.FormulaFields("TFSize").Text)
         Assert.False(Doc.ReportDefinition.Sections("PageHeaderSection7").SectionFormat.EnableSuppress)
         Assert.True(Doc.ReportDefinition.Sections("PageHeaderSection8").SectionFormat.EnableSuppress)
-        Assert.Contains(Export(Report), Function(l) l.StartsWith("Ravi Kumar") AndAlso l.Contains("Dr. A. Pathologist, MD"))
+        Assert.Contains(Export(Report), Function(l) l.Contains("Dr. A. Pathologist, MD"))
         LogOff()
     End Sub
 
     <Fact>
     Public Sub ReportMailedReachesTheMailServerWithTheReportAttached()
-        Dim Main As mdiParent1 = SignedIn()
-        EnterPatients()
+        Dim Main As mdiParent1 = Start()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "labmail-" & Guid.NewGuid().ToString("N"))
         Dim Port As Integer
         Using Server As Process = StartSmtp(Folder, Port)
             Try
-                Main.MailSettingToolStripMenuItem.PerformClick()
+                Main.EMailSettingToolStripMenuItem.PerformClick()
                 Pump()
                 Dim Mail As FrmMail = Forms.FrmMail
                 Mail.txtMailId.Text = "lab@lab.test"
@@ -204,14 +218,15 @@ Public Class ReportTests
         Dim Attachment As Match = Regex.Match(Message, "filename=KLAB_" & Format(Date.Today, "yyyyMMdd") & "7\.Pdf\r?\n\r?\n([A-Za-z0-9+/=\r\n]+)")
         Assert.True(Attachment.Success)
         Dim Lines As List(Of String) = PdfLines(Convert.FromBase64String(Attachment.Groups(1).Value))
-        Assert.Contains(Lines, Function(l) l.Contains("Haemoglobin") AndAlso l.Contains("11.2"))
+        Assert.Equal("Ravi Kumar", Table(Lines, "Patient").Single()("PatientName"))
+        Assert.Contains(Table(Lines, "Test"), Function(r) r("TestName") = "Haemoglobin" AndAlso r("Result") = "11.2")
+        Directory.Delete(Folder, True)
         LogOff()
     End Sub
 
     <Fact>
     Public Sub ReportDatasetMarksHeadingsThatHaveResultsBeneath()
-        Dim Main As mdiParent1 = SignedIn()
-        EnterPatients()
+        Dim Main As mdiParent1 = Start()
         Dim Report As frmReport = OpenReport(Main, "Ravi Kumar")
         Dim Test As DataTable = CType(GetType(frmReport).GetField("dtsPatient", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Report), DataSet).Tables("Test")
         Dim Heading = Function(Kind As String, Name As String) Test.Rows.Cast(Of DataRow).Single(Function(r) r("IsSubGroup") = Kind AndAlso
@@ -233,8 +248,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub HtmlReportMarksResultsOutsideTheirRangeOrMarkedAbnormal()
-        SignedIn()
-        EnterPatients()
+        Start()
         Set_Setting("TestReport", "ReportFormat", "2", 1)
         LogOff()
         SignIn("ADMIN", "123")
@@ -250,7 +264,7 @@ Public Class ReportTests
         Try
             OpenReport(Forms.mdiParent1, "Ravi Kumar")
         Finally
-            Browser.Stop()
+            Browser.Dispose()
         End Try
         Assert.Equal(iERepoFileName, Shown)
         Dim Html As String() = File.ReadAllLines(iERepoFileName.Replace("\", "/"))

@@ -34,6 +34,11 @@ Friend Module TestSupport
             Closer = New Timer With {.Interval = 50}
             Closer.Start()
         End If
+        ' A main window a test left open logs off, so its timers don't reach the new database.
+        For Each Main As mdiParent1 In Application.OpenForms.OfType(Of mdiParent1).ToList()
+            If Main.Visible Then Main.LogOffToolStripMenuItem.PerformClick()
+        Next
+        Application.DoEvents()
         Messages.Clear()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "labtest-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
@@ -48,6 +53,8 @@ Friend Module TestSupport
     Public Sub SignIn(ByVal User As String, ByVal Password As String)
         Dim Login As frmLogin = Forms.frmLogin
         Login.Show()
+        ' The login window sets the day-first date format on its load's thread; a test may run on another.
+        GetType(frmLogin).GetMethod("ChangeDateFormat", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Login, Nothing)
         Login.txtuserid.Text = User
         Login.txtpwd.Text = Password
         Login.txtsignin.PerformClick()

@@ -1,0 +1,207 @@
+Imports System.Reflection
+Imports Laboratory
+
+''' <summary>
+''' Patient Entry (frmTestResultEntry), opened from Entry > Patient Entry: a patient registered with
+''' two profiles, billed, resulted, saved, reopened, edited and deleted.
+''' </summary>
+Public Class PatientEntryTests
+    Implements IDisposable
+
+    ''' <summary>After each test, pass or fail: the entry closed without saving ("Want to Save ?" answered No), then log off.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer = DialogResult.No
+        For Each f In Application.OpenForms.OfType(Of frmTestResultEntry).ToList()
+            f.Close()
+        Next
+        Application.DoEvents()
+        Answer = DialogResult.Yes
+        LogOff()
+    End Sub
+
+    ''' <summary>
+    ''' Signs in and lays down the masters by SQL: HB, PCV, MCHC ([HB]*100/[PCV]) in the CBC PROFILE
+    ''' (cost 300, lab charge 200), FBS in SUGAR (100, 80), and DR SHARMA. Saving does not print.
+    ''' </summary>
+    Private Shared Function OpenEntry() As frmTestResultEntry
+        SignedIn()
+        For Each t In {"1001,'HB','HAEMOGLOBIN','g/dL',13,17,''", "1002,'PCV','PACKED CELL VOLUME','%',40,50,''", "1003,'MCHC','MCHC','g/dL',32,36,'[HB]*100/[PCV]'", "1004,'FBS','FASTING BLOOD SUGAR','mg/dL',70,110,''"}
+            Dim v() As String = t.Split(","c)
+            Dim Range As String = "'" & v(4) & " - " & v(5) & "'," & v(4) & "," & v(5) & ",0,1000,0,"
+            ExecuteNonQuery("Insert Into MstTest (TestId,TestCode,TestName,PrintingName,TestFor,AgeRange,AgeFrom,AgeTo,NorT,CNormalRange,CLowerRange,CUpperRange,CMinRange,CMaxRange,CValidation,MNormalRange,MLowerRange,MUpperRange,MMinRange,MMaxRange,MValidation,FNormalRange,FLowerRange,FUpperRange,FMinRange,FMaxRange,FValidation,TextRange,TValue,DefaultValue,Unit,Cost,Formula,Display,IsActive,PrintInReport,IsSubGroup,ResultDecimal,ResultInteger,UnitIfNumeric,DefaultValuePaste,AbNormal,Compulsory,GoToNext,Remarks,SendSMS) Values (" &
+                v(0) & "," & v(1) & "," & v(2) & "," & v(2) & ",'B',0,0,0,'N'," & Range & Range & Range & "'','',''," & v(3) & ",0," & v(6) & ",'N',1,1,'N',1,0,0,0,0,0,0,'',1)")
+        Next
+        ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Commission,IsActive) Values (1,0,'CBC','COMPLETE BLOOD COUNT',0,0,0,0,0,1)")
+        ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Commission,IsActive) Values (2,0,'SUGAR','BLOOD SUGAR',0,0,0,0,0,1)")
+        For Each s In {"1,0,1,1001", "1,0,2,1002", "1,0,3,1003", "2,0,1,1004"}
+            ExecuteNonQuery("Insert Into MstTestGroupSub (TestGroupId,Revision,SrNo,TestId) Values (" & s & ")")
+        Next
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Commission,Discount,IsActive) Values (1,'CBC PROFILE','HAEMATOLOGY',300,200,400,50,10,0,1)")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Commission,Discount,IsActive) Values (2,'SUGAR','BIOCHEMISTRY',100,80,150,10,10,0,1)")
+        ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,1,1,0)")
+        ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,2,2,0)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        Set_Setting("ReportSaveButton", "SavePrint", "S", 1, 0)
+        Forms.mdiParent1.TestResultEntryVedicToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Return Forms.frmTestResultEntry
+    End Function
+
+    ''' <summary>Raises one of the form's private handlers, as its event would.</summary>
+    Private Shared Sub Raise(ByVal f As frmTestResultEntry, ByVal Handler As String, ByVal sender As Object, ByVal e As EventArgs)
+        f.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {sender, e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Enter on a profile of the catagory grid picks it (or drops a picked one).</summary>
+    Private Shared Sub Pick(ByVal f As frmTestResultEntry, ByVal Profile As String)
+        f.dgvCatagory.Focus()
+        f.dgvCatagory.CurrentCell = f.dgvCatagory.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("CatName").Value = Profile).Cells("CatName")
+        Raise(f, "dgvCatagory_KeyDown", f.dgvCatagory, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>Types an amount into a bill box that has the focus.</summary>
+    Private Shared Sub Amount(ByVal Box As TextBox, ByVal Value As String)
+        Box.Focus()
+        Box.Text = Value
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Opens the test's result box with Enter in the test grid, types the value and presses Enter.</summary>
+    Private Shared Sub Result(ByVal f As frmTestResultEntry, ByVal Code As String, ByVal Value As String)
+        f.dgvTest.Focus()
+        f.dgvTest.CurrentCell = f.dgvTest.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("TestCode").Value = Code).Cells("TestResult")
+        Raise(f, "dgvTest_KeyDown", f.dgvTest, New KeyEventArgs(Keys.Enter))
+        f.txtResult.Text = Value
+        Raise(f, "txtResult_KeyDown", f.txtResult, New KeyEventArgs(Keys.Return))
+    End Sub
+
+    Private Shared Function Cell(ByVal f As frmTestResultEntry, ByVal Code As String) As String
+        Return f.dgvTest.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("TestCode").Value = Code).Cells("TestResult").Value & ""
+    End Function
+
+    ''' <summary>RAMESH KUMAR, 35, male, his mobile, DR SHARMA (typed in the doctor lookup), with both profiles.</summary>
+    Private Shared Sub NewPatient(ByVal f As frmTestResultEntry)
+        f.txtPatientName.Text = "RAMESH KUMAR"
+        f.txtAge.Text = "35"
+        f.cmbGender.Text = "Male"
+        f.txtMobNo.Text = "9876543210"
+        ' Enter in the collection type goes on to the doctor lookup; leaving it for the profiles takes the name.
+        Raise(f, "cmbCollectionType_KeyPress", f.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+        f.gridDoctor.TextBox1.Text = "DR SHARMA"
+        Pick(f, "CBC PROFILE")
+        Pick(f, "SUGAR")
+    End Sub
+
+    Private Shared Function Patient(ByVal Fields As String) As String
+        Return ExecuteScalar("Select " & Fields & " From MstPatient") & ""
+    End Function
+
+    <Fact>
+    Public Sub PatientWithTwoProfilesIsSavedWithItsChargesAndDue()
+        Dim f As frmTestResultEntry = OpenEntry()
+        Assert.True(f.Visible)
+        NewPatient(f)
+        Amount(f.txtAdvance, "100")
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+
+        Assert.Contains("Data Inserted Successfully", Messages)
+        Assert.Equal("RAMESH KUMAR|35|M|9876543210|10", Patient("PatientName & '|' & Age & '|' & Gender & '|' & MobNo & '|' & DoctorId"))
+        Assert.Equal("400|400|100|300|60", Patient("Cost & '|' & PayableAmount & '|' & Advance & '|' & DueAmount & '|' & Expenses"))
+        Assert.Equal(400, CInt(ExecuteScalar("Select Sum(Cost) From TrnCharges Where PatientId=1")))
+        Assert.Equal(4, CInt(ExecuteScalar("Select Count(*) From TrnTestSub Where PatientId=1 And TestId>0")))
+        ' The form is ready for the next patient under the next lab number.
+        Assert.Equal("New", f.txtId.Text)
+        Assert.Equal("2", f.cmbCaseNo.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChargeDiscountServiceChargeAdvanceGiveTheDue()
+        Dim f As frmTestResultEntry = OpenEntry()
+        NewPatient(f)
+        Assert.Equal({"400", "400", "400", "60"}, {f.txtCharge.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text, f.txtExpenses.Text})
+        ' 10 % off, 100 paid.
+        Amount(f.txtDiscPer, "10")
+        Amount(f.txtAdvance, "100")
+        Assert.Equal({"40", "360", "260"}, {f.txtDiscount.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text})
+        ' A discount amount gives its percentage; a payable amount gives the discount.
+        Amount(f.txtDiscount, "50")
+        Assert.Equal({"12.5", "350", "250"}, {f.txtDiscPer.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text})
+        Amount(f.txtPayableAmount, "300")
+        Assert.Equal({"100", "25", "200"}, {f.txtDiscount.Text, f.txtDiscPer.Text, f.txtDueAmount.Text})
+        ' A 5 % service charge is added on the charge.
+        Amount(f.txtServiceChargePer, "5")
+        Assert.Equal({"20", "320", "220"}, {f.txtServiceCharge.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text})
+        ' Dropping a profile, or billing at lab rates, works the bill out again at the same percentages.
+        Pick(f, "SUGAR")
+        Assert.Equal({"300", "75", "15", "240", "140", "50"}, {f.txtCharge.Text, f.txtDiscount.Text, f.txtServiceCharge.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text, f.txtExpenses.Text})
+        f.cmbChargeType.Text = "Lab Charge"
+        Application.DoEvents()
+        Assert.Equal({"200", "160", "60"}, {f.txtCharge.Text, f.txtPayableAmount.Text, f.txtDueAmount.Text})
+    End Sub
+
+    <Fact>
+    Public Sub FormulaResultIsWorkedOutFromTheEnteredResults()
+        Dim f As frmTestResultEntry = OpenEntry()
+        NewPatient(f)
+        Result(f, "HB", "14")
+        Result(f, "PCV", "42")
+        Assert.Equal("14.0", Cell(f, "HB"))
+        Assert.Equal("33.3", Cell(f, "MCHC"))
+        ' A changed operand works the formula out again.
+        Result(f, "HB", "12")
+        Assert.Equal("28.6", Cell(f, "MCHC"))
+    End Sub
+
+    <Fact>
+    Public Sub SavedPatientReopensByLabNumberAndIsEdited()
+        Dim f As frmTestResultEntry = OpenEntry()
+        NewPatient(f)
+        Result(f, "HB", "14")
+        Result(f, "PCV", "42")
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+
+        f.cmbCaseNo.Text = "1"
+        Raise(f, "cmbCaseNo_KeyPress", f.cmbCaseNo, New KeyPressEventArgs(Chr(13)))
+        Assert.Equal({"1", "RAMESH KUMAR", "400", "400"}, {f.txtId.Text, f.txtPatientName.Text, f.txtCharge.Text, f.txtDueAmount.Text})
+        Assert.Equal("33.3", Cell(f, "MCHC"))
+        f.txtPatientName.Text = "RAMESH KUMAR SINGH"
+        Amount(f.txtAdvance, "300")
+        Result(f, "HB", "12")
+        Messages.Clear()
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+
+        Assert.Contains("Data Updated Successfully", Messages)
+        Assert.Equal("1|RAMESH KUMAR SINGH|300|100", Patient("Count(*) & '|' & Max(PatientName) & '|' & Max(Advance) & '|' & Max(DueAmount)"))
+        Assert.Equal("12.0", ExecuteScalar("Select Result From TrnTestSub Where TestId=1001"))
+        Assert.Equal("28.6", ExecuteScalar("Select Result From TrnTestSub Where TestId=1003"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksFirstAndRemovesThePatientWithItsTestsAndCharges()
+        Dim f As frmTestResultEntry = OpenEntry()
+        NewPatient(f)
+        f.btnDelete.PerformClick()
+        Assert.Contains("Can't Delete, Entry Not Yet Saved ! ! ! ", Messages)
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        f.cmbCaseNo.Text = "1"
+        Raise(f, "cmbCaseNo_KeyPress", f.cmbCaseNo, New KeyPressEventArgs(Chr(13)))
+        Answer = DialogResult.No
+        f.btnDelete.PerformClick()
+        Answer = DialogResult.Yes
+        Assert.Equal("1", Patient("Count(*)"))
+
+        f.btnDelete.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Data Deleted Successfully", Messages)
+        For Each Table In {"MstPatient", "TrnTestSub", "TrnCharges"}
+            Assert.Equal(0, CInt(ExecuteScalar("Select Count(*) From " & Table)))
+        Next
+        Assert.Equal("New", f.txtId.Text)
+    End Sub
+
+End Class
