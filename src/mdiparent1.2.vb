@@ -485,7 +485,7 @@ Partial Public Class mdiParent1
         InvoiceNoOnEveryBill = "|1".Contains(Get_Setting("Application", "InvoiceOnEveryBill", "", 1, 0, 0, 0, 0))
         NewProfile = "|1".Contains(Get_Setting("NewProfile", "YesNo", "", 1, 0, 0, 0, 0))
         HematologyData = Get_Setting("Hematology", "IsEnabled", "", 1, 0, 0, 0, 0) = "1"
-        ReportFormat = Val(Get_Setting("TestReport", "ReportFormat", "1", 1, 0, 0, 0, 0))
+        ReportFormat = Val(Get_Setting("TestReport", "ReportFormat", "1", 1, Val(Get_Setting("TestReport", "SetAsDefault", "1", 1, 0, 0, 0, 0)), 0, 0, 0))
         ' A menu the user has no F (form) right on is hidden.
         Dim Menus As Object() = {TestMasterToolStripMenuItem, 1101, SubGroupMasterToolStripMenuItem, 1102, MstTestGroupToolStripMenuItem, 1103, _
             InvestigationCatagoryMasterToolStripMenuItem, 1104, ProfileSToolStripMenuItem, 1105, UnitMasterToolStripMenuItem, 1106, _

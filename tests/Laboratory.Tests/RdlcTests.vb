@@ -20,7 +20,6 @@ Public Class RdlcTests
     ''' </summary>
     Private Shared Function Start() As mdiParent1
         Dim Main As mdiParent1 = SignedIn()
-        GetType(frmLogin).GetMethod("ChangeDateFormat", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Forms.frmLogin, Nothing)
         ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Degree,Commission,NoCommission,IsActive) Values (11,'Asha Mehta','D','MD',10,0,True)")
         ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Degree,Commission,NoCommission,IsActive) Values (12,'City Clinic','R','',5,10,True)")
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost) Values (1,'CBC','Complete Blood Count',500)")

@@ -40,14 +40,9 @@ Public Class ReportTests
         ExecuteNonQuery("Insert Into TrnCharges (PatientId,CatagorySetId,CatagoryId,Cost) Values (2,0,2,100)")
     End Sub
 
-    ''' <summary>
-    ''' Signs in with the patients entered. The login window sets the dd/MM/yyyy date format the program
-    ''' parses its dates with only when it first loads, and the test runner resets the culture before
-    ''' each test, so it is set again here by the login window's own code.
-    ''' </summary>
+    ''' <summary>Signs in with the patients entered.</summary>
     Private Shared Function Start() As mdiParent1
         Dim Main As mdiParent1 = SignedIn()
-        GetType(frmLogin).GetMethod("ChangeDateFormat", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Forms.frmLogin, Nothing)
         EnterPatients()
         Return Main
     End Function
@@ -249,7 +244,7 @@ Public Class ReportTests
     <Fact>
     Public Sub HtmlReportMarksResultsOutsideTheirRangeOrMarkedAbnormal()
         Start()
-        Set_Setting("TestReport", "ReportFormat", "2", 1)
+        Set_Setting("TestReport", "ReportFormat", "2", 1, 1)
         LogOff()
         SignIn("ADMIN", "123")
         Dim Browser As New Timer With {.Interval = 50}
@@ -283,17 +278,11 @@ Public Class ReportTests
     End Function
 
     ''' <summary>
-    ''' Starts the SMTP stand-in (stubs/Smtp, built first when it is not yet) on a free port of
-    ''' 127.0.0.1, storing what it receives in Folder, and waits until it listens.
+    ''' Starts the SMTP stand-in (stubs/Smtp, built with the tests) on a free port of 127.0.0.1,
+    ''' storing what it receives in Folder, and waits until it listens.
     ''' </summary>
     Private Shared Function StartSmtp(ByVal Folder As String, ByRef Port As Integer) As Process
-        Dim Stub As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Smtp"))
-        Dim Exe As String = Path.Combine(Stub, "bin/Debug/net48/SmtpStandIn.exe")
-        If Not File.Exists(Exe) Then
-            Using Build As Process = Process.Start(New ProcessStartInfo("dotnet", "build """ & Path.Combine(Stub, "Smtp.vbproj") & """ -nologo -v q") With {.UseShellExecute = False})
-                Build.WaitForExit()
-            End Using
-        End If
+        Dim Exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/Smtp/bin/Debug/net48/SmtpStandIn.exe"))
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
         Probe.Start()
         Port = CType(Probe.LocalEndpoint, IPEndPoint).Port
