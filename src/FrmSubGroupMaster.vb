@@ -127,6 +127,7 @@ Public Class FrmSubGroupMaster
                 MsgBox("Data Deleted Successfully")
             End If
             clr()
+            findrecord()
             txtSubGroupName.Focus()
         Catch ex As System.Exception
             Try

@@ -348,7 +348,7 @@ Partial Public Class FrmTestMaster
                 If lblmode.Text = "INS" Then
                     Dim dr As DataRow = ds.Tables(0).NewRow
                     dr.Item("TestId") = CStr(txtId.Text)
-                    dr.Item("TestCode") = CStr(txtId.Text)
+                    dr.Item("TestCode") = CStr(txtTestCode.Text)
                     dr.Item("Test Name") = CStr(txtTestName.Text)
                     dr.Item("PrintingName") = CStr(txtPrintingName.Text)
                     ds.Tables(0).Rows.Add(dr)
@@ -356,7 +356,7 @@ Partial Public Class FrmTestMaster
                     Dim dr As DataRow = ds.Tables(0).Rows.Find(CStr(txtId.Text))
                     dr.BeginEdit()
                     dr.Item("TestId") = CStr(txtId.Text)
-                    dr.Item("TestCode") = CStr(txtId.Text)
+                    dr.Item("TestCode") = CStr(txtTestCode.Text)
                     dr.Item("Test Name") = CStr(txtTestName.Text)
                     dr.Item("PrintingName") = CStr(txtPrintingName.Text)
                     dr.EndEdit()

@@ -122,9 +122,13 @@ Module Module1
         End If
     End Sub
 
-    ''' <summary>Next free number of a key field.</summary>
+    ''' <summary>
+    ''' Next free number of a key field. References under 10 ('Self' among them) and tests up to 10
+    ''' are the program's own, so the first reference a user makes is 10 and the first test 11.
+    ''' </summary>
     Public Function Get_Id(ByVal Table As String, ByVal Field As String) As Integer
-        Return Val(ExecuteScalar("Select Max(" & Field & ") From " & Table).ToString) + 1
+        Dim Reserved As Integer = IIf(Table = "MstDoctor", 9, IIf(Table = "MstTest", 10, 0))
+        Return Math.Max(Reserved, Val(ExecuteScalar("Select Max(" & Field & ") From " & Table).ToString)) + 1
     End Function
 
     ''' <summary>Next entry number of one entry type (Purchase, Inward ...).</summary>
@@ -373,10 +377,15 @@ Module Module1
     Private Function SetLocalTime(ByRef Time As SYSTEMTIME) As Boolean
     End Function
 
-    ''' <summary>Sets the computer's clock (Windows only).</summary>
+    ''' <summary>Sets the computer's clock (Windows only; where kernel32 is not to be had, the clock stays).</summary>
     Public Sub SetDeviceTime(ByVal Value As Date)
         Dim t As New SYSTEMTIME With {.wYear = Value.Year, .wMonth = Value.Month, .wDay = Value.Day, .wHour = Value.Hour, .wMinute = Value.Minute, .wSecond = Value.Second}
-        If SetLocalTime(t) Then MsgBox("System Date Changed") Else MsgBox("System Date Not Changed")
+        Dim Changed As Boolean
+        Try
+            Changed = SetLocalTime(t)
+        Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+        End Try
+        If Changed Then MsgBox("System Date Changed") Else MsgBox("System Date Not Changed")
     End Sub
 
 End Module

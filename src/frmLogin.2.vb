@@ -26,8 +26,9 @@ Partial Public Class frmLogin
 
     Private Sub frmLogin_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing the login window ends the whole application, not just this form.
-        Application.Exit()
+        ' Closing the login window ends the whole application, not just this form; Application.Exit
+        ' closes it once more, which Mono does not stop by itself.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub FrmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

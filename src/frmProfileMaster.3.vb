@@ -169,13 +169,13 @@ Partial Public Class frmProfileMaster
         End If
     End Sub
 
-    Private Sub txtUrgentCharge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtUrgentCharge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUrgentCharge.KeyPress
         If e.KeyChar = Chr(13) Then
             txtExpenses.Focus()
         End If
     End Sub
 
-    Private Sub txtExpenses_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtExpenses_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtExpenses.KeyPress
         If e.KeyChar = Chr(13) Then
             txtDiscount.Focus()
         End If
@@ -201,21 +201,21 @@ Partial Public Class frmProfileMaster
         txtLabCharge.Text = CDbl(txtLabCharge.Text).ToString("N0", info)
     End Sub
 
-    Private Sub txtUrgentCharge_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtUrgentCharge_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtUrgentCharge.Validating
         If IsNothing(txtUrgentCharge.Text) OrElse txtUrgentCharge.Text = "" Then
             txtUrgentCharge.Text = "0"
         End If
         txtUrgentCharge.Text = CDbl(txtUrgentCharge.Text).ToString("N0", info)
     End Sub
 
-    Private Sub txtExpenses_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtExpenses_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtExpenses.Validating
         If IsNothing(txtExpenses.Text) OrElse txtExpenses.Text = "" Then
             txtExpenses.Text = "0"
         End If
         txtExpenses.Text = CDbl(txtExpenses.Text).ToString("N0", info)
     End Sub
 
-    Private Sub txtCommission_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtCommission_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCommission.Validating
         If IsNothing(txtCommission.Text) OrElse txtCommission.Text = "" Then
             txtCommission.Text = "0"
         End If

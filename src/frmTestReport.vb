@@ -48,9 +48,9 @@ Public Class frmTestReport
         End If
         Dim FileName As String = profilename & "\PatientBill.html"
         If SqlData = True Then
-            sql = " Select A.PatientName,A.Address,A.Age,A.AgeType,SWITCH(A.Gender='M','Male','Female') As Gender,,Convert(DateTime,A.EntDate,103) as EntDate,A.CaseNo,A.PatientType,B.DoctorName,B.ReferenceType,B.Degree,C.LabName,B.OnlineDoctorId,A.PageBreak,A.Cost,A.Discount,A.DiscPer,A.PayableAmount,A.Advance,A.DueAmount From (MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId)  Left Outer Join MstLab C on A.LabId=C.LabId  Where A.PatientId=" & Id
+            sql = " Select A.PatientName,A.Address,A.Age,A.AgeType,SWITCH(A.Gender='M','Male','Female') As Gender,Convert(DateTime,A.EntDate,103) as EntDate,A.CaseNo,A.PatientType,B.DoctorName,B.ReferenceType,B.Degree,C.LabName,B.OnlineDoctorId,A.PageBreak,A.Cost,A.Discount,A.DiscPer,A.PayableAmount,A.Advance,A.DueAmount From (MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId)  Left Outer Join MstLab C on A.LabId=C.LabId  Where A.PatientId=" & Id
         Else
-            sql = " Select A.PatientName,A.Address,A.Age,A.AgeTypeSWITCH(A.Gender='M','Male','Female') As Gender,FORMAT(A.EntDate,'dd/MM/yyyy') as EntDate,A.CaseNo,A.PatientType,B.DoctorName,B.ReferenceType,B.Degree,C.LabName,B.OnlineDoctorId,A.PageBreak,A.Cost,A.Discount,A.DiscPer,A.PayableAmount,A.Advance,A.DueAmount From (MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId)  Left Outer Join MstLab C on A.LabId=C.LabId  Where A.PatientId=" & Id
+            sql = " Select A.PatientName,A.Address,A.Age,A.AgeType,SWITCH(A.Gender='M','Male','Female') As Gender,FORMAT(A.EntDate,'dd/MM/yyyy') as EntDate,A.CaseNo,A.PatientType,B.DoctorName,B.ReferenceType,B.Degree,C.LabName,B.OnlineDoctorId,A.PageBreak,A.Cost,A.Discount,A.DiscPer,A.PayableAmount,A.Advance,A.DueAmount From (MstPatient A Left Outer Join MstDoctor B On A.DoctorId=B.DoctorId)  Left Outer Join MstLab C on A.LabId=C.LabId  Where A.PatientId=" & Id
         End If
         Dim DtsPatient As New DataSet
         AdpPatient = DataAdapter(sql)

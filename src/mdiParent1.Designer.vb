@@ -1193,6 +1193,7 @@ Partial Class mdiParent1
         Me.DoubleBuffered = True
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.IsMdiContainer = True
+        Me.KeyPreview = True
         Me.MainMenuStrip = Me.MenuStrip
         Me.Name = "mdiParent1"
         Me.Text = "K-Lab Software"

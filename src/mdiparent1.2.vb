@@ -149,7 +149,7 @@ Partial Public Class mdiParent1
         If e.KeyChar = Chr(13) Then dgvCollection.Focus()
     End Sub
 
-    Private Sub dtpDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.TextChanged
+    Private Sub dtpDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.TextChanged, dtpDate.ValueChanged
         ' The grid reloads on every date change only when the Collection setting is "1". Otherwise
         ' the panel keeps whatever it last showed.
         Dim Collection As String = Get_Setting("Collection", "IsEnabled", "", 1, 0, 0, 0, 0)
@@ -511,7 +511,9 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub mdiParent1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' The keys lblHelp names: Ctrl+N new entry, Ctrl+E or F4 edit entry.
+        ' The keys lblHelp names: Ctrl+N new entry, Ctrl+E or F4 edit entry, while the
+        ' panel is up; a child window's keys are its own.
+        If Not pnlCollection.Visible Then Exit Sub
         If e.KeyCode = Keys.N And e.Modifiers = Keys.Control Then
             NewEntry()
         ElseIf (e.KeyCode = Keys.E And e.Modifiers = Keys.Control) Or e.KeyCode = Keys.F4 Then
@@ -523,7 +525,7 @@ Partial Public Class mdiParent1
         ' The login window stays hidden behind the main window, so closing this one ends the program,
         ' unless the user is logging off.
         NotifyIcon1.Visible = False
-        If Not LoggingOff Then Application.Exit()
+        If Not LoggingOff AndAlso e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick

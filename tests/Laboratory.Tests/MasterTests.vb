@@ -67,6 +67,7 @@ Public Class MasterTests
         Click(f, "btnSave")
         Assert.Contains("Data Inserted Successfully", Messages)
         Assert.Equal({"HB", "Haemoglobin (Hb)", "g/dl", "50", "N", "C"}, Row("Select TestCode,PrintingName,Unit,Cost,NorT,TestFor From MstTest Where TestName='Haemoglobin'"))
+        Assert.Equal("HB", CType(Find(f, "dgv1"), DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Test Name").Value = "Haemoglobin").Cells("TestCode").Value)
         LogOff()
     End Sub
 
@@ -77,6 +78,7 @@ Public Class MasterTests
         Put(Forms.FrmSubGroupMaster, "txtSubGroupName", "DIFFERENTIAL COUNT", "txtPrintingName", "Differential Count")
         Click(Forms.FrmSubGroupMaster, "btnsave")
         Assert.Equal({"DIFFERENTIAL COUNT", "Differential Count", "Y"}, Row("Select TestName,PrintingName,IsSubGroup From MstTest"))
+        Assert.Equal("DIFFERENTIAL COUNT", CType(Find(Forms.FrmSubGroupMaster, "dgv1"), DataGridView).Rows(0).Cells("TestName").Value)
         LogOff()
     End Sub
 
@@ -131,6 +133,15 @@ Public Class MasterTests
         Main.ProfileMasterToolStripMenuItem.PerformClick()
         Dim f As frmProfileMaster = Forms.frmProfileMaster
         Put(f, "txtCatagoryName", "HAEMATOLOGY", "txtPrintingName", "Haematology", "grdProfileNote", "Fasting")
+        ' Enter runs through the charge boxes, and an emptied charge reads 0.
+        For Each Box As String In {"txtUrgentCharge", "txtExpenses"}
+            Find(f, Box).Focus()
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(f, Box), {New KeyPressEventArgs(Chr(13))})
+        Next
+        Assert.Same(Find(f, "txtDiscount"), f.ActiveControl)
+        Put(f, "txtCommission", "")
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(f, "txtCommission"), {New ComponentModel.CancelEventArgs})
+        Assert.Equal("0", Find(f, "txtCommission").Text)
         Pick(f, "dgvTest", "TestGroupName", "ESR", "dgvTest_KeyDown")
         Pick(f, "dgvTest", "TestGroupName", "CBC", "dgvTest_KeyDown")
         Click(f, "btnsave")
@@ -251,7 +262,7 @@ Public Class MasterTests
         Put(Forms.FrmTestMaster, "txtTestName", "Haemoglobin", "txtTestCode", "HB", "grdUnit", "g/dl")
         Click(Forms.FrmTestMaster, "btnSave")
         ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,IsActive) Values (1,1,'CBC','CBC',1)")
-        ExecuteNonQuery("Insert Into MstTestGroupSub (TestGroupId,Revision,SrNo,TestId) Values (1,1,1,1)")
+        ExecuteNonQuery("Insert Into MstTestGroupSub (TestGroupId,Revision,SrNo,TestId) Values (1,1,1,11)")
         ExecuteNonQuery("Insert Into MstProfileNote (ProfileNoteId,ProfileNoteName) Values (1,'Fasting')")
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,ProfileNoteId,IsActive) Values (1,'HAEMATOLOGY',1,1)")
         ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,1,1,1)")
@@ -291,7 +302,7 @@ Public Class MasterTests
         Put(Forms.frmDoctorMaster, "txtDoctorName", "ramesh shah", "txtDegree", "MD", "txtMobileNo", "9811100000", "txtCommission", "10")
         Click(Forms.frmDoctorMaster, "btnsave")
         Assert.Contains("Data Inserted Successfully", Messages)
-        Assert.Equal({"RAMESH SHAH", "D", "MD", "9811100000", "10"}, Row("Select DoctorName,ReferenceType,Degree,MobileNo,Commission From MstDoctor"))
+        Assert.Equal({"RAMESH SHAH", "D", "MD", "9811100000", "10"}, Row("Select DoctorName,ReferenceType,Degree,MobileNo,Commission From MstDoctor Where DoctorId>=10"))
         Assert.Equal(1, Count("MstDoctor Where IsActive=True"))
         LogOff()
     End Sub
@@ -381,7 +392,7 @@ Public Class MasterTests
     <Fact>
     Public Sub OtherMastersRefuseADuplicate()
         Dim Main As mdiParent1 = SignedIn()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (1,'RAMESH SHAH',1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (10,'RAMESH SHAH',1)")
         ExecuteNonQuery("Insert Into MstUser (CdUser,NmUser,Pwd,UserTy) Values (2,'TECH','x','User')")
         ExecuteNonQuery("Insert Into MstItem (ItemId,ItemCode,ItemName,IsActive) Values (1,'G1','GLOVES',1)")
         ExecuteNonQuery("Insert Into MstLab (LabId,LabName,CaseNoSeries) Values (9,'CITY BRANCH',2)")
@@ -413,9 +424,9 @@ Public Class MasterTests
     <Fact>
     Public Sub OtherMastersRefuseToDeleteARowInUse()
         Dim Main As mdiParent1 = SignedIn()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (1,'RAMESH SHAH',1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (10,'RAMESH SHAH',1)")
         ExecuteNonQuery("Insert Into MstLab (LabId,LabName,CaseNoSeries) Values (9,'CITY BRANCH',2)")
-        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId) Values (1,1,'Asha Rao',0,1,9)")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId) Values (1,1,'Asha Rao',0,10,9)")
         ExecuteNonQuery("Insert Into MstItem (ItemId,ItemCode,ItemName,IsActive) Values (1,'G1','GLOVES',1)")
         ExecuteNonQuery("Insert Into MstAccount (AccountId,AccountName,GroupId,IsActive) Values (200001,'MAIN SUPPLIER',100005,1)")
         ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BookId,PartyId) Values ('PUR',1,1,100002,200001)")
@@ -435,7 +446,7 @@ Public Class MasterTests
         Main.AccountMasterToolStripMenuItem.PerformClick()
         Pick(Forms.frmAccountMaster, "dgv1", "AccountName", "MAIN SUPPLIER", "dgv1_DoubleClick", NoArgs)
         Click(Forms.frmAccountMaster, "btnDelete")
-        Assert.Equal(1, Count("MstDoctor"))
+        Assert.Equal(1, Count("MstDoctor Where DoctorId=10"))
         Assert.Equal(1, Count("MstLab Where LabId=9"))
         Assert.Equal(1, Count("MstItem"))
         Assert.Equal(1, Count("MstAccount Where AccountId=200001"))

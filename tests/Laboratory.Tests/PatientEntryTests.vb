@@ -117,6 +117,27 @@ Public Class PatientEntryTests
     End Sub
 
     <Fact>
+    Public Sub ReferenceMadeInReferenceMasterIsKeptOnceByItsPatients()
+        Dim f As frmTestResultEntry = OpenEntry()
+        ExecuteNonQuery("Delete From MstDoctor Where DoctorName='DR SHARMA'")
+        Forms.mdiParent1.ReferenceMasterToolStripMenuItem.PerformClick()
+        Forms.frmDoctorMaster.txtDoctorName.Text = "DR MEHTA"
+        Forms.frmDoctorMaster.btnsave.PerformClick()
+        Forms.frmDoctorMaster.Close()
+        For Each Name As String In {"RAMESH KUMAR", "SITA DEVI"}
+            f.txtPatientName.Text = Name
+            f.txtAge.Text = "35"
+            Raise(f, "cmbCollectionType_KeyPress", f.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+            f.gridDoctor.TextBox1.Text = "DR MEHTA"
+            Pick(f, "SUGAR")
+            f.btnSave.PerformClick()
+            Application.DoEvents()
+        Next
+        Assert.Equal(1, CInt(ExecuteScalar("Select Count(*) From MstDoctor Where DoctorName='DR MEHTA'")))
+        Assert.Equal(2, CInt(ExecuteScalar("Select Count(*) From MstPatient A Inner Join MstDoctor B On A.DoctorId=B.DoctorId Where B.DoctorName='DR MEHTA'")))
+    End Sub
+
+    <Fact>
     Public Sub ChargeDiscountServiceChargeAdvanceGiveTheDue()
         Dim f As frmTestResultEntry = OpenEntry()
         NewPatient(f)

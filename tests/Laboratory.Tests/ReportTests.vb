@@ -272,6 +272,29 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    <Fact>
+    Public Sub HtmlBillOfTheCollectionPanelListsThePatientsCharges()
+        Start()
+        Set_Setting("TestReport", "ReportFormat", "2", 1, 1)
+        Set_Setting("Collection", "IsEnabled", "1", 1)
+        LogOff()
+        SignIn("ADMIN", "123")
+        Dim Main As mdiParent1 = Forms.mdiParent1
+        Main.dgvCollection.CurrentCell = Main.dgvCollection.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PatientName").Value) = "Ravi Kumar").Cells("PatientName")
+        Dim Browser As New Timer With {.Interval = 50}
+        AddHandler Browser.Tick, Sub() Application.OpenForms.OfType(Of FrmBrowser).ToList().ForEach(Sub(f) f.Close())
+        Browser.Start()
+        Try
+            Raise(Main, "dgvCollection_KeyDown", Main.dgvCollection, New KeyEventArgs(Keys.Control Or Keys.B))
+        Finally
+            Browser.Dispose()
+        End Try
+        Dim Html As String = File.ReadAllText(iERepoFileName.Replace("\", "/"))
+        Assert.Contains("Ravi Kumar", Html)
+        Assert.Contains("540", Html)
+        LogOff()
+    End Sub
+
     ''' <summary>A button the report window put on the viewer's tool bar.</summary>
     Private Shared Function ToolButton(ByVal Report As frmReport, ByVal Text As String) As ToolStripItem
         Return Report.crvReport.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).First(Function(i) i.Text = Text)
