@@ -35,9 +35,9 @@ Partial Public Class frmTestResultEntry
     End Sub
 
     Private Sub dgvCatagory_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgvCatagory.MouseClick
-        ' A click on the tick picks or drops the profile. MouseUp then commits the tick and shows
-        ' the ticks again from CatSel.
-        If dgvCatagory.CurrentCell IsNot Nothing AndAlso dgvCatagory.CurrentCell.ColumnIndex = dgvCatagory.Columns("CatChk").Index Then SelectProfile(dgvCatagory.CurrentRow.Index)
+        ' A (left) click on the tick picks or drops the profile; the right button offers the sets.
+        ' MouseUp then commits the tick and shows the ticks again from CatSel.
+        If e.Button = MouseButtons.Left AndAlso dgvCatagory.CurrentCell IsNot Nothing AndAlso dgvCatagory.CurrentCell.ColumnIndex = dgvCatagory.Columns("CatChk").Index Then SelectProfile(dgvCatagory.CurrentRow.Index)
     End Sub
 
     Private Sub dgvCatagory_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgvCatagory.MouseDown
@@ -257,7 +257,7 @@ Partial Public Class frmTestResultEntry
             ' selected is only tagged with this SetId, so its tests and charges are not added a
             ' second time.
             For j = 0 To dgvCatagory.RowCount - 1
-                If intCatagoryId = dgvCatagory.Rows(j).Cells("CatId").Value Then
+                If intCatagoryId = dgvCatagory.Rows(j).Cells("CatId").Value AndAlso dgvCatagory.Rows(j).Cells("CatSel").Value = "1" Then
                     dgvCatagory.Rows(j).Cells("CatSetId").Value = SetId
                     GoTo NextCatagory
                 Else

@@ -711,7 +711,7 @@ Partial Public Class mdiParent1
     End Sub
 
     Private Sub ProfileSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileSToolStripMenuItem.Click
-        OpenForm(frmProfileMaster, 1105, "")
+        OpenForm(frmProfileSetMaster, 1105)
     End Sub
 
     Private Sub ProfileNoteMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfileNoteMasterToolStripMenuItem.Click

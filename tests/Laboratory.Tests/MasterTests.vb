@@ -137,11 +137,45 @@ Public Class MasterTests
         Assert.Contains("Data Inserted Successfully", Messages)
         Assert.Equal({"HAEMATOLOGY", "Haematology", "1"}, Row("Select CatagoryName,PrintingName,ProfileNoteId From MstCatagory"))
         Assert.Equal({"2", "1"}, Column("Select TestGroupId From MstCatagorySub Order By Sr"))
-        ' Profile Set opens the same window, which lists the profile.
-        f.Close()
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub ProfileSetMasterMakesASetThatPatientEntryAddsAndBills()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (1,'CBC PROFILE','HAEMATOLOGY',300,1)")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (2,'SUGAR','BIOCHEMISTRY',100,1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        Set_Setting("ReportSaveButton", "SavePrint", "S", 1, 0)
         Main.ProfileSToolStripMenuItem.PerformClick()
-        Assert.True(Forms.frmProfileMaster.Visible)
-        Assert.Equal("HAEMATOLOGY", CType(Find(Forms.frmProfileMaster, "dgv1"), DataGridView).Rows(0).Cells("CatagoryName").Value)
+        Dim f As frmProfileSetMaster = Forms.frmProfileSetMaster
+        Click(f, "btnsave")
+        Assert.Contains("Please Enter Profile Set Name", Messages)
+        Put(f, "txtCatagorySetName", "HEALTH CHECK", "txtPrintingName", "Health Check", "txtCost", "350")
+        Pick(f, "dgvCatagory", "CatagoryName", "SUGAR", "dgvCatagory_KeyDown")
+        Pick(f, "dgvCatagory", "CatagoryName", "CBC PROFILE", "dgvCatagory_KeyDown")
+        Click(f, "btnsave")
+        Assert.Equal({"HEALTH CHECK", "Health Check", "350"}, Row("Select CatagorySetName,PrintingName,Cost From MstCatagorySet"))
+        Assert.Equal({"2", "1"}, Column("Select CatagoryId From MstCatagorySetSub Order By Sr"))
+        ' Patient Entry lists the set (F3 in the profile search); Enter adds its profiles in order, billed at the set's charge.
+        Main.TestResultEntryVedicToolStripMenuItem.PerformClick()
+        Dim p As frmTestResultEntry = Forms.frmTestResultEntry
+        p.txtPatientName.Text = "RAMESH KUMAR"
+        Fire(p, "cmbCollectionType_KeyPress", p.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+        p.gridDoctor.TextBox1.Text = "DR SHARMA"
+        Fire(p, "txtSearchCatagory_KeyUp", Find(p, "txtSearchCatagory"), New KeyEventArgs(Keys.F3))
+        Pick(p, "dgvProfileSet", "Profile Set", "HEALTH CHECK", "dgvProfileSet_KeyDown")
+        Dim Profiles = Function() p.dgvTest.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("CatagoryId").Value)).ToArray()
+        Assert.Equal({"2", "1"}, Profiles())
+        Assert.Equal("350", p.txtCharge.Text)
+        p.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal({"RAMESH KUMAR", "350"}, Row("Select PatientName,Cost From MstPatient"))
+        Assert.Equal("350", Row("Select Cost From TrnCharges Where CatagorySetId=1 And CatagoryId=0")(0))
+        p.cmbCaseNo.Text = "1"
+        Fire(p, "cmbCaseNo_KeyPress", p.cmbCaseNo, New KeyPressEventArgs(Chr(13)))
+        Assert.Equal({"RAMESH KUMAR", "350"}, {p.txtPatientName.Text, p.txtCharge.Text})
+        Assert.Equal({"2", "1"}, Profiles())
         LogOff()
     End Sub
 
