@@ -2,7 +2,7 @@
 ' turns the Jet SQL into SQLite's (JetSql), runs it through a Mono.Data.Sqlite command and hands the
 ' rows back through a JetDataReader. Parameters are Mono.Data.Sqlite's, named (@p) or positional (?).
 Namespace Jet
-    Public NotInheritable Class JetCommand
+    Public Class JetCommand
         Inherits DbCommand
 
         Private ReadOnly _inner As New SqliteCommand

@@ -6,7 +6,7 @@
 Imports System.IO
 
 Namespace Jet
-    Public NotInheritable Class JetConnection
+    Public Class JetConnection
         Inherits DbConnection
 
         Private NotInheritable Class SharedFile

@@ -176,6 +176,76 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>
+    ''' Without preview, Print Report on the collection panel prints the report straight away; the
+    ''' printer stand-in (CUPS-PDF) writes the job as a PDF in the user's ~/PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportPrintedFromTheCollectionPanelLandsAtThePrinter()
+        Dim Main As mdiParent1 = Start()
+        Main.ApplicationToolStripMenuItem.PerformClick()
+        Pump()
+        Forms.frmApplicationSetting.chkShowPreview.Checked = False
+        Forms.frmApplicationSetting.btnSave.PerformClick()
+        Forms.frmApplicationSetting.Close()
+        LogOff()
+        SignIn("ADMIN", "123")
+        Main = Forms.mdiParent1
+        Dim Folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(Folder)
+        Dim Before As String() = Directory.GetFiles(Folder)
+        Main.dgvCollection.CurrentCell = Main.dgvCollection.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PatientName").Value) = "Ravi Kumar").Cells("PatientName")
+        Main.PrintReportToolStripMenuItem.PerformClick()
+        Dim Printed As String = ""
+        Dim Until As Date = Now.AddSeconds(30)
+        Do While Not Printed.Contains("Ravi Kumar") AndAlso Now < Until
+            Pump(500)
+            Printed = String.Join(vbLf, Directory.GetFiles(Folder).Except(Before).Select(AddressOf PdfText))
+        Loop
+        Assert.Contains("Ravi Kumar", Printed)
+        LogOff()
+    End Sub
+
+    ''' <summary>The text of a PDF, by poppler's pdftotext.</summary>
+    Private Shared Function PdfText(ByVal FileName As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & FileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim Text As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return Text
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub HeaderImageSavedIsShownAgainAndPlacedInTheReport()
+        Dim Main As mdiParent1 = Start()
+        Dim Png As String = Path.Combine(Path.GetTempPath(), "labimage-" & Guid.NewGuid().ToString("N") & ".png")
+        Using b As New Drawing.Bitmap(30, 10)
+            b.SetPixel(3, 4, Drawing.Color.Red)
+            b.Save(Png, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
+        Setting.btnHeaderImage.PerformClick()
+        ' What Insert Image puts in the box from the file chosen in its dialog.
+        Setting.picImageH01.Image = New Drawing.Bitmap(Png)
+        Setting.btnImageSave.PerformClick()
+        Assert.Contains("Image Saved . . .", Messages)
+        Dim Width As Integer = Setting.picImageH01.Width
+        Setting.Close()
+
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Forms.frmPatientReportSetting.btnHeaderImage.PerformClick()
+        Dim Shown As Drawing.Bitmap = Forms.frmPatientReportSetting.picImageH01.Image
+        Assert.Equal({30, 10, Drawing.Color.Red.ToArgb()}, {Shown.Width, Shown.Height, Shown.GetPixel(3, 4).ToArgb()})
+        Forms.frmPatientReportSetting.Close()
+        Dim Doc As ReportDocument = OpenReport(Main, "Ravi Kumar").crvReport.ReportSource
+        Assert.Equal(Width * 16, Doc.ReportDefinition.ReportObjects("ImageH011").Width)
+        Assert.False(Doc.ReportDefinition.Sections("PageHeaderImage").SectionFormat.EnableSuppress)
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportMailedReachesTheMailServerWithTheReportAttached()
         Dim Main As mdiParent1 = Start()
