@@ -747,6 +747,19 @@ Partial Public Class mdiParent1
         OpenForm(frmItemMaster, 1113)
     End Sub
 
+    Private Sub TaxMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaxMasterToolStripMenuItem.Click
+        ' The taxes share the collectionmen's form, with their category and the books' tax lines.
+        OpenForm(New frmCollectionmanMaster With {.MasterTable = "MstTax"}, 1114)
+    End Sub
+
+    Private Sub CollectionmanMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CollectionmanMasterToolStripMenuItem.Click
+        OpenForm(frmCollectionmanMaster, 1401)
+    End Sub
+
+    Private Sub StaffExpensesMaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        OpenForm(frmStaffExpensesMaster, 1401)
+    End Sub
+
     Private Sub SMSTextSettingToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SMSTextSettingToolStripMenuItem.Click
         OpenForm(frmTestSMSText, 1401)
     End Sub

@@ -379,6 +379,98 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub CollectionmanMasterAddsCollectionmenPickedInPatientEntry()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        Main.CollectionmanMasterToolStripMenuItem.PerformClick()
+        Dim f As frmCollectionmanMaster = Forms.frmCollectionmanMaster
+        Click(f, "btnsave")
+        Assert.Contains("Please Enter Collectionman Name", Messages)
+        Put(f, "txtName", "SURESH", "txtRemarks", "north route")
+        Click(f, "btnsave")
+        Put(f, "txtName", "MAHESH")
+        Click(f, "btnsave")
+        Assert.Equal({"MAHESH", "SURESH"}, CType(Find(f, "dgv1"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("CollectionmanName").Value)).ToArray())
+        Assert.Equal({"1", "north route"}, Row("Select CollectionmanId,Remarks From MstCollectionman Where CollectionmanName='SURESH'"))
+        ' Ticked in the application setting, Patient Entry offers them and keeps the one picked on the patient.
+        Main.ApplicationToolStripMenuItem.PerformClick()
+        Forms.frmApplicationSetting.chkCollectionman.Checked = True
+        Forms.frmApplicationSetting.btnSave.PerformClick()
+        Main.TestResultEntryVedicToolStripMenuItem.PerformClick()
+        Dim p As frmTestResultEntry = Forms.frmTestResultEntry
+        Assert.True(p.gridCollectionman.Visible)
+        p.txtPatientName.Text = "ASHA RAO"
+        Fire(p, "cmbCollectionType_KeyPress", p.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+        p.gridDoctor.TextBox1.Text = "DR SHARMA"
+        p.gridCollectionman.TextBox1.Focus()
+        p.gridCollectionman.TextBox1.Text = "MAHESH"
+        p.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("2", Row("Select CollectionmanId From MstPatient Where PatientName='ASHA RAO'")(0))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub StaffExpensesOfAMonthAreSharedByItsPatientsInTheCommissionReport()
+        Dim Main As mdiParent1 = SignedIn()
+        ' Three patients last month, the month the commission report opens on.
+        Dim LastMonth As Date = DateSerial(Year(Date.Today), Month(Date.Today) - 1, 10)
+        For Id As Integer = 1 To 3
+            ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,CaseNo,PatientName,DoctorId,DoctorId2,Cost,Discount,PayableAmount,Expenses) Values (" & Id & ",#" & Format(LastMonth, "yyyy/MM/dd") & "#," & Id & ",'PATIENT " & Id & "',0,0,500,0,500,0)")
+        Next
+        Main.ToolStripMenuItem1.PerformClick()
+        Dim f As frmStaffExpensesMaster = Forms.frmStaffExpensesMaster
+        CType(Find(f, "dtpMonth"), DateTimePicker).Value = LastMonth
+        Click(f, "btnsave")
+        Assert.Contains("Please Enter Expenses", Messages)
+        Put(f, "txtExpenses", "3000", "txtRemarks", "salaries")
+        Click(f, "btnsave")
+        Assert.Equal({Format(LastMonth, "MMMM yyyy"), "3000", "salaries"}, Row("Select Format(MonthName,'MMMM yyyy'),Expenses,Remarks From MstStaffExpenses"))
+        ' Report > Reports > Commission Report, with the staff expenses among its fields.
+        Main.CommissionReportToolStripMenuItem2.PerformClick()
+        Application.DoEvents()
+        Dim Config As frmReportConfiguration = Application.OpenForms.OfType(Of frmReportConfiguration).Single()
+        Config.btnAddView.PerformClick()
+        For Each Text As String In {"Staff Share", "Staff Share"}
+            Config.txtTitle.Text = Text
+            Fire(Config, "txtTitle_KeyPress", Config.txtTitle, New KeyPressEventArgs(Chr(13)))
+        Next
+        For Each Field As String In {"PatientName", "Commission", "StaffExpenses"}
+            Config.dgvPatient.CurrentCell = Config.dgvPatient.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PFieldName").Value) = Field).Cells("PFieldName")
+            Fire(Config, "dgvPatient_KeyDown", Config.dgvPatient, New KeyEventArgs(Keys.Enter))
+        Next
+        Click(Config, "btnSave")
+        Click(Config, "btnShow")
+        Dim Data As DataTable = Forms.frmRDLC.rv.LocalReport.DataSources.Single().Value
+        Assert.Equal({"1000", "1000", "1000"}, Data.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("StaffExpenses"))).ToArray())
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub TaxMasterAddsATaxAndABooksTaxLineThatThePurchaseWorksOut()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstItem (ItemId,ItemCode,ItemName,Unit,Rate,RatePer,GST,IsActive) Values (1,'G1','GLOVES','BOX',50,'Q',0,1)")
+        ExecuteNonQuery("Insert Into MstAccount (AccountId,AccountName,GroupId,AcType,IsActive) Values (200001,'MAIN SUPPLIER',100005,'OTH',1)")
+        Main.TaxMasterToolStripMenuItem.PerformClick()
+        Dim f As frmCollectionmanMaster = Main.MdiChildren.OfType(Of frmCollectionmanMaster).Single(Function(x) x.Text = "Tax Master")
+        Click(f, "btnsave")
+        Assert.Contains("Please Enter Tax Name", Messages)
+        Put(f, "txtName", "VAT", "txtCatagory", "STATE")
+        Click(f, "btnsave")
+        Assert.Equal({"1", "VAT", "STATE"}, Row("Select TaxId,TaxName,Catagory From MstTax"))
+        ' The tax picked from the list becomes the purchase book's line: 5 % of the gross, added.
+        Pick(f, "dgv1", "TaxName", "VAT", "dgv1_DoubleClick", NoArgs)
+        Put(f, "cmbBook", "Purchase Account", "txtTaxCode", "VAT", "txtPercentage", "5")
+        Click(f, "btnAddLine")
+        Assert.Equal({"100002", "1", "VAT", "1", "+", "5", "[GAMT]"}, Row("Select BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula From MstTaxSetting"))
+        Dim p As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        LineItem(p, 0, "GLOVES")
+        LineValue(p, 0, "Quantity", "10")
+        Assert.Equal({"500.00", "525.00"}, {p.txtGross.Text, p.txtNet.Text})
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub OtherMastersRefuseADuplicate()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (1,'RAMESH SHAH',1)")
