@@ -81,6 +81,9 @@ Partial Public Class frmTestResultEntry
                     e.Cancel = True
                     NewLabGenerated = False
                     Call btnSave_Click(Me, EventArgs.Empty)
+                    ' A save refused on its checks leaves both flags set, so the next save still
+                    ' writes the tests.
+                    If QuitFromSave Then Exit Select
                     AskForResultSave = False
                     ' When the save produced a new lab number, the patient flag is left set, so a
                     ' later close still asks to save.

@@ -138,6 +138,24 @@ Public Class PatientEntryTests
     End Sub
 
     <Fact>
+    Public Sub SaveRefusedOnClosingLeavesTheTestsToTheNextSave()
+        Dim f As frmTestResultEntry = OpenEntry()
+        NewPatient(f)
+        f.gridDoctor.TextBox1.Text = ""
+        f.Controls.Find("txtDoctor", True)(0).Text = ""
+        ' Closing asks to save (answered Yes); the save is refused for the missing reference and the entry stays open.
+        f.btnClose.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Select Reference By Name", Messages)
+        f.gridDoctor.TextBox1.Text = "DR SHARMA"
+        f.Controls.Find("txtDoctor", True)(0).Text = "DR SHARMA"
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Contains("Data Inserted Successfully", Messages)
+        Assert.Equal(4, CInt(ExecuteScalar("Select Count(*) From TrnTestSub Where PatientId=1 And TestId>0")))
+    End Sub
+
+    <Fact>
     Public Sub ChargeDiscountServiceChargeAdvanceGiveTheDue()
         Dim f As frmTestResultEntry = OpenEntry()
         NewPatient(f)
