@@ -59,13 +59,6 @@ Public Class FrmMail
         Return Hex.ToString
     End Function
 
-    Private Sub AddParameter(ByVal c As Common.DbCommand, ByVal Name As String, ByVal Value As Object)
-        Dim p As Common.DbParameter = c.CreateParameter()
-        p.ParameterName = Name
-        p.Value = Value
-        c.Parameters.Add(p)
-    End Sub
-
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub

@@ -198,7 +198,8 @@ Module Module1
         Return IIf(Common = 1, GlobalHost, Environment.MachineName)
     End Function
 
-    Private Sub AddParameter(ByVal c As DbCommand, ByVal Name As String, ByVal Value As Object)
+    ''' <summary>Adds a named parameter with its value to a command (the masters' and the mail setting's new SQL).</summary>
+    Public Sub AddParameter(ByVal c As DbCommand, ByVal Name As String, ByVal Value As Object)
         Dim p As DbParameter = c.CreateParameter()
         p.ParameterName = Name
         p.Value = Value

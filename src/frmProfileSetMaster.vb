@@ -168,13 +168,6 @@ Public Class frmProfileSetMaster
         End Try
     End Sub
 
-    Private Sub AddParameter(ByVal c As Object, ByVal Name As String, ByVal Value As Object)
-        Dim p As Common.DbParameter = c.CreateParameter()
-        p.ParameterName = Name
-        p.Value = Value
-        c.Parameters.Add(p)
-    End Sub
-
     Private Sub findrecord()
         adp = DataAdapter("Select CatagorySetId,CatagorySetName,PrintingName,Cost From MstCatagorySet Order By CatagorySetName")
         Lstds = New DataSet

@@ -114,13 +114,6 @@ Public Class frmStaffExpensesMaster
         End Try
     End Sub
 
-    Private Sub AddParameter(ByVal c As Object, ByVal Name As String, ByVal Value As Object)
-        Dim p As Common.DbParameter = c.CreateParameter()
-        p.ParameterName = Name
-        p.Value = Value
-        c.Parameters.Add(p)
-    End Sub
-
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         findrecord()
     End Sub
