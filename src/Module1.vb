@@ -123,8 +123,8 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Next free number of a key field. References under 10 ('Self' among them) and tests up to 10
-    ''' are the program's own, so the first reference a user makes is 10 and the first test 11.
+    ''' Next free number of a key field. References under 10 and tests up to 10 are the program's own,
+    ''' so the first test a user makes is 11; 'Self' is reference 10, where Patient Entry finds it.
     ''' </summary>
     Public Function Get_Id(ByVal Table As String, ByVal Field As String) As Integer
         Dim Reserved As Integer = IIf(Table = "MstDoctor", 9, IIf(Table = "MstTest", 10, 0))

@@ -8,10 +8,10 @@ Public Class DataStoreTests
 
     Public Sub New()
         FreshDatabase()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType) Values (10,'Shah','D')")
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType) Values (11,'City Clinic','O')")
-        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,EntDate,PayableAmount,DueAmount) Values (1,7,'Asha',10,#2026/03/07#,500,0)")
-        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,EntDate,PayableAmount,DueAmount) Values (2,8,'Ravi',11,#2026/03/09#,250.5,100)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType) Values (20,'Shah','D')")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType) Values (21,'City Clinic','O')")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,EntDate,PayableAmount,DueAmount) Values (1,7,'Asha',20,#2026/03/07#,500,0)")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,EntDate,PayableAmount,DueAmount) Values (2,8,'Ravi',21,#2026/03/09#,250.5,100)")
     End Sub
 
     <Fact>

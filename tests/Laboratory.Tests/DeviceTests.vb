@@ -189,13 +189,13 @@ Public Class DeviceTests
     ''' </summary>
     Private Sub SavedPatient(ByVal Results As Boolean)
         Dim Today As String = "#" & Format(Date.Today, "yyyy/MM/dd") & "#"
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,MobileNo) Values (10,'Mehta','5550002222')")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,MobileNo) Values (20,'Mehta','5550002222')")
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName) Values (1,'CBC','Complete Blood Count')")
         ExecuteNonQuery("Insert Into MstTest (TestId,TestCode,TestName,PrintingName,NorT,HematologyAnalyser,HematologyInteger,HematologyDecimal,SendSMS,SMSText) Values (11,'WBC','WBC Count','WBC Count','N','WBC',0,1,False,'')")
         ExecuteNonQuery("Insert Into MstTest (TestId,TestCode,TestName,PrintingName,NorT,HematologyAnalyser,HematologyInteger,HematologyDecimal,SendSMS,SMSText) Values (12,'HGB','Haemoglobin','Haemoglobin','N','HGB',0,1,False,'')")
         ' What the test master saves with a test: for both sexes, no ranges.
         ExecuteNonQuery("Update MstTest Set TestFor='B',AgeRange=0,AgeFrom=0,AgeTo=0,Cost=0,DefaultValuePaste=0,DefaultValue='',Remarks='',TextRange='',GoToNext=0,ResultInteger=0,ResultDecimal=1,AbNormal=0,Compulsory=0,UnitIfNumeric=0,IsSubGroup='N',PrintInReport=1,Formula='',HematologyCalculation='',CValidation=0,MValidation=0,FValidation=0,CNormalRange='',MNormalRange='',FNormalRange='',CLowerRange=0,CUpperRange=0,MLowerRange=0,MUpperRange=0,FLowerRange=0,FUpperRange=0,CMinRange=0,CMaxRange=0,MMinRange=0,MMaxRange=0,FMinRange=0,FMaxRange=0")
-        ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,CaseNo,PatientName,MobNo,Age,AgeType,Gender,DoctorId,PayableAmount,Advance,Discount,DueAmount,InvoiceNo) Values (1," & Today & ",1,'Asha Rao','5551234567',30,'Y','F',10,100,0,0,100,0)")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,CaseNo,PatientName,MobNo,Age,AgeType,Gender,DoctorId,PayableAmount,Advance,Discount,DueAmount,InvoiceNo) Values (1," & Today & ",1,'Asha Rao','5551234567',30,'Y','F',20,100,0,0,100,0)")
         ExecuteNonQuery("Insert Into TrnTest (PatientId,EntDate) Values (1," & Today & ")")
         ExecuteNonQuery("Insert Into TrnTestSub (PatientId,Sr,CatagoryId,TestGroupId,Revision,TestId,Result) Values (1,1,1,0,0,0,'')")
         ExecuteNonQuery("Insert Into TrnTestSub (PatientId,Sr,CatagoryId,TestGroupId,Revision,TestId,Result) Values (1,2,1,1,0,11,'" & If(Results, "6.5", "") & "')")

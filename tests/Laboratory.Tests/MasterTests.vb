@@ -156,7 +156,7 @@ Public Class MasterTests
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (1,'CBC PROFILE','HAEMATOLOGY',300,1)")
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (2,'SUGAR','BIOCHEMISTRY',100,1)")
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (20,'DR SHARMA','D',0,1)")
         Set_Setting("ReportSaveButton", "SavePrint", "S", 1, 0)
         Main.ProfileSToolStripMenuItem.PerformClick()
         Dim f As frmProfileSetMaster = Forms.frmProfileSetMaster
@@ -336,8 +336,8 @@ Public Class MasterTests
         Put(Forms.frmDoctorMaster, "txtDoctorName", "ramesh shah", "txtDegree", "MD", "txtMobileNo", "9811100000", "txtCommission", "10")
         Click(Forms.frmDoctorMaster, "btnsave")
         Assert.Contains("Data Inserted Successfully", Messages)
-        Assert.Equal({"RAMESH SHAH", "D", "MD", "9811100000", "10"}, Row("Select DoctorName,ReferenceType,Degree,MobileNo,Commission From MstDoctor Where DoctorId>=10"))
-        Assert.Equal(1, Count("MstDoctor Where IsActive=True"))
+        Assert.Equal({"RAMESH SHAH", "D", "MD", "9811100000", "10"}, Row("Select DoctorName,ReferenceType,Degree,MobileNo,Commission From MstDoctor Where DoctorId>10"))
+        Assert.Equal(2, Count("MstDoctor Where IsActive=True"))
         LogOff()
     End Sub
 
@@ -426,7 +426,7 @@ Public Class MasterTests
     <Fact>
     Public Sub CollectionmanMasterAddsCollectionmenPickedInPatientEntry()
         Dim Main As mdiParent1 = SignedIn()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (20,'DR SHARMA','D',0,1)")
         Main.CollectionmanMasterToolStripMenuItem.PerformClick()
         Dim f As frmCollectionmanMaster = Forms.frmCollectionmanMaster
         Click(f, "btnsave")
@@ -518,7 +518,7 @@ Public Class MasterTests
     <Fact>
     Public Sub OtherMastersRefuseADuplicate()
         Dim Main As mdiParent1 = SignedIn()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (10,'RAMESH SHAH',1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (20,'RAMESH SHAH',1)")
         ExecuteNonQuery("Insert Into MstUser (CdUser,NmUser,Pwd,UserTy) Values (2,'TECH','x','User')")
         ExecuteNonQuery("Insert Into MstItem (ItemId,ItemCode,ItemName,IsActive) Values (1,'G1','GLOVES',1)")
         ExecuteNonQuery("Insert Into MstLab (LabId,LabName,CaseNoSeries) Values (9,'CITY BRANCH',2)")
@@ -550,9 +550,9 @@ Public Class MasterTests
     <Fact>
     Public Sub OtherMastersRefuseToDeleteARowInUse()
         Dim Main As mdiParent1 = SignedIn()
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (10,'RAMESH SHAH',1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,IsActive) Values (20,'RAMESH SHAH',1)")
         ExecuteNonQuery("Insert Into MstLab (LabId,LabName,CaseNoSeries) Values (9,'CITY BRANCH',2)")
-        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId) Values (1,1,'Asha Rao',0,10,9)")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId) Values (1,1,'Asha Rao',0,20,9)")
         ExecuteNonQuery("Insert Into MstItem (ItemId,ItemCode,ItemName,IsActive) Values (1,'G1','GLOVES',1)")
         ExecuteNonQuery("Insert Into MstAccount (AccountId,AccountName,GroupId,IsActive) Values (200001,'MAIN SUPPLIER',100005,1)")
         ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BookId,PartyId) Values ('PUR',1,1,100002,200001)")
@@ -572,7 +572,7 @@ Public Class MasterTests
         Main.AccountMasterToolStripMenuItem.PerformClick()
         Pick(Forms.frmAccountMaster, "dgv1", "AccountName", "MAIN SUPPLIER", "dgv1_DoubleClick", NoArgs)
         Click(Forms.frmAccountMaster, "btnDelete")
-        Assert.Equal(1, Count("MstDoctor Where DoctorId=10"))
+        Assert.Equal(1, Count("MstDoctor Where DoctorId=20"))
         Assert.Equal(1, Count("MstLab Where LabId=9"))
         Assert.Equal(1, Count("MstItem"))
         Assert.Equal(1, Count("MstAccount Where AccountId=200001"))
