@@ -296,8 +296,7 @@ Partial Public Class frmTestResultEntry
             " A.PatientId=" & Val(SelectivePrintPatientId)
         rd = ExecuteReader(sql)
         ' Bio-chemistry profiles are listed with SkipRow False and back colour "1". All other
-        ' profiles are listed with SkipRow True. The Boolean values become "True" or "False"
-        ' strings in the row array.
+        ' profiles are listed with SkipRow True, the tick the Chk1 column shows.
         SetBackColor = "0" : SkipRow = True : BioChemistryExist = False
         Do While rd.Read
             ' Both spellings of true are accepted because the Access backend stores true as -1 and
@@ -307,14 +306,14 @@ Partial Public Class frmTestResultEntry
             Else
                 SkipRow = True : SetBackColor = "0"
             End If
-            Dim Dtr() As String = {SkipRow, rd.Item("CatagoryId"), rd.Item("CatagoryName"), SetBackColor}
+            Dim Dtr() As Object = {SkipRow, rd.Item("CatagoryId"), rd.Item("CatagoryName"), SetBackColor}
             dgvPrint.Rows.Add(Dtr)
         Loop
         rd.Close()
         ' A single combined "Bio - Chemistry" row with id "000000" is added only when at least one
         ' bio-chemistry profile was found.
         If BioChemistryExist Then
-            Dim Dtr() As String = {True, "000000", "Bio - Chemistry", "0"}
+            Dim Dtr() As Object = {True, "000000", "Bio - Chemistry", "0"}
             dgvPrint.Rows.Add(Dtr)
         End If
 

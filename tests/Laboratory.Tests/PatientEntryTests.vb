@@ -40,7 +40,7 @@ Public Class PatientEntryTests
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Commission,Discount,IsActive) Values (2,'SUGAR','BIOCHEMISTRY',100,80,150,10,10,0,1)")
         ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,1,1,0)")
         ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,2,2,0)")
-        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (10,'DR SHARMA','D',0,1)")
+        ExecuteNonQuery("Insert Into MstDoctor (DoctorId,DoctorName,ReferenceType,Commission,IsActive) Values (20,'DR SHARMA','D',0,1)")
         Set_Setting("ReportSaveButton", "SavePrint", "S", 1, 0)
         Forms.mdiParent1.TestResultEntryVedicToolStripMenuItem.PerformClick()
         Application.DoEvents()
@@ -107,7 +107,7 @@ Public Class PatientEntryTests
         Application.DoEvents()
 
         Assert.Contains("Data Inserted Successfully", Messages)
-        Assert.Equal("RAMESH KUMAR|35|M|9876543210|10", Patient("PatientName & '|' & Age & '|' & Gender & '|' & MobNo & '|' & DoctorId"))
+        Assert.Equal("RAMESH KUMAR|35|M|9876543210|20", Patient("PatientName & '|' & Age & '|' & Gender & '|' & MobNo & '|' & DoctorId"))
         Assert.Equal("400|400|100|300|60", Patient("Cost & '|' & PayableAmount & '|' & Advance & '|' & DueAmount & '|' & Expenses"))
         Assert.Equal(400, CInt(ExecuteScalar("Select Sum(Cost) From TrnCharges Where PatientId=1")))
         Assert.Equal(4, CInt(ExecuteScalar("Select Count(*) From TrnTestSub Where PatientId=1 And TestId>0")))
@@ -135,6 +135,42 @@ Public Class PatientEntryTests
         Next
         Assert.Equal(1, CInt(ExecuteScalar("Select Count(*) From MstDoctor Where DoctorName='DR MEHTA'")))
         Assert.Equal(2, CInt(ExecuteScalar("Select Count(*) From MstPatient A Inner Join MstDoctor B On A.DoctorId=B.DoctorId Where B.DoctorName='DR MEHTA'")))
+    End Sub
+
+    <Fact>
+    Public Sub SelfTypedOrPickedIsTheOneSelfOfANewDatabase()
+        Dim f As frmTestResultEntry = OpenEntry()
+        For Each Name As String In {"Self", "SELF", "self"}
+            f.txtPatientName.Text = "PATIENT " & Name
+            Raise(f, "cmbCollectionType_KeyPress", f.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+            f.gridDoctor.TextBox1.Text = Name
+            Pick(f, "SUGAR")
+            f.btnSave.PerformClick()
+            Application.DoEvents()
+        Next
+        f.cmbCaseNo.Text = "1"
+        Raise(f, "cmbCaseNo_KeyPress", f.cmbCaseNo, New KeyPressEventArgs(Chr(13)))
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("10|1", ExecuteScalar("Select Max(DoctorId) & '|' & Count(*) From MstDoctor Where DoctorName='Self'"))
+        Assert.Equal(3, CInt(ExecuteScalar("Select Count(*) From MstPatient Where DoctorId=10")))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPanelTicksAreBooleansThatOneClickTurns()
+        Dim f As frmTestResultEntry = OpenEntry()
+        ExecuteNonQuery("Update MstCatagory Set BioChemistry=True Where CatagoryId=2")
+        NewPatient(f)
+        f.btnPrintReport.PerformClick()
+        Application.DoEvents()
+        Dim Ticks = Function() f.dgvPrint.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Chk1").Value).ToArray()
+        ' CBC PROFILE ticked, SUGAR (bio-chemistry) unticked beside the ticked "Bio - Chemistry" row.
+        Assert.Equal(New Object() {True, False, True}, Ticks())
+        For Each Row As Integer In {0, 2, 1}
+            f.dgvPrint.CurrentCell = f.dgvPrint("Chk1", Row)
+            Raise(f, "dgvPrint_MouseClick", f.dgvPrint, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Next
+        Assert.Equal(New Object() {False, True, False}, Ticks())
     End Sub
 
     <Fact>
