@@ -144,6 +144,8 @@ Module Module1
             Case "MSTTEST" : Users = {"TrnTestSub.TestId", "MstTestGroupSub.TestId"}
             Case "MSTCATAGORY" : Users = {"TrnTestSub.CatagoryId", "MstCatagorySetSub.CatagoryId"}
             Case "MSTACCOUNT", "ACCOUNTMASTER" : Users = {"TrnSalePurchase.PartyId", "TrnSalePurchase.BookId"}
+            Case "MSTCOLLECTIONMAN" : Users = {"MstPatient.CollectionmanId"}
+            Case "MSTTAX" : Users = {"MstTaxSetting.TaxId"}
         End Select
         For Each U As String In Users
             Dim Part As String() = U.Split("."c)

@@ -91,6 +91,11 @@ Public Class frmCollectionmanMaster
         CmdCommit.Connection = ConCommit
         Try
             If lblmode.Text = "DEL" Then
+                If DoesRecordExist(MasterTable, txtId.Text) Then
+                    lblmode.Text = "EDIT" : Trans.Rollback()
+                    MsgBox("Can't Delete, Exist in " & IIf(MasterTable = "MstTax", "Tax Lines", "Patient Entry") & " ! ! ! ")
+                    Exit Sub
+                End If
                 CmdCommit.CommandText = "Delete From " & MasterTable & " Where " & Fld & "Id=@Id"
                 AddParameter(CmdCommit, "@Id", CInt(txtId.Text))
                 CmdCommit.ExecuteNonQuery()

@@ -578,6 +578,39 @@ Public Class MasterTests
         Assert.Equal(1, Count("MstAccount Where AccountId=200001"))
         LogOff()
     End Sub
+
+    <Fact>
+    Public Sub CollectionmanMasterRefusesToDeleteOneAPatientHolds()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstCollectionman (CollectionmanId,CollectionmanName) Values (1,'SURESH')")
+        ExecuteNonQuery("Insert Into MstCollectionman (CollectionmanId,CollectionmanName) Values (2,'MAHESH')")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId,CollectionmanId) Values (1,1,'Kiran Das',0,0,0,2)")
+        Main.CollectionmanMasterToolStripMenuItem.PerformClick()
+        Pick(Forms.frmCollectionmanMaster, "dgv1", "CollectionmanName", "MAHESH", "dgv1_DoubleClick", NoArgs)
+        Click(Forms.frmCollectionmanMaster, "btnDelete")
+        Assert.Contains("Can't Delete, Exist in Patient Entry ! ! ! ", Messages)
+        Pick(Forms.frmCollectionmanMaster, "dgv1", "CollectionmanName", "SURESH", "dgv1_DoubleClick", NoArgs)
+        Click(Forms.frmCollectionmanMaster, "btnDelete")
+        Assert.Equal({"2"}, Column("Select CollectionmanId From MstCollectionman"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub TaxMasterRefusesToDeleteATaxABooksTaxLineHolds()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (1,'VAT')")
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (2,'CESS')")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,1,'CESS',2,'+',10,'[GAMT]',0)")
+        Main.TaxMasterToolStripMenuItem.PerformClick()
+        Dim f As frmCollectionmanMaster = Main.MdiChildren.OfType(Of frmCollectionmanMaster).Single(Function(x) x.Text = "Tax Master")
+        Pick(f, "dgv1", "TaxName", "CESS", "dgv1_DoubleClick", NoArgs)
+        Click(f, "btnDelete")
+        Assert.Contains("Can't Delete, Exist in Tax Lines ! ! ! ", Messages)
+        Pick(f, "dgv1", "TaxName", "VAT", "dgv1_DoubleClick", NoArgs)
+        Click(f, "btnDelete")
+        Assert.Equal({"2"}, Column("Select TaxId From MstTax"))
+        LogOff()
+    End Sub
 #End Region
 
 #Region "Stock entries"
