@@ -151,9 +151,9 @@ Partial Public Class frmSalePurchase
                 ' "None" leaves CalculativeAmount as it was.
                 Select Case dgv.CurrentRow.Cells("RatePer").Value
                     Case "Quantity"
-                        dgv.CurrentRow.Cells("CalculativeAmount").Value = Val(dgv.CurrentRow.Cells("Quantity").Value) * Val(dgv.CurrentRow.Cells("Rate").Value)
+                        dgv.CurrentRow.Cells("CalculativeAmount").Value = Dbl(dgv.CurrentRow.Cells("Quantity").Value) * Dbl(dgv.CurrentRow.Cells("Rate").Value)
                     Case "Pieces"
-                        dgv.CurrentRow.Cells("CalculativeAmount").Value = Val(dgv.CurrentRow.Cells("Pieces").Value) * Val(dgv.CurrentRow.Cells("Rate").Value)
+                        dgv.CurrentRow.Cells("CalculativeAmount").Value = Dbl(dgv.CurrentRow.Cells("Pieces").Value) * Dbl(dgv.CurrentRow.Cells("Rate").Value)
                     Case "None"
                 End Select
             End If

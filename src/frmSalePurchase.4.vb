@@ -125,7 +125,7 @@ Partial Public Class frmSalePurchase
             CmdCommit.Parameters.AddWithValue("@BillNo", txtBillNo.Text)
             CmdCommit.Parameters.AddWithValue("@ChallanNo", txtChallanNo.Text)
             CmdCommit.Parameters.AddWithValue("@Remarks", txtRemarks.Text)
-            CmdCommit.Parameters.AddWithValue("@TotalQuantity", txtQuantity.Text)
+            CmdCommit.Parameters.AddWithValue("@TotalQuantity", Dbl(txtQuantity.Text))
             CmdCommit.Parameters.AddWithValue("@TotalPieces", txtPieces.Text)
             CmdCommit.Parameters.AddWithValue("@Operator01", OPER01)
             CmdCommit.Parameters.AddWithValue("@Operator02", OPER02)
@@ -235,7 +235,7 @@ Partial Public Class frmSalePurchase
                 CmdCommit.Parameters.AddWithValue("@Unit", Convert.ToString(dgvItem.Rows(IROW).Cells("Unit").Value))
                 CmdCommit.Parameters.AddWithValue("@ItemId", dgvItem.Rows(IROW).Cells("ItemId").Value)
                 CmdCommit.Parameters.AddWithValue("@Pieces", dgvItem.Rows(IROW).Cells("Pieces").Value)
-                CmdCommit.Parameters.AddWithValue("@Rate", dgvItem.Rows(IROW).Cells("Rate").Value)
+                CmdCommit.Parameters.AddWithValue("@Rate", Dbl(dgvItem.Rows(IROW).Cells("Rate").Value))
                 CmdCommit.CommandText = "insert into TrnSalePurchaseSub " & _
                                         "(EntType,EntNo,Sr,BillDate,BillNo,ChallanDate,ChallanNO,BookId,PartyId,Operator,ItemId,ItemDescription,Unit,Pieces,Quantity,Rate,RatePer,Amount) " & _
                                         "Values ('" & Me.Tag & "'," & EntNo & "," & IROW & "," & _

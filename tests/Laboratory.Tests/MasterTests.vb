@@ -679,6 +679,27 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseRateOfAThousandOrMoreIsReadWhole()
+        Dim Main As mdiParent1 = StockMasters()
+        ExecuteNonQuery("Update MstItem Set GST=0 Where ItemId=1")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        LineItem(f, 0, "GLOVES")
+        LineValue(f, 0, "Quantity", "2")
+        LineValue(f, 0, "Rate", "1234.40")
+        Dim Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Assert.Equal({"1,234.40", "2,468.80", "2,468.80", "2,592.24"}, {CStr(f.dgvItem.Rows(0).Cells("Rate").Value), CDbl(f.dgvItem.Rows(0).Cells("Amount").Value).ToString("N2", Inv), f.txtGross.Text, f.txtNet.Text})
+        Click(f, "btnSave")
+        Assert.Equal({"2", "1234.4", "2468.8"}, Row("Select Quantity,Rate,Amount From TrnSalePurchaseSub Where EntType='PUR'"))
+        Assert.Equal({"2", "2468.8", "123.44", "2592.24"}, Row("Select TotalQuantity,GrossAmount,Amount01,NetAmount From TrnSalePurchase Where EntType='PUR'"))
+        Assert.Equal({"2592.24", "2592.24"}, Column("Select DebitAmount+CreditAmount From TrnLedger Where EntType='PUR' Order By Sr"))
+        Click(f, "btnSearch")
+        Click(f, "btnSearch1")
+        Fire(f, "dgvSearch_MouseDoubleClick", f.dgvSearch, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Assert.Equal({"1,234.40", "2,468.80", "2,592.24"}, {"Rate", "Amount"}.Select(Function(c) CDbl(f.dgvItem.Rows(0).Cells(c).Value).ToString("N2", Inv)).Concat({CDbl(f.txtNet.Text).ToString("N2", Inv)}).ToArray())
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub LineDiscountAndTaxAndTheBooksTaxFormulasMakeTheNet()
         Dim Main As mdiParent1 = StockMasters()
         ' A discount of 2% off the gross, and a surcharge of 10% on the VAT line above it.
