@@ -578,6 +578,39 @@ Public Class MasterTests
         Assert.Equal(1, Count("MstAccount Where AccountId=200001"))
         LogOff()
     End Sub
+
+    <Fact>
+    Public Sub CollectionmanMasterRefusesToDeleteOneAPatientHolds()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstCollectionman (CollectionmanId,CollectionmanName) Values (1,'SURESH')")
+        ExecuteNonQuery("Insert Into MstCollectionman (CollectionmanId,CollectionmanName) Values (2,'MAHESH')")
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,CaseNo,PatientName,DoctorId,DoctorId2,LabId,CollectionmanId) Values (1,1,'Kiran Das',0,0,0,2)")
+        Main.CollectionmanMasterToolStripMenuItem.PerformClick()
+        Pick(Forms.frmCollectionmanMaster, "dgv1", "CollectionmanName", "MAHESH", "dgv1_DoubleClick", NoArgs)
+        Click(Forms.frmCollectionmanMaster, "btnDelete")
+        Assert.Contains("Can't Delete, Exist in Patient Entry ! ! ! ", Messages)
+        Pick(Forms.frmCollectionmanMaster, "dgv1", "CollectionmanName", "SURESH", "dgv1_DoubleClick", NoArgs)
+        Click(Forms.frmCollectionmanMaster, "btnDelete")
+        Assert.Equal({"2"}, Column("Select CollectionmanId From MstCollectionman"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub TaxMasterRefusesToDeleteATaxABooksTaxLineHolds()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (1,'VAT')")
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (2,'CESS')")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,1,'CESS',2,'+',10,'[GAMT]',0)")
+        Main.TaxMasterToolStripMenuItem.PerformClick()
+        Dim f As frmCollectionmanMaster = Main.MdiChildren.OfType(Of frmCollectionmanMaster).Single(Function(x) x.Text = "Tax Master")
+        Pick(f, "dgv1", "TaxName", "CESS", "dgv1_DoubleClick", NoArgs)
+        Click(f, "btnDelete")
+        Assert.Contains("Can't Delete, Exist in Tax Lines ! ! ! ", Messages)
+        Pick(f, "dgv1", "TaxName", "VAT", "dgv1_DoubleClick", NoArgs)
+        Click(f, "btnDelete")
+        Assert.Equal({"2"}, Column("Select TaxId From MstTax"))
+        LogOff()
+    End Sub
 #End Region
 
 #Region "Stock entries"
@@ -642,6 +675,27 @@ Public Class MasterTests
         Assert.Equal({"1000", "50", "1050"}, Row("Select GrossAmount,Amount01,NetAmount From TrnSalePurchase Where EntType='PUR'"))
         Assert.Equal(1, Count("TrnSalePurchaseSub"))
         Assert.Equal("1050", Row("Select CreditAmount From TrnLedger Where EntType='PUR' And Sr=2")(0))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseRateOfAThousandOrMoreIsReadWhole()
+        Dim Main As mdiParent1 = StockMasters()
+        ExecuteNonQuery("Update MstItem Set GST=0 Where ItemId=1")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        LineItem(f, 0, "GLOVES")
+        LineValue(f, 0, "Quantity", "2")
+        LineValue(f, 0, "Rate", "1234.40")
+        Dim Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Assert.Equal({"1,234.40", "2,468.80", "2,468.80", "2,592.24"}, {CStr(f.dgvItem.Rows(0).Cells("Rate").Value), CDbl(f.dgvItem.Rows(0).Cells("Amount").Value).ToString("N2", Inv), f.txtGross.Text, f.txtNet.Text})
+        Click(f, "btnSave")
+        Assert.Equal({"2", "1234.4", "2468.8"}, Row("Select Quantity,Rate,Amount From TrnSalePurchaseSub Where EntType='PUR'"))
+        Assert.Equal({"2", "2468.8", "123.44", "2592.24"}, Row("Select TotalQuantity,GrossAmount,Amount01,NetAmount From TrnSalePurchase Where EntType='PUR'"))
+        Assert.Equal({"2592.24", "2592.24"}, Column("Select DebitAmount+CreditAmount From TrnLedger Where EntType='PUR' Order By Sr"))
+        Click(f, "btnSearch")
+        Click(f, "btnSearch1")
+        Fire(f, "dgvSearch_MouseDoubleClick", f.dgvSearch, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Assert.Equal({"1,234.40", "2,468.80", "2,592.24"}, {"Rate", "Amount"}.Select(Function(c) CDbl(f.dgvItem.Rows(0).Cells(c).Value).ToString("N2", Inv)).Concat({CDbl(f.txtNet.Text).ToString("N2", Inv)}).ToArray())
         LogOff()
     End Sub
 
