@@ -132,14 +132,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
         ''' lines wrapped. No layout of the report is rebuilt.
         ''' </summary>
         Private Shared Sub WritePdf(path As String, text As String)
-            Const PerLine As Integer = 128, PerPage As Integer = 90
-            Dim lines As New List(Of String)
-            For Each l As String In text.Replace(vbTab, " | ").Split(New String() {vbCrLf}, StringSplitOptions.None)
-                Do
-                    lines.Add(l.Substring(0, Math.Min(PerLine, l.Length)))
-                    l = l.Substring(Math.Min(PerLine, l.Length))
-                Loop While l.Length > 0
-            Next
+            Const PerPage As Integer = 90
+            Dim lines As List(Of String) = PageLines(text)
             Dim pages As Integer = Math.Max(1, (lines.Count + PerPage - 1) \ PerPage)
             Dim objs As New List(Of String) From {
                 "<< /Type /Catalog /Pages 2 0 R >>",
@@ -176,11 +170,25 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Using
         End Sub
 
-        ''' <summary>Prints the report's text; the page range is not applied.</summary>
+        Private Const PerLine As Integer = 128
+
+        ''' <summary>The text's lines as the export and the print lay them out: tabs shown as " | ", lines wrapped at PerLine.</summary>
+        Private Shared Function PageLines(text As String) As List(Of String)
+            Dim lines As New List(Of String)
+            For Each l As String In text.Replace(vbTab, " | ").Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+                Do
+                    lines.Add(l.Substring(0, Math.Min(PerLine, l.Length)))
+                    l = l.Substring(Math.Min(PerLine, l.Length))
+                Loop While l.Length > 0
+            Next
+            Return lines
+        End Function
+
+        ''' <summary>Prints the report's text laid out as the export does, PerLine characters across the margins; the page range is not applied.</summary>
         Public Overridable Sub PrintToPrinter(nCopies As Integer, collated As Boolean, startPageN As Integer, endPageN As Integer)
-            Dim lines As String() = AsText().Split(New String() {vbCrLf}, StringSplitOptions.None)
+            Dim lines As List(Of String) = PageLines(AsText())
             Dim at As Integer = 0
-            Using doc As New Printing.PrintDocument, f As New Font(FontFamily.GenericMonospace, 9)
+            Using doc As New Printing.PrintDocument
                 doc.DocumentName = Title()
                 PrintOptions.CopyTo(doc.PrinterSettings, doc.DefaultPageSettings)
                 doc.PrinterSettings.Copies = CShort(Math.Max(1, nCopies))
@@ -188,13 +196,18 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 AddHandler doc.BeginPrint, Sub(s, e) at = 0
                 AddHandler doc.PrintPage,
                     Sub(s, e)
-                        Dim y As Single = e.MarginBounds.Top
-                        Dim h As Single = f.GetHeight(e.Graphics)
-                        Do While at < lines.Length AndAlso y + h <= e.MarginBounds.Bottom
-                            e.Graphics.DrawString(lines(at), f, Brushes.Black, e.MarginBounds.Left, y)
-                            y += h : at += 1
-                        Loop
-                        e.HasMorePages = at < lines.Length
+                        ' libgdiplus sets text on a printer's page in points, where the margins are in hundredths of an inch.
+                        e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+                        ' PerLine letters fit across the margins: a monospace letter is 0.6 of the font's size wide, rounded to whole hundredths.
+                        Using f As New Font(FontFamily.GenericMonospace, (e.MarginBounds.Width \ PerLine) * 1.2F)
+                            Dim y As Single = e.MarginBounds.Top
+                            Dim h As Single = f.GetHeight(e.Graphics)
+                            Do While at < lines.Count AndAlso y + h <= e.MarginBounds.Bottom
+                                e.Graphics.DrawString(lines(at), f, Brushes.Black, e.MarginBounds.Left, y)
+                                y += h : at += 1
+                            Loop
+                        End Using
+                        e.HasMorePages = at < lines.Count
                     End Sub
                 doc.Print()
             End Using

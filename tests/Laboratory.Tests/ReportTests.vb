@@ -182,6 +182,25 @@ Public Class ReportTests
     ''' </summary>
     <Fact>
     Public Sub ReportPrintedFromTheCollectionPanelLandsAtThePrinter()
+        Assert.Contains("Ravi Kumar", PrintedFromThePanel("Ravi Kumar"))
+        LogOff()
+    End Sub
+
+    ''' <summary>The printed report holds each result, though it stands at the right end of a long row.</summary>
+    <Fact>
+    Public Sub ReportPrintedHoldsThePatientsResults()
+        Dim Printed As String = PrintedFromThePanel("Ravi Kumar").Replace(vbLf, "")
+        For Each Result As String In {"11.2", "7000", "60", "25"}
+            Assert.Matches("\|\s*" & Regex.Escape(Result) & "\s*\|", Printed)
+        Next
+        LogOff()
+    End Sub
+
+    ''' <summary>
+    ''' Turns preview off, signs in again and presses Print Report on the patient's row of the
+    ''' collection panel; returns the text of the PDFs the printer stand-in writes in ~/PDF.
+    ''' </summary>
+    Private Shared Function PrintedFromThePanel(ByVal Name As String) As String
         Dim Main As mdiParent1 = Start()
         Main.ApplicationToolStripMenuItem.PerformClick()
         Pump()
@@ -194,17 +213,16 @@ Public Class ReportTests
         Dim Folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(Folder)
         Dim Before As String() = Directory.GetFiles(Folder)
-        Main.dgvCollection.CurrentCell = Main.dgvCollection.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PatientName").Value) = "Ravi Kumar").Cells("PatientName")
+        Main.dgvCollection.CurrentCell = Main.dgvCollection.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("PatientName").Value) = Name).Cells("PatientName")
         Main.PrintReportToolStripMenuItem.PerformClick()
         Dim Printed As String = ""
         Dim Until As Date = Now.AddSeconds(30)
-        Do While Not Printed.Contains("Ravi Kumar") AndAlso Now < Until
+        Do While Not Printed.Contains(Name) AndAlso Now < Until
             Pump(500)
             Printed = String.Join(vbLf, Directory.GetFiles(Folder).Except(Before).Select(AddressOf PdfText))
         Loop
-        Assert.Contains("Ravi Kumar", Printed)
-        LogOff()
-    End Sub
+        Return Printed
+    End Function
 
     ''' <summary>The text of a PDF, by poppler's pdftotext.</summary>
     Private Shared Function PdfText(ByVal FileName As String) As String
