@@ -178,29 +178,12 @@ Public Class ReportTests
 
     ''' <summary>
     ''' Without preview, Print Report on the collection panel prints the report straight away; the
-    ''' printer stand-in (CUPS-PDF) writes the job as a PDF in the user's ~/PDF.
+    ''' printer stand-in (CUPS-PDF) writes the job as a PDF in the user's ~/PDF. It holds each result,
+    ''' though it stands at the right end of a long row.
     ''' </summary>
     <Fact>
-    Public Sub ReportPrintedFromTheCollectionPanelLandsAtThePrinter()
-        Assert.Contains("Ravi Kumar", PrintedFromThePanel("Ravi Kumar"))
-        LogOff()
-    End Sub
-
-    ''' <summary>The printed report holds each result, though it stands at the right end of a long row.</summary>
-    <Fact>
-    Public Sub ReportPrintedHoldsThePatientsResults()
-        Dim Printed As String = PrintedFromThePanel("Ravi Kumar").Replace(vbLf, "")
-        For Each Result As String In {"11.2", "7000", "60", "25"}
-            Assert.Matches("\|\s*" & Regex.Escape(Result) & "\s*\|", Printed)
-        Next
-        LogOff()
-    End Sub
-
-    ''' <summary>
-    ''' Turns preview off, signs in again and presses Print Report on the patient's row of the
-    ''' collection panel; returns the text of the PDFs the printer stand-in writes in ~/PDF.
-    ''' </summary>
-    Private Shared Function PrintedFromThePanel(ByVal Name As String) As String
+    Public Sub ReportPrintedFromTheCollectionPanelLandsAtThePrinterWithItsResults()
+        Dim Name As String = "Ravi Kumar"
         Dim Main As mdiParent1 = Start()
         Main.ApplicationToolStripMenuItem.PerformClick()
         Pump()
@@ -221,8 +204,12 @@ Public Class ReportTests
             Pump(500)
             Printed = String.Join(vbLf, Directory.GetFiles(Folder).Except(Before).Select(AddressOf PdfText))
         Loop
-        Return Printed
-    End Function
+        Assert.Contains(Name, Printed)
+        For Each Result As String In {"11.2", "7000", "60", "25"}
+            Assert.Matches("\|\s*" & Regex.Escape(Result) & "\s*\|", Printed.Replace(vbLf, ""))
+        Next
+        LogOff()
+    End Sub
 
     ''' <summary>The text of a PDF, by poppler's pdftotext.</summary>
     Private Shared Function PdfText(ByVal FileName As String) As String
