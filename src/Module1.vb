@@ -143,6 +143,7 @@ Module Module1
             Case "MSTLAB" : Users = {"MstPatient.LabId"}
             Case "MSTTEST" : Users = {"TrnTestSub.TestId", "MstTestGroupSub.TestId"}
             Case "MSTCATAGORY" : Users = {"TrnTestSub.CatagoryId", "MstCatagorySetSub.CatagoryId"}
+            Case "MSTCATAGORYSET" : Users = {"TrnTestSub.CatagorySetId"}
             Case "MSTACCOUNT", "ACCOUNTMASTER" : Users = {"TrnSalePurchase.PartyId", "TrnSalePurchase.BookId"}
             Case "MSTCOLLECTIONMAN" : Users = {"MstPatient.CollectionmanId"}
             Case "MSTTAX" : Users = {"MstTaxSetting.TaxId"}
@@ -198,6 +199,30 @@ Module Module1
 
     Private Function SettingHost(ByVal Common As Integer) As String
         Return IIf(Common = 1, GlobalHost, Environment.MachineName)
+    End Function
+
+    ''' <summary>
+    ''' A command on cn whose values go in as parameters: the i-th @name in the text takes Values(i), so each
+    ''' name is used once (Jet binds them by position).
+    ''' </summary>
+    Public Function Qry(ByVal Query As String, ByVal ParamArray Values() As Object) As DbCommand
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        Dim c As DbCommand = cn.CreateCommand()
+        c.CommandText = Query
+        Dim Names As System.Text.RegularExpressions.MatchCollection = System.Text.RegularExpressions.Regex.Matches(Query, "@\w+")
+        For i As Integer = 0 To Values.Length - 1
+            AddParameter(c, Names(i).Value, Values(i))
+        Next
+        Return c
+    End Function
+
+    ''' <summary>The rows of a query whose values go in as parameters, as Qry binds them.</summary>
+    Public Function Tbl(ByVal Query As String, ByVal ParamArray Values() As Object) As DataTable
+        Dim a As DbDataAdapter = factory.CreateDataAdapter()
+        Dim t As New DataTable
+        a.SelectCommand = Qry(Query, Values)
+        a.Fill(t)
+        Return t
     End Function
 
     ''' <summary>Adds a named parameter with its value to a command (the masters' and the mail setting's new SQL).</summary>

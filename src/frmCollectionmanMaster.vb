@@ -64,12 +64,7 @@ Public Class frmCollectionmanMaster
             Exit Sub
         End If
         If lblmode.Text = "INS" Then txtId.Text = 0
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select " & Fld & "Name From " & MasterTable & " Where " & Fld & "Name=@Name And " & Fld & "Id<>@Id"
-        AddParameter(c, "@Name", txtName.Text.Trim)
-        AddParameter(c, "@Id", Val(txtId.Text))
-        If c.ExecuteScalar() IsNot Nothing Then
+        If Qry("Select " & Fld & "Name From " & MasterTable & " Where " & Fld & "Name=@Name And " & Fld & "Id<>@Id", txtName.Text.Trim, Val(txtId.Text)).ExecuteScalar() IsNot Nothing Then
             MsgBox("Duplicate " & Fld & " Name Found")
             txtName.Focus()
             Exit Sub
@@ -175,11 +170,7 @@ Public Class frmCollectionmanMaster
             MsgBox("Access Denied")
             Exit Sub
         End If
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select * From " & MasterTable & " Where " & Fld & "Id=@Id"
-        AddParameter(c, "@Id", id)
-        dr = c.ExecuteReader()
+        dr = Qry("Select * From " & MasterTable & " Where " & Fld & "Id=@Id", id).ExecuteReader()
         If dr.Read Then
             txtId.Text = dr.Item(Fld & "Id").ToString
             txtName.Text = dr.Item(Fld & "Name").ToString
@@ -225,15 +216,7 @@ Public Class frmCollectionmanMaster
 #Region "Tax lines"
     ''' <summary>The chosen book's tax lines in the order the entry works them out.</summary>
     Private Sub cmbBook_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBook.SelectedIndexChanged
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select A.Sr,A.TaxCode,B.TaxName,A.Operator,A.Percentage,A.Formula,A.RoundOff From MstTaxSetting A Left Outer Join MstTax B On A.TaxId=B.TaxId Where A.BookId=@Book Order By A.Sr"
-        AddParameter(c, "@Book", Val(cmbBook.SelectedValue & ""))
-        adp = factory.CreateDataAdapter()
-        adp.SelectCommand = c
-        Dim t As New DataTable
-        adp.Fill(t)
-        dgvTaxSetting.DataSource = t
+        dgvTaxSetting.DataSource = Tbl("Select A.Sr,A.TaxCode,B.TaxName,A.Operator,A.Percentage,A.Formula,A.RoundOff From MstTaxSetting A Left Outer Join MstTax B On A.TaxId=B.TaxId Where A.BookId=@Book Order By A.Sr", Val(cmbBook.SelectedValue & ""))
     End Sub
 
     ''' <summary>
@@ -256,21 +239,9 @@ Public Class frmCollectionmanMaster
             txtTaxCode.Focus()
             Exit Sub
         End If
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select Max(Sr) From MstTaxSetting Where BookId=@Book"
-        AddParameter(c, "@Book", CInt(cmbBook.SelectedValue))
-        Dim Sr As Integer = Val(c.ExecuteScalar() & "") + 1
-        c.CommandText = "Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff,DisplayOrder) Values (@Book,@Sr,@TaxCode,@TaxId,@Operator,@Percentage,@Formula,@RoundOff,@DisplayOrder)"
-        AddParameter(c, "@Sr", Sr)
-        AddParameter(c, "@TaxCode", txtTaxCode.Text.Trim)
-        AddParameter(c, "@TaxId", CInt(txtId.Text))
-        AddParameter(c, "@Operator", cmbOperator.Text)
-        AddParameter(c, "@Percentage", Dbl(txtPercentage.Text))
-        AddParameter(c, "@Formula", txtFormula.Text.Trim)
-        AddParameter(c, "@RoundOff", chkRoundOff.Checked)
-        AddParameter(c, "@DisplayOrder", Sr)
-        c.ExecuteNonQuery()
+        Dim Sr As Integer = Val(Qry("Select Max(Sr) From MstTaxSetting Where BookId=@Book", CInt(cmbBook.SelectedValue)).ExecuteScalar() & "") + 1
+        Qry("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff,DisplayOrder) Values (@Book,@Sr,@TaxCode,@TaxId,@Operator,@Percentage,@Formula,@RoundOff,@DisplayOrder)",
+            CInt(cmbBook.SelectedValue), Sr, txtTaxCode.Text.Trim, CInt(txtId.Text), cmbOperator.Text, Dbl(txtPercentage.Text), txtFormula.Text.Trim, chkRoundOff.Checked, Sr).ExecuteNonQuery()
         txtTaxCode.Text = "" : txtPercentage.Text = ""
         cmbBook_SelectedIndexChanged(cmbBook, EventArgs.Empty)
     End Sub
@@ -278,12 +249,7 @@ Public Class frmCollectionmanMaster
     Private Sub btnRemoveLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveLine.Click
         If dgvTaxSetting.CurrentRow Is Nothing Then Exit Sub
         If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Delete From MstTaxSetting Where BookId=@Book And Sr=@Sr"
-        AddParameter(c, "@Book", CInt(cmbBook.SelectedValue))
-        AddParameter(c, "@Sr", CInt(dgvTaxSetting.CurrentRow.Cells("Sr").Value))
-        c.ExecuteNonQuery()
+        Qry("Delete From MstTaxSetting Where BookId=@Book And Sr=@Sr", CInt(cmbBook.SelectedValue), CInt(dgvTaxSetting.CurrentRow.Cells("Sr").Value)).ExecuteNonQuery()
         cmbBook_SelectedIndexChanged(cmbBook, EventArgs.Empty)
     End Sub
 #End Region

@@ -174,32 +174,6 @@ Partial Public Class frmOPDEntry
         Return {txtCharge, txtDiscPer, txtDiscount, txtServiceChargePer, txtServiceCharge, txtPayableAmount, txtAdvance, txtDueAmount, txtExpenses}
     End Function
 
-    ''' <summary>
-    ''' A command on cn whose values go in as parameters: the i-th @name in the text takes Values(i), so each
-    ''' name is used once (Jet binds them by position).
-    ''' </summary>
-    Private Function Qry(ByVal Query As String, ByVal ParamArray Values() As Object) As DbCommand
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As DbCommand = cn.CreateCommand()
-        c.CommandText = Query
-        Dim Names As System.Text.RegularExpressions.MatchCollection = System.Text.RegularExpressions.Regex.Matches(Query, "@\w+")
-        For i As Integer = 0 To Values.Length - 1
-            Dim p As DbParameter = c.CreateParameter()
-            p.ParameterName = Names(i).Value
-            p.Value = Values(i)
-            c.Parameters.Add(p)
-        Next
-        Return c
-    End Function
-
-    Private Function Tbl(ByVal Query As String, ByVal ParamArray Values() As Object) As DataTable
-        Dim a As DbDataAdapter = factory.CreateDataAdapter()
-        Dim t As New DataTable
-        a.SelectCommand = Qry(Query, Values)
-        a.Fill(t)
-        Return t
-    End Function
-
     Private Function Amt(ByVal Value As Double) As String
         Return Math.Round(Value, 2).ToString(info)
     End Function

@@ -57,12 +57,7 @@ Public Class frmProfileSetMaster
             txtCatagorySetName.Focus()
             Exit Sub
         End If
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select CatagorySetName From MstCatagorySet Where CatagorySetName=@Name And CatagorySetId<>@Id"
-        AddParameter(c, "@Name", txtCatagorySetName.Text.Trim)
-        AddParameter(c, "@Id", Val(txtId.Text))
-        If c.ExecuteScalar() IsNot Nothing Then
+        If Qry("Select CatagorySetName From MstCatagorySet Where CatagorySetName=@Name And CatagorySetId<>@Id", txtCatagorySetName.Text.Trim, Val(txtId.Text)).ExecuteScalar() IsNot Nothing Then
             MsgBox("Duplicate Profile Set Name Found")
             txtCatagorySetName.Focus()
             Exit Sub
@@ -74,17 +69,11 @@ Public Class frmProfileSetMaster
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         lblmode.Text = "DEL"
         ' A patient entry that took the set groups its bill by it, so the set is kept.
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As Common.DbCommand = cn.CreateCommand()
-        c.CommandText = "Select Top 1 CatagorySetId From TrnTestSub Where CatagorySetId=@Id"
-        AddParameter(c, "@Id", Val(txtId.Text))
-        If c.ExecuteScalar() IsNot Nothing Then
+        If DoesRecordExist("MstCatagorySet", Val(txtId.Text)) Then
             MsgBox("Can't Delete, Exist in Patient Entry ! ! ! ")
-            cn.Close()
             lblmode.Text = "EDIT"
             Exit Sub
         End If
-        cn.Close()
         If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then ProcessData() Else lblmode.Text = "EDIT"
     End Sub
 
@@ -196,10 +185,7 @@ Public Class frmProfileSetMaster
             Exit Sub
         End If
         clr()
-        adp = DataAdapter("Select * From MstCatagorySet Where CatagorySetId=@Id")
-        AddParameter(adp.SelectCommand, "@Id", id)
-        Dim t As New DataTable
-        adp.Fill(t)
+        Dim t As DataTable = Tbl("Select * From MstCatagorySet Where CatagorySetId=@Id", id)
         If t.Rows.Count > 0 Then
             With t.Rows(0)
                 txtId.Text = .Item("CatagorySetId").ToString
@@ -217,11 +203,7 @@ Public Class frmProfileSetMaster
             lblmode.Text = "EDIT"
         End If
         ' The set's profiles, in their order, move from the list to pick from into the set's list.
-        adp = DataAdapter("Select CatagoryId From MstCatagorySetSub Where CatagorySetId=@Id Order By Sr")
-        AddParameter(adp.SelectCommand, "@Id", id)
-        t = New DataTable
-        adp.Fill(t)
-        For Each r As DataRow In t.Rows
+        For Each r As DataRow In Tbl("Select CatagoryId From MstCatagorySetSub Where CatagorySetId=@Id Order By Sr", id).Rows
             For Each rw As DataGridViewRow In dgvCatagory.Rows
                 If CInt(rw.Cells("CatagoryId").Value) = CInt(r("CatagoryId")) Then
                     dgvCatagory1.Rows.Add(rw.Cells("CatagoryId").Value, rw.Cells("CatagoryName").Value)

@@ -38,11 +38,7 @@ Public Class frmStaffExpensesMaster
         End If
         ' Another row of the same month is a duplicate; the row's own month is left out.
         If lblmode.Text = "INS" OrElse MonthOf(dtpMonth.Value) <> OldMonth Then
-            If cn.State = ConnectionState.Closed Then cn.Open()
-            Dim c As Common.DbCommand = cn.CreateCommand()
-            c.CommandText = "Select MonthName From MstStaffExpenses Where MonthName=@Month"
-            AddParameter(c, "@Month", MonthOf(dtpMonth.Value))
-            If c.ExecuteScalar() IsNot Nothing Then
+            If Qry("Select MonthName From MstStaffExpenses Where MonthName=@Month", MonthOf(dtpMonth.Value)).ExecuteScalar() IsNot Nothing Then
                 MsgBox("Duplicate Month Found")
                 dtpMonth.Focus()
                 Exit Sub
