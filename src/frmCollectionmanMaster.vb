@@ -248,6 +248,11 @@ Public Class frmCollectionmanMaster
 
     Private Sub btnRemoveLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveLine.Click
         If dgvTaxSetting.CurrentRow Is Nothing Then Exit Sub
+        If Qry("Select Count(*) From TrnSalePurchase A, MstTaxSetting B Where B.BookId=@Book And B.Sr=@Sr And A.BookId=B.BookId And B.TaxId In (A.TaxId01,A.TaxId02,A.TaxId03,A.TaxId04,A.TaxId05,A.TaxId06,A.TaxId07,A.TaxId08,A.TaxId09,A.TaxId10)",
+               CInt(cmbBook.SelectedValue), CInt(dgvTaxSetting.CurrentRow.Cells("Sr").Value)).ExecuteScalar() > 0 Then
+            MsgBox("Can't Delete, Exist in Entry ! ! ! ")
+            Exit Sub
+        End If
         If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Qry("Delete From MstTaxSetting Where BookId=@Book And Sr=@Sr", CInt(cmbBook.SelectedValue), CInt(dgvTaxSetting.CurrentRow.Cells("Sr").Value)).ExecuteNonQuery()
         cmbBook_SelectedIndexChanged(cmbBook, EventArgs.Empty)

@@ -611,6 +611,27 @@ Public Class MasterTests
         Assert.Equal({"2"}, Column("Select TaxId From MstTax"))
         LogOff()
     End Sub
+
+    <Fact>
+    Public Sub TaxMasterKeepsABooksTaxLineASavedBillUses()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (1,'VAT')")
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (2,'CESS')")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,1,'VT',1,'+',5,'[GAMT]',0)")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,2,'CS',2,'+',10,'[VT]',0)")
+        ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BookId,TaxId01,TaxId02) Values ('PUR',1,1,100002,2,0)")
+        Main.TaxMasterToolStripMenuItem.PerformClick()
+        Dim f As frmCollectionmanMaster = Main.MdiChildren.OfType(Of frmCollectionmanMaster).Single(Function(x) x.Text = "Tax Master")
+        Put(f, "cmbBook", "Purchase Account")
+        Dim Lines As DataGridView = Find(f, "dgvTaxSetting")
+        Lines.CurrentCell = Lines.Rows(1).Cells("TaxCode")
+        Click(f, "btnRemoveLine")
+        Assert.Contains("Can't Delete, Exist in Entry ! ! ! ", Messages)
+        Lines.CurrentCell = Lines.Rows(0).Cells("TaxCode")
+        Click(f, "btnRemoveLine")
+        Assert.Equal({"CS"}, Column("Select TaxCode From MstTaxSetting"))
+        LogOff()
+    End Sub
 #End Region
 
 #Region "Stock entries"
