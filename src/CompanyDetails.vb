@@ -114,8 +114,8 @@ Public Class CompanyDetails
         strArray = DGV.Rows(row).Cells(1).Value.ToString().Split(New Char() {" "c})
 
 
-        FROM_DATE_STRING = strArray(0)
-        TO_DATE_STRING = strArray(5)
+        If strArray(0) <> "" Then FROM_DATE_STRING = strArray(0)
+        If strArray(5) <> "" Then TO_DATE_STRING = strArray(5)
 
         branchno = DGV.Rows(row).Cells(2).Value
         branch = Val(branchno)
@@ -153,8 +153,8 @@ Public Class CompanyDetails
             strArray = DGV.Rows(row).Cells(1).Value.ToString().Split(New Char() {" "c})
 
 
-            FROM_DATE_STRING = strArray(0)
-            TO_DATE_STRING = strArray(5)
+            If strArray(0) <> "" Then FROM_DATE_STRING = strArray(0)
+            If strArray(5) <> "" Then TO_DATE_STRING = strArray(5)
 
 
             branchno = DGV.Rows(row).Cells(2).Value
