@@ -18,8 +18,12 @@ Public Class Form1
     Public Function GetResponse(ByRef netstream As NetworkStream)
         ' A VB array bound is the last index, so this holds ReceiveBufferSize + 1 bytes.
         Dim bytes(tcpC.ReceiveBufferSize) As Byte
-        Dim nRead As Integer = netstream.Read(bytes, 0, bytes.Length)
-        Dim sResponse As String = ASCIIEncoding.ASCII.GetString(bytes)
+        Dim sResponse As String = ""
+        Do
+            Dim nRead As Integer = netstream.Read(bytes, 0, bytes.Length)
+            If nRead = 0 Then Exit Do
+            sResponse &= ASCIIEncoding.ASCII.GetString(bytes, 0, nRead)
+        Loop Until sResponse.EndsWith(vbCrLf)
         Return sResponse
     End Function
 
@@ -32,8 +36,11 @@ Public Class Form1
             tcpC.LingerState.Enabled = True
         Catch ex As Exception
             MsgBox("Error connecting to host: " & ex.Message & " - Please check your details and try again")
+            tcpC.Close()
+            Exit Function
         End Try
 
+        Try
         ' get the incoming bytestream
         Dim netstream As NetworkStream = tcpC.GetStream
         Dim sResponse As String
@@ -44,19 +51,24 @@ Public Class Form1
         ' send username/password
         sResponse = SendCommand(netstream, "user " & user & vbCrLf)
         sResponse = SendCommand(netstream, "pass " & pass & vbCrLf)
-        ' Only a reply starting "-ERR" counts as failure; anything else, even an empty reply,
-        ' counts as logged in.
-        If Microsoft.VisualBasic.Left(sResponse, 4) <> "-ERR" Then
+        ' Only a reply starting "+OK" counts as logged in; anything else, even an empty reply,
+        ' stops here.
+        If Microsoft.VisualBasic.Left(sResponse, 3) = "+OK" Then
             MsgBox("<font face=courier>Logged in OK <BR>")
         Else
             MsgBox("Error logging in, check your user details and try again<BR>")
             MsgBox("<P>" & sResponse)
+            Exit Function
         End If
         ' send stat command and check for E-mail
         sResponse = SendCommand(netstream, "stat" & vbCrLf)
         ' "+OK 102 1489034" 
         Dim sOut() As String = Split(sResponse, " ")
-        ' A reply with no space throws here, and CInt below throws on non-numeric text.
+        ' A reply with no space or a non-numeric count stops here.
+        If sOut.Length < 2 OrElse Not IsNumeric(sOut(1)) Then
+            MsgBox("<P>" & sResponse)
+            Exit Function
+        End If
         Dim nEmail As String = sOut(1)
         MsgBox("<p><hr>")
 
@@ -70,7 +82,13 @@ Public Class Form1
             For j = 1 To nEmail
                 ' Messages are numbered from 1; "top j 10" asks for the headers plus ten body
                 ' lines.
-                sResponse &= Replace(SendCommand(netstream, "top " & j & " 10" & vbCrLf), vbCrLf, "<br>")
+                Dim sTopReply As String = SendCommand(netstream, "top " & j & " 10" & vbCrLf)
+                Do While sTopReply.StartsWith("+OK") AndAlso Not sTopReply.EndsWith(vbCrLf & "." & vbCrLf)
+                    Dim sMore As String = GetResponse(netstream)
+                    If sMore = "" Then Exit Do
+                    sTopReply &= sMore
+                Loop
+                sResponse &= Replace(sTopReply, vbCrLf, "<br>")
             Next
         Else
             MsgBox("Messages: None<br>")
@@ -91,7 +109,9 @@ Public Class Form1
         Next
 
         sResponse = SendCommand(netstream, "QUIT" & vbCrLf)
-        tcpC.Close()
+        Finally
+            tcpC.Close()
+        End Try
     End Function
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ReadMail("imap.gmail.com", "support@mail.example", "PASSWORD_PLACEHOLDER")
