@@ -29,6 +29,7 @@ Public Class FrmLabMaster
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
         ' In insert mode the id is set to 0 so the duplicate check below compares against every
         ' existing lab. The real id is assigned inside ProcessData.
+        If lblmode.Text = "INS" AndAlso Me.AccessibleDescription.Contains("N") = False Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then txtId.Text = 0
         ' Check Mandatory Fields
         If txtLabName.Text = "" Then
@@ -62,7 +63,7 @@ Public Class FrmLabMaster
             cn.Close() : lblmode.Text = "EDIT"
         Else
             cn.Close()
-            If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then ProcessData()
+            If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then ProcessData() Else lblmode.Text = "EDIT"
         End If
     End Sub
     Private Sub ProcessData()
