@@ -244,15 +244,15 @@ Partial Public Class frmSettings
 
                 ' "C" is saved when any property differs from the lab-name baseline: default font,
                 ' size text "15", bold, no underline, no italic, black, Center. The size is
-                ' compared as text, so "15.0" counts as a change. SelectedItem.ToString needs an
-                ' alignment to be selected.
+                ' compared as text, so "15.0" counts as a change. No alignment selected also
+                ' counts as a change.
                 If txtNLabName.Text.Trim <> DefaultFontName OrElse _
                     txtSLabName.Text.Trim <> "15" OrElse _
                     chkBLabName.Checked = False OrElse _
                     chkULabName.Checked = True OrElse _
                     chkILabName.Checked = True OrElse _
                     txtCLabName.BackColor <> Color.Black OrElse _
-                    cmbALabName.SelectedItem.ToString <> "Center" Then
+                    CStr(cmbALabName.SelectedItem) <> "Center" Then
                     Call Set_Setting("TestReport", "LabNameChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "LabNameChange", "N", 1, Val(cmbReportFormat.Text))
@@ -290,7 +290,7 @@ Partial Public Class frmSettings
                     chkUAddress.Checked = True OrElse _
                     chkIAddress.Checked = True OrElse _
                     txtCAddress.BackColor <> Color.Black OrElse _
-                    cmbAAddress.SelectedItem.ToString <> "Center" Then
+                    CStr(cmbAAddress.SelectedItem) <> "Center" Then
                     Call Set_Setting("TestReport", "AddressChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "AddressChange", "N", 1, Val(cmbReportFormat.Text))
@@ -328,7 +328,7 @@ Partial Public Class frmSettings
                     chkUPhone.Checked = True OrElse _
                     chkIPhone.Checked = True OrElse _
                     txtCPhone.BackColor <> Color.Black OrElse _
-                    cmbAPhone.SelectedItem.ToString <> "Center" Then
+                    CStr(cmbAPhone.SelectedItem) <> "Center" Then
                     Call Set_Setting("TestReport", "PhoneChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "PhoneChange", "N", 1, Val(cmbReportFormat.Text))
@@ -366,7 +366,7 @@ Partial Public Class frmSettings
                     chkUProfileName.Checked = True OrElse _
                     chkIProfileName.Checked = True OrElse _
                     txtCProfileName.BackColor <> Color.Black OrElse _
-                    cmbAProfileName.SelectedItem.ToString <> "Center" Then
+                    CStr(cmbAProfileName.SelectedItem) <> "Center" Then
                     Call Set_Setting("TestReport", "ProfileChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "ProfileChange", "N", 1, Val(cmbReportFormat.Text))
@@ -405,7 +405,7 @@ Partial Public Class frmSettings
                     chkUGroupName.Checked = True OrElse _
                     chkIGroupName.Checked = True OrElse _
                     txtCGroupName.BackColor <> Color.Black OrElse _
-                    cmbAGroupName.SelectedItem.ToString <> "Left" Then
+                    CStr(cmbAGroupName.SelectedItem) <> "Left" Then
                     Call Set_Setting("TestReport", "TestGroupChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "TestGroupChange", "N", 1, Val(cmbReportFormat.Text))
@@ -421,9 +421,8 @@ Partial Public Class frmSettings
                 If chkUSubGroupName.Checked = True Then strLabName(4) = "text-decoration:underline"
                 If chkISubGroupName.Checked = True Then strLabName(5) = "font-style:italic"
 
-                ' The sub-group colour is added only when a font name is entered. With the name
-                ' blank, the stored style has no color entry.
-                If txtNSubGroupName.Text <> "" Then strLabName(6) = "color:#" & txtCSubGroupName.BackColor.ToArgb.ToString("X8").Substring(2, 6)
+                ' The sub-group colour is always added, as in the other sections.
+                strLabName(6) = "color:#" & txtCSubGroupName.BackColor.ToArgb.ToString("X8").Substring(2, 6)
 
                 strFinalString = ""
 
@@ -446,7 +445,7 @@ Partial Public Class frmSettings
                     chkUSubGroupName.Checked = False OrElse _
                     chkISubGroupName.Checked = True OrElse _
                     txtCSubGroupName.BackColor <> Color.Black OrElse _
-                    cmbASubGroupName.SelectedItem.ToString <> "Left" Then
+                    CStr(cmbASubGroupName.SelectedItem) <> "Left" Then
                     Call Set_Setting("TestReport", "TestSubGroupChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "TestSubGroupChange", "N", 1, Val(cmbReportFormat.Text))
@@ -484,7 +483,7 @@ Partial Public Class frmSettings
                     chkUTestHeading.Checked = False OrElse _
                     chkITestHeading.Checked = True OrElse _
                     txtCTestHeading.BackColor <> Color.Black OrElse _
-                    cmbATestHeading.SelectedItem.ToString <> "Left" Then
+                    CStr(cmbATestHeading.SelectedItem) <> "Left" Then
                     Call Set_Setting("TestReport", "TestHeadingChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "TestHeadingChange", "N", 1, Val(cmbReportFormat.Text))
@@ -522,7 +521,7 @@ Partial Public Class frmSettings
                     chkUTestName.Checked = True OrElse _
                     chkITestName.Checked = True OrElse _
                     txtCTestName.BackColor <> Color.Black OrElse _
-                    cmbATestName.SelectedItem.ToString <> "Left" Then
+                    CStr(cmbATestName.SelectedItem) <> "Left" Then
                     Call Set_Setting("TestReport", "TestNameChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "TestNameChange", "N", 1, Val(cmbReportFormat.Text))
@@ -560,7 +559,7 @@ Partial Public Class frmSettings
                     chkUAbnormalValue.Checked = False OrElse _
                     chkIAbnormalValue.Checked = True OrElse _
                     txtCAbnormalValue.BackColor <> Color.Black OrElse _
-                    cmbAAbnormalValue.SelectedItem.ToString <> "Left" Then
+                    CStr(cmbAAbnormalValue.SelectedItem) <> "Left" Then
                     Call Set_Setting("TestReport", "AbnormalValueChange", "C", 1, Val(cmbReportFormat.Text))
                 Else
                     Call Set_Setting("TestReport", "AbnormalValueChange", "N", 1, Val(cmbReportFormat.Text))
