@@ -55,7 +55,7 @@ Public Class FrmSubGroupMaster
         Call ProcessData()
         ' When the form was opened with Tag "Help", a successful save clears the tag and closes
         ' the form.
-        If Me.Tag = "Help" Then
+        If Me.Tag = "Help" AndAlso txtId.Text = "New" Then
             Me.Tag = ""
             Me.Close()
         End If
@@ -213,7 +213,7 @@ Public Class FrmSubGroupMaster
     Private Sub lblmode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblmode.TextChanged
         If lblmode.Text = "INS" Then
             btnDelete.Enabled = False
-            btnsave.Enabled = True
+            btnsave.Enabled = Me.AccessibleDescription Is Nothing OrElse Me.AccessibleDescription.Contains("N")
         ElseIf lblmode.Text = "EDIT" Then
             If Me.AccessibleDescription.Contains("E") Then
                 btnsave.Enabled = True
@@ -243,6 +243,7 @@ Public Class FrmSubGroupMaster
 
         Else
             btnNew.Enabled = False
+            If lblmode.Text = "INS" Then btnsave.Enabled = False
         End If
     End Sub
 
