@@ -68,6 +68,7 @@ Partial Public Class FrmTestMaster
         cNWidth = (((Me.Width / 2) - (gr.MeasureString(Me.Text.Trim(), Me.Font).Width / 2)))
 
         iNSpaces = gr.MeasureString(" ", Me.Font).Width
+        gr.Dispose()
         cSpace = " "
 
         i = 0
@@ -223,16 +224,18 @@ Partial Public Class FrmTestMaster
             lblmode.Text = "EDIT"
         ElseIf MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ProcessData()
+        Else
+            lblmode.Text = "EDIT"
         End If
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        ' This runs before the reset below, so "save as new test" is checked against every
+        ' existing record and ProcessData sees insert mode.
+        If chkNewTest.Checked Then lblmode.Text = "INS"
         ' In insert mode the id is forced to 0, so the "TestId<>" filters below exclude no
         ' existing record.
         If lblmode.Text = "INS" Then txtId.Text = 0
-        ' This runs after the reset above, so "save as new test" keeps the loaded record's id in
-        ' the duplicate checks while ProcessData sees insert mode.
-        If chkNewTest.Checked Then lblmode.Text = "INS"
         ' Clearing unused ages makes Val give 0 for both, so the checks below take the no-age
         ' branch.
         If chkAgeRange.Checked = False Then txtAgeFrom.Text = "" : txtAgeTo.Text = ""
