@@ -206,7 +206,7 @@ Partial Public Class FrmTestMaster
             ElseIf dr("Display").ToString = "Y" Then
                 rdbDisplay.Checked = True
             End If
-            rdbDisplay.Checked = IIf(IsDBNull(dr("Display")), False, 0)
+            rdbDisplay.Checked = IIf(IsDBNull(dr("Display")), False, dr("Display").ToString = "Y")
 
             txtInteger.Text = IIf(IsDBNull(dr("ResultInteger")), 0, dr("ResultInteger"))
             txtDecimal.Text = IIf(IsDBNull(dr("ResultDecimal")), 0, dr("ResultDecimal"))
@@ -471,6 +471,10 @@ Partial Public Class FrmTestMaster
         If IsNothing(txtCost.Text) OrElse txtCost.Text = "" Then
             txtCost.Text = "0"
         End If
+        If Not IsNumeric(txtCost.Text) Then
+            e.Cancel = True
+            Exit Sub
+        End If
         txtCost.Text = CDbl(txtCost.Text).ToString("N2", info)
     End Sub
 
@@ -566,7 +570,7 @@ Partial Public Class FrmTestMaster
     Private Sub InsertCode()
         If dgvFormula.RowCount < 1 Then Exit Sub
         ' Rows without a test code cannot be referenced in a formula.
-        If IsDBNull(dgvFormula.CurrentRow.Cells("TestCode")) = True OrElse dgvFormula.CurrentRow.Cells("TestCode").Value = "" Then
+        If IsDBNull(dgvFormula.CurrentRow.Cells("TestCode").Value) = True OrElse dgvFormula.CurrentRow.Cells("TestCode").Value = "" Then
             MsgBox("Formula Code Not For This Test ")
             Exit Sub
         End If
