@@ -5,9 +5,9 @@ Partial Public Class FrmTestMaster
 
     Private Sub txtSearchTestName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearchTestName.TextChanged
         Try
-            ' The search text goes straight into the filter expression, so a quote in it makes the
-            ' filter invalid. The exception is swallowed and the previous filter stays in force.
-            ds.Tables(0).DefaultView.RowFilter = "[Test Name] Like '%" & txtSearchTestName.Text & "%' Or [PrintingName] Like '%" & txtSearchTestName.Text & "%' "
+            ' The search text goes into the filter expression with its quotes doubled. If the
+            ' filter is still invalid, the exception is swallowed and the previous filter stays in force.
+            ds.Tables(0).DefaultView.RowFilter = "[Test Name] Like '%" & txtSearchTestName.Text.Replace("'", "''") & "%' Or [PrintingName] Like '%" & txtSearchTestName.Text.Replace("'", "''") & "%' "
 
             ' Changing RowFilter makes the bound grid rebuild its rows, which drops per-cell
             ' tooltips, so they are copied again from the ToolTip column for the rows now shown.
@@ -97,6 +97,7 @@ Partial Public Class FrmTestMaster
         ' row's TestValue.
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
+            If dgvTest1.CurrentCell Is Nothing Then Exit Sub
             If dgvTest1.CurrentCell.ColumnIndex = dgvTest1.Columns("ValueType").Index Then
                 ' On the last row Enter offers a new row with ValueType preset to "Normal".
                 ' Declining moves on to txtDefaultValue.
@@ -366,7 +367,11 @@ Partial Public Class FrmTestMaster
         If e.Modifiers = Keys.Alt And e.KeyCode = Keys.Delete Then
             If MsgBox("Are You Sure ! Want To Delete '" & dgvTest1.CurrentRow.Cells("TestValue").Value & "'", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 dgvTest1.Rows.Remove(dgvTest1.CurrentRow)
-                GetTestValue()
+                If dgvTest1.CurrentCell Is Nothing Then
+                    dgvTest1.Focus()
+                Else
+                    GetTestValue()
+                End If
             End If
         End If
         If e.KeyCode = Keys.Insert Then
