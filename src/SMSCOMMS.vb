@@ -51,7 +51,7 @@ Public Class SMSCOMMS
             End If
             System.Threading.Thread.Sleep(20)
         End While
-        If Count >= 1000 And Buffer = "" Then
+        If InStr(1, Buffer, "OK") = 0 Then
             CsQ = "Please Check Modem"
             frmSMS.lABrET.Text = CsQ
         Else
@@ -95,7 +95,7 @@ Public Class SMSCOMMS
             System.Threading.Thread.Sleep(20)
             ii = ii + 1
         End While
-        If ii >= 300 And Buffer = "" Then
+        If ii >= 300 Then
             RetStr = "Error"
         End If
 
@@ -166,8 +166,8 @@ Public Class SMSCOMMS
                     System.Threading.Thread.Sleep(15)
                     i = i + 1
                     If i = 100 Then Return ok
-                    ok = True
                 End While
+                ok = True
             End While
             SMSPort.WriteLine("AT+CMGS=""" & Mob & """" & vbCr)
             i = 0
@@ -308,7 +308,7 @@ Public Class SMSCOMMS
             System.Threading.Thread.Sleep(50) 'Wait till string is matched
         End While
 
-        If Count >= 1000 And Buffer2 = "" Then
+        If InStr(1, Buffer2, "+CUSD:") = 0 Then
             GetBal = "Please Check Modem"
             frmSMS.lABrET.Text = GetBal
         Else
