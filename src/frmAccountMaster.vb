@@ -2,6 +2,7 @@ Public Class frmAccountMaster
     Dim AccountId As Integer
     Dim GroupId As Integer
     Dim AcType As String
+    Dim SaveOk As Boolean
 
     Private Sub btn_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         clr()
@@ -66,7 +67,7 @@ Public Class frmAccountMaster
 
         ProcessData()
         'If This form is called Form Another Form Then it will close after Saving Record else it will remain Open for Entering More Records
-        If Me.Tag = "Help" Then Me.Close()
+        If Me.Tag = "Help" AndAlso SaveOk Then Me.Close()
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
@@ -76,6 +77,7 @@ Public Class frmAccountMaster
 
     Private Sub ProcessData()
         Dim IntID As Integer = 0
+        SaveOk = False
         ConCommit.Close()
         ConCommit.Open()
         Trans = ConCommit.BeginTransaction()
@@ -124,6 +126,7 @@ Public Class frmAccountMaster
             End If
 
             Trans.Commit()
+            SaveOk = True
             If lblmode.Text = "INS" Then
                 MsgBox("Data Inserted Successfully")
             ElseIf lblmode.Text = "EDIT" Then
