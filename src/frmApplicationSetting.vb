@@ -78,6 +78,7 @@ Public Class frmApplicationSetting
         If Me.AccessibleDescription.Contains("V") Then
         Else
             MsgBox("Access Denied")
+            Close()
             Exit Sub
         End If
         If Me.AccessibleDescription.Contains("E") Then
@@ -332,7 +333,7 @@ Public Class frmApplicationSetting
 
 
     ''' <summary>
-    ''' The radio button works as a push button. Resetting Checked after OK lets the next click fire
+    ''' The radio button works as a push button. Resetting Checked after the dialog closes lets the next click fire
     ''' this event again. The colour only previews here and is stored on Save.
     ''' </summary>
     Private Sub rdbBackColor_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbBackColor.CheckedChanged
@@ -341,8 +342,8 @@ Public Class frmApplicationSetting
             If dlgColor.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 pnlApplicationSetting.BackColor = dlgColor.Color
                 Me.BackColor = pnlApplicationSetting.BackColor
-                rdbBackColor.Checked = False
             End If
+            rdbBackColor.Checked = False
         End If
     End Sub
 
