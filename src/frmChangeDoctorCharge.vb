@@ -115,7 +115,7 @@ Public Class frmChangeDoctorCharge
     x = dgv1.GetCellDisplayRectangle(dgv1.CurrentCell.ColumnIndex, dgv1.CurrentCell.RowIndex, False).Left + dgv1.Left
     y = dgv1.GetCellDisplayRectangle(dgv1.CurrentCell.ColumnIndex, dgv1.CurrentCell.RowIndex, False).Top + dgv1.Top
     txtCharges.Location = New Point(x, y)
-    txtCharges.Text = IIf(IsDBNull(dgv1.CurrentCell.Value), dgv1.Item("Doctor Charges", dgvRow).Value, dgv1.CurrentCell.Value)
+    txtCharges.Text = IIf(IsDBNull(dgv1.CurrentCell.Value), "", dgv1.CurrentCell.Value)
     txtCharges.Focus()
 
   End Sub
@@ -140,7 +140,7 @@ Public Class frmChangeDoctorCharge
   Private Sub dgv1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgv1.Scroll
     ' dgv2 has no scroll bars of its own, so it follows dgv1's horizontal offset to keep its
     ' columns lined up.
-    If dgv1.HorizontalScrollingOffset <> 0 Then
+    If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then
       dgv2.HorizontalScrollingOffset = e.NewValue
     End If
   End Sub
