@@ -72,6 +72,7 @@ Public Class frmCollection
         Else
             lblCol.Text = "Rs.0"
             lblTotal.Text = "0"
+            dgvCollection.ScrollBars = ScrollBars.Both
             Exit Sub
         End If
         sum = 0
