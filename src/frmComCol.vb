@@ -223,7 +223,7 @@ Public Class frmComCol
             Else
                 ReferenceType = ""
             End If
-            Report_Title &= "  Reference By : " & ReferenceType & "." & Me.grdDoctorName.TextBox1.Text & ""
+            Report_Title &= "  Reference By : " & ReferenceType & Me.grdDoctorName.TextBox1.Text & ""
         Else
         End If
         If Me.chkDateWise.Checked = True Then
@@ -232,8 +232,7 @@ Public Class frmComCol
             ' break needs both boxes.
             If Me.chkPageBreak.Checked = True Then PageBreak = "Y"
             CRCom.InsertData_Report(dtRDLC, ReportPath, DataSetName, TableName, "EntDate", PageBreak, Textbox_Font_Size, Font_Size_Footer, Margin_Left, Margin_Right, Margin_Top, Margin_Bottom)
-        End If
-        If Me.chkReferencewise.Checked = True Then
+        ElseIf Me.chkReferencewise.Checked = True Then
             Dim PageBreak As String = ""
             If Me.chkPageBreak.Checked = True Then PageBreak = "Y"
             CRCom.InsertData_Report(dtRDLC, ReportPath, DataSetName, TableName, "DoctorName", PageBreak, Textbox_Font_Size, Font_Size_Footer, Margin_Left, Margin_Right, Margin_Top, Margin_Bottom)
