@@ -123,7 +123,8 @@ Partial Public Class frmLogin
 
         ' The column aliases must match the names used in the grid setup below. per1 and per2 are
         ' kept, but hidden, so each row still carries the raw period dates.
-        sql = "select comcd as [ID], comnm as [Company Name], format(per1,'mmm-yy') + ' To ' + format(per2,'mmm-yy') as [Accounting Period],per1,per2 " &
+        Dim periodFormat As String = If(SqlData, "MMM-yy", "mmm-yy")
+        sql = "select comcd as [ID], comnm as [Company Name], format(per1,'" & periodFormat & "') + ' To ' + format(per2,'" & periodFormat & "') as [Accounting Period],per1,per2 " &
         "from commst order by comcd"
 
         ds1 = New DataSet
