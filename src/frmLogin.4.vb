@@ -340,7 +340,8 @@ L0:
         Me.Size = New Size(518, 360)
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start(getDefaultBrowser(), LinkLabel1.Text)
+        Dim Browser As String = getDefaultBrowser()
+        If Browser <> "" Then Process.Start(Browser, LinkLabel1.Text)
     End Sub
     Private Function getDefaultBrowser() As String
         ' Store the result value in 
@@ -354,6 +355,7 @@ L0:
         Try
             ' Get the default browser from the registry.
             regkeyDefbrowser = Registry.ClassesRoot.OpenSubKey("HTTP\shell\open\command", False)
+            If regkeyDefbrowser Is Nothing Then Exit Function
             ' Here, the "\open\command" stores the default open-ing 
             ' command of the registry. Two other similar keys present are 
             ' "\openas\command" and "\print\command".
@@ -377,13 +379,16 @@ L0:
         End Try
     End Function
     Private Sub btnAnyDesk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnyDesk.Click, pnlAnyDesk.Click
-        Process.Start(getDefaultBrowser(), "downloads.example/exe/Remote/AnyDesk.zip")
+        Dim Browser As String = getDefaultBrowser()
+        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/AnyDesk.zip")
     End Sub
     Private Sub btnTeamViewer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTeamViewer.Click, pnlTeamViewer.Click
-        Process.Start(getDefaultBrowser(), "downloads.example/exe/Remote/Tv6.zip")
+        Dim Browser As String = getDefaultBrowser()
+        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/Tv6.zip")
     End Sub
     Private Sub btnSupremo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupremo.Click, pnlSupremo.Click
-        Process.Start(getDefaultBrowser(), "downloads.example/exe/Remote/Supremo.zip")
+        Dim Browser As String = getDefaultBrowser()
+        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/Supremo.zip")
     End Sub
     Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
         pnlRemote.Visible = True
