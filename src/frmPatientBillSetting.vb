@@ -28,6 +28,7 @@ Public Class frmPatientBillSetting
     Private Sub Form1_Resize(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim myCtrl As Control
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         Dim ScaleWidth As Double = ((Me.Width - CW) / CW)
         Dim ScaleHeight As Double = ((Me.Height - CH) / CH)
 
@@ -176,8 +177,8 @@ Public Class frmPatientBillSetting
         ' An empty box gives Val 0, so it stores 0.
         PageSetting &= "Top|" & Val(txtPBTop.Text.Trim) * 100 & ":Left|" & Val(txtPBLeft.Text.Trim) * 100 & ":Right|" & Val(txtPBRight.Text.Trim) * 100 & ":Bottom|" & Val(txtPBBottom.Text.Trim) * 100
 
-        ' From here on, a statement that raises an error is skipped and the next one runs, so the
-        ' final Set_Setting and the message are still reached.
+        ' From here on, a statement that raises an error is skipped and the next one runs. An
+        ' error from the final Set_Setting stops the save before the message.
         On Error Resume Next
         Dim mPageSetting As New PageSettings
 
@@ -201,9 +202,12 @@ Public Class frmPatientBillSetting
         Next
 
 
+        Err.Clear()
         Set_Setting("PatientBill", "PageSetting", PageSetting, 1, Val(cmbBillFmt.Text), 0, 0)
-
-
+        If Err.Number <> 0 Then
+            MsgBox("Setting Not Saved: " & Err.Description)
+            Exit Sub
+        End If
 
         MsgBox("Setting Successfully Saved ")
     End Sub
@@ -381,6 +385,10 @@ Public Class frmPatientBillSetting
 
     Private Sub cmbBillFmt_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBillFmt.SelectedIndexChanged
         txtBillLabNo.Text = Get_Setting("PatientBill", "PrefixLabNo", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
+        txtPBTop.Text = ""
+        txtPBLeft.Text = ""
+        txtPBRight.Text = ""
+        txtPBBottom.Text = ""
 
         Dim pgSetting As String = Get_Setting("PatientBill", "PageSetting", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
         Dim sstr() As String
@@ -523,7 +531,7 @@ Public Class frmPatientBillSetting
             Dim pgSetting As New PageSettings
             Dim PSize As New PaperSize
 
-            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Fmt, 0, 0, 0)
+            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
             Dim p() As String = PageSetting.Split(CChar("|"))
             ' The stored kind is applied only if both parts are present; otherwise a new PaperSize
             ' is used as it is.
@@ -541,7 +549,7 @@ Public Class frmPatientBillSetting
 
         Else
             pnlPaperSize.Enabled = True
-            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Fmt, 0, 0, 0)
+            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
             Dim p() As String = PageSetting.Split(CChar("|"))
 
             ' Split always returns at least one element, so p(0) exists even for an empty setting.
