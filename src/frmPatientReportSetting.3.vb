@@ -10,6 +10,7 @@ Partial Public Class frmPatientReportSetting
         Dim sglScaleY As Double
         Dim ctl As Control
 
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         ' Scale factors are the relative change since the previous resize, not since load.
         ' Example: width going from 800 to 1000 gives 0.25, so a control 100 wide at left 40
         ' becomes 125 wide at left 50.
