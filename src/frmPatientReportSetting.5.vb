@@ -508,11 +508,11 @@ Partial Public Class frmPatientReportSetting
             If Not (Rtb.SelectionFont Is Nothing) Then
                 Font = Rtb.SelectionFont
                 If Rtb.SelectionFont.Bold Then
-                    ' The new style is only Regular or Bold, so underline and italic on the
-                    ' selection are cleared by this toggle.
-                    newFontStyle = FontStyle.Regular
+                    ' Only the bold bit changes, so underline and italic on the selection are
+                    ' kept by this toggle.
+                    newFontStyle = Font.Style And Not FontStyle.Bold
                 Else
-                    newFontStyle = FontStyle.Bold
+                    newFontStyle = Font.Style Or FontStyle.Bold
                 End If
                 Rtb.SelectionFont = New Font(Font.FontFamily, Font.Size, newFontStyle)
             End If
