@@ -38,12 +38,12 @@ Partial Public Class frmPatientReportSetting
             If Rtb.SelectionFont IsNot Nothing Then
                 Dim CurrentFont As Font = Rtb.SelectionFont
                 Dim NewFontStyle As FontStyle
-                ' The new font carries only this one style, so other styles on the selection, such
-                ' as bold, are not kept.
+                ' Only the italic flag is toggled, so other styles on the selection, such
+                ' as bold, are kept.
                 If Rtb.SelectionFont.Italic Then
-                    NewFontStyle = FontStyle.Regular
+                    NewFontStyle = CurrentFont.Style And Not FontStyle.Italic
                 Else
-                    NewFontStyle = FontStyle.Italic
+                    NewFontStyle = CurrentFont.Style Or FontStyle.Italic
                 End If
                 Rtb.SelectionFont = New Font(CurrentFont.FontFamily, CurrentFont.Size, NewFontStyle)
             End If
@@ -56,9 +56,9 @@ Partial Public Class frmPatientReportSetting
                 Dim CurrentFont As Font = Rtb.SelectionFont
                 Dim NewFontStyle As FontStyle
                 If Rtb.SelectionFont.Underline Then
-                    NewFontStyle = FontStyle.Regular
+                    NewFontStyle = CurrentFont.Style And Not FontStyle.Underline
                 Else
-                    NewFontStyle = FontStyle.Underline
+                    NewFontStyle = CurrentFont.Style Or FontStyle.Underline
                 End If
                 Rtb.SelectionFont = New Font(CurrentFont.FontFamily, CurrentFont.Size, NewFontStyle)
             End If
@@ -250,15 +250,15 @@ Partial Public Class frmPatientReportSetting
             txtptX = e.X
             txtptY = e.Y
             ' Pressing within the last 10 pixels of the right or bottom edge selects resize (Cross
-            ' cursor); anywhere else selects move (IBeam). The second test runs last, so the final
-            ' cursor depends on e.Y alone.
+            ' cursor); anywhere else selects move (IBeam). The second test runs last and checks
+            ' both edges.
             If (e.X >= txtH01.Width - 10) Then
                 txtH01.Cursor = Cursors.Cross
             Else
                 txtH01.Cursor = Cursors.IBeam
             End If
 
-            If (e.Y >= txtH01.Height - 10) Then
+            If (e.X >= txtH01.Width - 10) OrElse (e.Y >= txtH01.Height - 10) Then
                 txtH01.Cursor = Cursors.Cross
             Else
                 txtH01.Cursor = Cursors.IBeam
@@ -279,7 +279,7 @@ Partial Public Class frmPatientReportSetting
                 txtF01.Cursor = Cursors.IBeam
             End If
 
-            If (e.Y >= txtF01.Height - 10) Then
+            If (e.X >= txtF01.Width - 10) OrElse (e.Y >= txtF01.Height - 10) Then
                 txtF01.Cursor = Cursors.Cross
             Else
                 txtF01.Cursor = Cursors.IBeam
@@ -372,7 +372,7 @@ Partial Public Class frmPatientReportSetting
             If Not IsNothing(picImageH01.Image) Then
                 ' Images are stored as PNG, whatever format the file was loaded from.
                 picImageH01.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
-                byt = ms.GetBuffer()
+                byt = ms.ToArray()
                 ms.Read(byt, 0, ms.Length)
                 Pict = "?"
                 ms.Close()
@@ -386,11 +386,11 @@ Partial Public Class frmPatientReportSetting
             CN.Open()
             ' An empty picture box writes a database Null, which the load treats as no image.
             If byt Is Nothing Then
-                ' This is an Update only, so it changes only an existing row. The WHERE uses Fmt
-                ' while the position above is saved under the combo's number.
-                dbCmd.CommandText = "Update MstRegistry set [Image] = Null Where [Section]='PatientReport' and Key1='ImageH01' And Host ='-\NoHost/-' and ReportFormat=" & Fmt
+                ' This is an Update only, so it changes only an existing row. The WHERE uses the
+                ' combo's number, the same one the position above is saved under.
+                dbCmd.CommandText = "Update MstRegistry set [Image] = Null Where [Section]='PatientReport' and Key1='ImageH01' And Host ='-\NoHost/-' and ReportFormat=" & CInt(Val(cmbReportFormat.Text))
             Else
-                dbCmd.CommandText = "Update MstRegistry set [Image]=@ImageH  Where [Section]='PatientReport' and Key1='ImageH01' And Host ='-\NoHost/-' and ReportFormat=" & Fmt
+                dbCmd.CommandText = "Update MstRegistry set [Image]=@ImageH  Where [Section]='PatientReport' and Key1='ImageH01' And Host ='-\NoHost/-' and ReportFormat=" & CInt(Val(cmbReportFormat.Text))
                 ' OleDb binds parameters by position, so this single parameter fills the one
                 ' placeholder whatever its name.
                 dbCmd.Parameters.Add("@ImageH", OleDbType.LongVarBinary).Value = byt
@@ -409,7 +409,7 @@ Partial Public Class frmPatientReportSetting
             Dim Pict As String
             If Not IsNothing(picImageF01.Image) Then
                 picImageF01.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
-                byt = ms.GetBuffer()
+                byt = ms.ToArray()
                 ms.Read(byt, 0, ms.Length)
                 Pict = "?"
                 ms.Close()
@@ -422,9 +422,9 @@ Partial Public Class frmPatientReportSetting
             CN.ConnectionString = OledbConnectionString
             CN.Open()
             If byt Is Nothing Then
-                dbCmd.CommandText = "Update MstRegistry set [Image] = Null Where [Section]='PatientReport' and Key1='ImageF01' And Host ='-\NoHost/-' and ReportFormat=" & Fmt
+                dbCmd.CommandText = "Update MstRegistry set [Image] = Null Where [Section]='PatientReport' and Key1='ImageF01' And Host ='-\NoHost/-' and ReportFormat=" & CInt(Val(cmbReportFormat.Text))
             Else
-                dbCmd.CommandText = "Update MstRegistry set [Image]=@ImageF  Where [Section]='PatientReport' and Key1='ImageF01' And Host ='-\NoHost/-' and ReportFormat=" & Fmt
+                dbCmd.CommandText = "Update MstRegistry set [Image]=@ImageF  Where [Section]='PatientReport' and Key1='ImageF01' And Host ='-\NoHost/-' and ReportFormat=" & CInt(Val(cmbReportFormat.Text))
                 dbCmd.Parameters.Add("@ImageF", OleDbType.LongVarBinary).Value = byt
             End If
             dbCmd.Connection = CN
@@ -490,10 +490,14 @@ Partial Public Class frmPatientReportSetting
             ofdImage.Filter = "Image files (*.jpg)|*.jpg|Image files (*.bmp)|*.bmp|All files (*.*)|*.*"
             If ofdImage.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 lImgPath = ofdImage.FileName
-                ' GDI+ keeps the chosen file open for as long as this Bitmap is in use.
-                Dim img As New Bitmap(lImgPath)
-
+                ' The file is copied into a new Bitmap so that it is not held open.
+                Dim img As Bitmap
+                Using src As New Bitmap(lImgPath)
+                    img = New Bitmap(src)
+                End Using
+                Dim oldImg As Image = picImageH01.Image
                 picImageH01.Image = img
+                If oldImg IsNot Nothing Then oldImg.Dispose()
                 ' The frame is resized and placed 2 pixels outside the box so it outlines the new
                 ' image.
                 pnlI.Width = picImageH01.Width + 4
@@ -506,9 +510,13 @@ Partial Public Class frmPatientReportSetting
             ofdImage.Filter = "Image files (*.jpg)|*.jpg|Image files (*.bmp)|*.bmp|All files (*.*)|*.*"
             If ofdImage.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 lImgPath = ofdImage.FileName
-                Dim img As New Bitmap(lImgPath)
-
+                Dim img As Bitmap
+                Using src As New Bitmap(lImgPath)
+                    img = New Bitmap(src)
+                End Using
+                Dim oldImg As Image = picImageF01.Image
                 picImageF01.Image = img
+                If oldImg IsNot Nothing Then oldImg.Dispose()
                 pnlI.Width = picImageF01.Width + 4
                 pnlI.Height = picImageF01.Height + 4
                 pnlI.Location = New Point(picImageF01.Location.X - 2, picImageF01.Location.Y - 2)
