@@ -20,7 +20,7 @@ Partial Public Class frmProfileMaster
 
             If lblmode.Text = "DEL" Then
                 If DoesRecordExist("MstCatagory", txtId.Text) = True Then
-                    lblmode.Text = "Edit"
+                    lblmode.Text = "EDIT"
                     Trans.Rollback()
                     Exit Sub
                 End If
@@ -59,12 +59,12 @@ Partial Public Class frmProfileMaster
                 If SqlData = True Then
                     CmdCommit.CommandText = "Update MstCatagory Set  CatagoryName='" & Replace(txtCatagoryName.Text, "'", "''") & "'," & _
                     " PrintingName='" & Replace(txtPrintingName.Text, "'", "''") & "'," & _
-                    " Cost=" & CDbl(txtCost.Text) & "," & _
-                    " Labcharge=" & CDbl(txtLabCharge.Text) & "," & _
-                    " UrgentCharge=" & CDbl(txtUrgentCharge.Text) & "," & _
-                    " Expenses=" & CDbl(txtExpenses.Text) & "," & _
-                    " Commission=" & CDbl(txtCommission.Text) & "," & _
-                    " Discount=" & CDbl(txtDiscount.Text) & "," & _
+                    " Cost=" & CDbl(txtCost.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Labcharge=" & CDbl(txtLabCharge.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " UrgentCharge=" & CDbl(txtUrgentCharge.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Expenses=" & CDbl(txtExpenses.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Commission=" & CDbl(txtCommission.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Discount=" & CDbl(txtDiscount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                     " IsActive='" & IIf(CmbIsActive.SelectedItem = "YES", "1", "0") & "'," & _
                     " NoPrintUnit='" & chkNoPrintUnit.CheckState & "'," & _
                     " NoPrintNormalRange='" & chkNoPrintNormalRange.CheckState & "'," & _
@@ -76,12 +76,12 @@ Partial Public Class frmProfileMaster
                 Else
                     CmdCommit.CommandText = "Update MstCatagory Set  CatagoryName=""" & Replace(txtCatagoryName.Text, """", """""") & """" & "," & _
                     " PrintingName=""" & Replace(txtPrintingName.Text, """", """""") & """" & "," & _
-                    " Cost=" & CDbl(txtCost.Text) & "," & _
-                    " Labcharge=" & CDbl(txtLabCharge.Text) & "," & _
-                    " UrgentCharge=" & CDbl(txtUrgentCharge.Text) & "," & _
-                    " Expenses=" & CDbl(txtExpenses.Text) & "," & _
-                    " Commission=" & CDbl(txtCommission.Text) & "," & _
-                    " Discount=" & CDbl(txtDiscount.Text) & "," & _
+                    " Cost=" & CDbl(txtCost.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Labcharge=" & CDbl(txtLabCharge.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " UrgentCharge=" & CDbl(txtUrgentCharge.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Expenses=" & CDbl(txtExpenses.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Commission=" & CDbl(txtCommission.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                    " Discount=" & CDbl(txtDiscount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                     " IsActive='" & IIf(CmbIsActive.SelectedItem = "YES", "1", "0") & "'," & _
                     " NoPrintUnit='" & chkNoPrintUnit.CheckState & "'," & _
                     " NoPrintNormalRange='" & chkNoPrintNormalRange.CheckState & "'," & _
@@ -114,9 +114,14 @@ Partial Public Class frmProfileMaster
             If Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 8) = "BIO-CHEM" OrElse _
                 Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 7) = "BIOCHEM" OrElse _
                Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 10) = "BIO - CHEM" Then
+              Try
+                Trans.Dispose()
+                Trans = ConCommit.BeginTransaction()
+                CmdCommit.Transaction = Trans
                 '-Add in Biochemistry Table for Report
                 sql = "Delete From MstBioChemistry"
-                ExecuteNonQuery(sql)
+                CmdCommit.CommandText = sql
+                i = CmdCommit.ExecuteNonQuery
                 sql = "Select * From MstCatagorySub Where CatagoryId = " & txtId.Text & " Order By Sr"
                 Dim Catds As New DataSet
                 adp = DataAdapter(sql)
@@ -130,7 +135,8 @@ Partial Public Class frmProfileMaster
                     If Catid <> Catds.Tables(0).Rows(K)("CatagoryId") Then
                         TestSr = TestSr + 1
                         sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values(" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & ",0,0,0)"
-                        ExecuteNonQuery(sql)
+                        CmdCommit.CommandText = sql
+                        i = CmdCommit.ExecuteNonQuery
                     End If
                     Dim Testds As New DataSet
                     sql = "Select TestGroupId,Revision,MstTestGroupSub.TestId From MstTestGroupSub Left Outer Join MstTest on MstTestGroupSub.TestId=MstTest.TestId Where MstTestGroupSub.TestGroupId=" & Catds.Tables(0).Rows(K)("TestGroupId") & " And MstTestGroupSub.Revision = " & Catds.Tables(0).Rows(K)("Revision") & " Order By MstTestGroupSub.TestGroupId,MstTestGroupSub.SrNo"
@@ -141,15 +147,27 @@ Partial Public Class frmProfileMaster
                         If TestGrpId <> Testds.Tables(0).Rows(J)("TestGroupId") Then
                             TestSr = TestSr + 1
                             sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values (" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & "," & Testds.Tables(0).Rows(J)("TestGroupId") & "," & Testds.Tables(0).Rows(J)("Revision") & ",0)"
-                            ExecuteNonQuery(sql)
+                            CmdCommit.CommandText = sql
+                            i = CmdCommit.ExecuteNonQuery
                         End If
                         TestSr = TestSr + 1
                         sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values(" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & "," & Testds.Tables(0).Rows(J)("TestGroupId") & "," & Testds.Tables(0).Rows(J)("Revision") & "," & Testds.Tables(0).Rows(J)("TestId") & ")"
-                        ExecuteNonQuery(sql)
+                        CmdCommit.CommandText = sql
+                        i = CmdCommit.ExecuteNonQuery
                         TestGrpId = Testds.Tables(0).Rows(J)("TestGroupId")
                     Next
                     Catid = Catds.Tables(0).Rows(K)("CatagoryId")
                 Next
+                Trans.Commit()
+              Catch exBio As Exception
+                Try
+                    If (Not (Trans.Connection Is Nothing)) Then
+                        Trans.Rollback()
+                    End If
+                Catch exBio2 As Exception
+                End Try
+                MsgBox("Biochemistry Table Not Updated " & Chr(13) & exBio.ToString)
+              End Try
             End If
             If lblmode.Text = "INS" Then
                 MsgBox("Data Inserted Successfully")
