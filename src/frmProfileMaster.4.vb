@@ -13,21 +13,22 @@ Partial Public Class frmProfileMaster
         OpenFileDialog1.DefaultExt = "rtf"
         OpenFileDialog1.Filter = "Bitmap Files|*.bmp|JPEG Files|*.jpg|GIF Files|*.gif"
         OpenFileDialog1.FilterIndex = 1
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If OpenFileDialog1.FileName = "" Then
         Else
             Try
                 Dim f As DataFormats.Format
                 Dim filepath As String = OpenFileDialog1.FileName
-                Dim img As Image = Image.FromFile(filepath)
+                Using img As Image = Image.FromFile(filepath)
                 ' The picture is put on the clipboard because the RichTextBox inserts it only by
                 ' pasting. This replaces whatever the user had copied.
-                Clipboard.SetDataObject(img)
+                Clipboard.SetDataObject(img, True)
                 f = DataFormats.GetFormat(DataFormats.Bitmap)
                 If rtbCatagoryNote.CanPaste(f) Then
                     rtbCatagoryNote.Paste(f)
                 End If
+                End Using
             Catch ex As Exception
                 MessageBox.Show("Unable to insert image format selected.", "RTE - Paste", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
