@@ -54,6 +54,7 @@ Partial Public Class frmProfileMaster
             While rd.Read
                 dgvBioChemistry.Rows.Add(rd.Item("TestName"), rd.Item("TestGroupName"))
             End While
+            rd.Close()
             ' The panel is shown only when some test belongs to two or more groups; with no rows
             ' it keeps its current visibility.
             If dgvBioChemistry.Rows.Count > 0 Then pnlBioChemistry.Visible = True
@@ -250,6 +251,8 @@ Partial Public Class frmProfileMaster
 
         If MsgBox("Are You Sure !, Want To Delete ? ", vbYesNo) = vbYes Then
             ProcessData(e)
+        Else
+            lblmode.Text = "EDIT"
         End If
 
     End Sub
