@@ -17,8 +17,8 @@ Public Class frmRS232
     End Sub
 
     Private Sub frmRS232_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' Needs at least one port in the list, since Item(0) on an empty list throws.
-        cmbPort.Text = cmbPort.Items.Item(0)  ' set cmbPort text to the first COM port detected
+        ' Item(0) is read only when at least one port is listed, since Item(0) on an empty list throws.
+        If cmbPort.Items.Count > 0 Then cmbPort.Text = cmbPort.Items.Item(0) ' set cmbPort text to the first COM port detected
         cmbBaud.Text = cmbBaud.Items.Item(0)
         ' Items were added in the same order as the Handshake enum values, so SelectedIndex equals
         ' the enum value; cmbParity and cmbStopBits rely on the same match.
@@ -121,16 +121,16 @@ Public Class frmRS232
         Dim bytesToRead As Integer
         If e.EventType = IO.Ports.SerialData.Chars Then
             Do
-                bytesToRead = Val(txtBytesToRead.Text)
+                bytesToRead = SerialPort1.BytesToRead
                 If bytesToRead = 0 Then Exit Do
                 ' An upper bound of bytesToRead gives one extra element, e.g. 5 gives 6 bytes;
-                ' only byte 0 is decoded.
+                ' only the bytes actually read are decoded.
                 Dim buffer(bytesToRead) As Byte
-                SerialPort1.Read(buffer, 0, bytesToRead)
-                Holdstring = Holdstring & System.Text.Encoding.ASCII.GetString(buffer, 0, 1)
+                Dim bytesRead As Integer = SerialPort1.Read(buffer, 0, bytesToRead)
+                Holdstring = Holdstring & System.Text.Encoding.ASCII.GetString(buffer, 0, bytesRead)
             Loop
         End If
-        RichTextBox1.Text = Holdstring
+        Me.BeginInvoke(New MethodInvoker(Sub() RichTextBox1.Text = Holdstring))
 
         'read bytes into a local buffer
         Dim dataLength As Integer = Val(txtBytesToRead.Text)
@@ -141,7 +141,7 @@ Public Class frmRS232
 
         If MyData.Length > 0 Then
             ' Shows the byte as a number, e.g. 65 rather than "A".
-            RichTextBox2.Text = MyData(0)
+            Me.BeginInvoke(New MethodInvoker(Sub() RichTextBox2.Text = MyData(0)))
         End If
 
         ReceivedText(SerialPort1.ReadExisting)
@@ -149,10 +149,11 @@ Public Class frmRS232
         ' Blocks until "!%" arrives or ReadTimeout expires; the delimiter is consumed and left out
         ' of the result.
         TextBox1.Text = SerialPort1.ReadTo("!%")
-        ' ReadExisting also removes what it returns from the buffer; only its length is checked
+        ' BytesToRead only reports what is left in the buffer; nothing is removed
         ' here.
-        If SerialPort1.ReadExisting.Length = 0 Then
-            ListBox1.Items.Add(TextBox1.Text)
+        If SerialPort1.BytesToRead = 0 Then
+            Dim Line As String = TextBox1.Text
+            Me.BeginInvoke(New MethodInvoker(Sub() ListBox1.Items.Add(Line)))
             TextBox1.Text = ""
         End If
 
@@ -168,8 +169,8 @@ Public Class frmRS232
         'We do this by testing for InvokeRequired. 
         If Me.rtbReceived.InvokeRequired Then
             Dim x As New SetTextCallback(AddressOf ReceivedText)
-            ' Invoke blocks the port thread until the UI thread has appended the text.
-            Me.Invoke(x, New Object() {(text)})
+            ' BeginInvoke queues the append on the UI thread without blocking the port thread.
+            Me.BeginInvoke(x, New Object() {(text)})
         Else
             ' We are in the main UI thread so its safe to update the form
             rtbReceived.Text &= [text]
