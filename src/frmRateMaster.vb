@@ -243,15 +243,15 @@ Public Class frmRateMaster
                     If CInt(.Cells("CommissionPercent").Value) > 0 OrElse CInt(.Cells("CommissionAmount").Value) > 0 Then
                         .Cells("$").Value = True
                     ElseIf gridReference.TextBox1.Text <> "" Then
-                        ' The query is not limited to this CatagoryId. The row is ticked when any
+                        ' The query is limited to this CatagoryId. The row is ticked when its
                         ' profile in MstCatagory differs from this row in one of the six values.
                         ' Val turns an empty cell into 0.
-                        sql = " Select CatagoryId From MstCatagory Where  Cost<>" & Val(.Cells("Cost").Value) & _
+                        sql = " Select CatagoryId From MstCatagory Where CatagoryId=" & .Cells("CatagoryId").Value & " And ( Cost<>" & Val(.Cells("Cost").Value) & _
                                 " Or  LabCharge<>" & Val(.Cells("LabCharge").Value) & _
                                 " Or  UrgentCharge<>" & Val(.Cells("UrgentCharge").Value) & _
                                 " Or  Expenses<>" & Val(.Cells("Expenses").Value) & _
                                 " Or  Commission<>" & Val(.Cells("Commission").Value) & _
-                                " Or  Discount<>" & Val(.Cells("Discount").Value)
+                                " Or  Discount<>" & Val(.Cells("Discount").Value) & ")"
 
 
                         If ExecuteScalar(sql) IsNot Nothing Then
@@ -280,6 +280,7 @@ Public Class frmRateMaster
     End Sub
 
     Private Sub dgv1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgv1.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf cell_KeyPress
         AddHandler e.Control.KeyPress, AddressOf cell_KeyPress
     End Sub
 
@@ -309,9 +310,9 @@ Public Class frmRateMaster
                 End If
             End If
 
-            ' This converts the typed value to Decimal. Text that is not a number makes CDec
-            ' throw.
-            dgv1.CurrentCell.Value = CDec(dgv1.CurrentCell.Value)
+            ' This converts the typed value to Decimal when it is a number. Other values are
+            ' left as they are.
+            If IsNumeric(dgv1.CurrentCell.Value) Then dgv1.CurrentCell.Value = CDec(dgv1.CurrentCell.Value)
 
 
         End If
@@ -353,6 +354,7 @@ Public Class frmRateMaster
             ' The doctor's saved rows are deleted first, then only ticked rows are inserted.
             ' Unticking a profile therefore removes its commission for that doctor.
             If chkReferencewise.Checked = True Then
+                Catds.Tables("MstCatagory").DefaultView.RowFilter = ""
                 sql = "Delete From MstReferenceCommission Where DoctorId=" & gridReference.RetCode
                 ExecuteNonQuery(sql)
                 For i As Integer = 0 To dgv1.RowCount - 1
@@ -384,12 +386,12 @@ Public Class frmRateMaster
 
                     With dgv1
                         sql = "Update MstCatagory Set " & _
-                                " Cost=" & CDbl(.Rows(i).Cells("Cost").Value) & "," & _
-                                " LabCharge=" & CDbl(.Rows(i).Cells("LabCharge").Value) & "," & _
+                                " Cost=" & Dbl(.Rows(i).Cells("Cost").Value) & "," & _
+                                " LabCharge=" & Dbl(.Rows(i).Cells("LabCharge").Value) & "," & _
                                 " UrgentCharge=" & Dbl(.Rows(i).Cells("UrgentCharge").Value) & "," & _
-                                " Expenses=" & CDbl(.Rows(i).Cells("Expenses").Value) & "," & _
-                                " Discount=" & CDbl(.Rows(i).Cells("Discount").Value) & "," & _
-                                " Commission=" & CDbl(.Rows(i).Cells("Commission").Value) & "," & _
+                                " Expenses=" & Dbl(.Rows(i).Cells("Expenses").Value) & "," & _
+                                " Discount=" & Dbl(.Rows(i).Cells("Discount").Value) & "," & _
+                                " Commission=" & Dbl(.Rows(i).Cells("Commission").Value) & "," & _
                                 " IsActive='" & IIf(.Rows(i).Cells("$").Value = True, "1", "0") & "'" & _
                                 " Where CatagoryId=" & .Rows(i).Cells("CatagoryId").Value
 
