@@ -127,8 +127,10 @@ Partial Public Class frmReport
                 .FormatOptions = PdfOp
             End With
             crReport.Export()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
             crReport.Dispose()
-        Catch
         End Try
         SelectiveCatagory = ""
     End Sub
