@@ -70,7 +70,7 @@ Partial Public Class frmReportConfiguration
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "AgeType", "Age Type", "Text", 0, 0, "", "Left", 0, "None", "None", "N", "N")
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "ChargeType", "Charges Type", "Text", 2.5, 0, "", "Left", 0, "None", "None", "N", "N")
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "Cost", "Patient Charges", "Decimal", 0.7, 0, "", "Right", 0, "None", "None", "N", "N")
-                If Tag = "CMR" Then AddReportField(dgvPatient, "MstPatient", "MPat1", "DoctorCharge", "Patient Charges", "Decimal", 0.7, 0, "", "Right", 0, "None", "None", "N", "N")
+                If Tag = "CMR" Then AddReportField(dgvPatient, "MstPatient", "MPat1", "DoctorCharge", "Doctor Charges", "Decimal", 0.7, 0, "", "Right", 0, "None", "None", "N", "N")
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "DiscPer", "Discount %", "Decimal", 0.5, 2, "", "Right", 0, "None", "None", "N", "N")
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "Discount", "Discount", "Decimal", 0.7, 0, "", "Right", 0, "None", "None", "N", "N")
                 AddReportField(dgvPatient, "MstPatient", "MPat1", "ServiceChargePer", "Service Charge %", "Decimal", 0.5, 0, "", "Right", 0, "None", "None", "N", "N")
