@@ -152,11 +152,11 @@ Partial Public Class frmReportConfiguration
         ' The numpad plus key moves a row up and minus moves it down. Row 0 cannot go up and the
         ' last row cannot go down.
         If e.KeyCode = Keys.Add Then
-            If dgvReport.CurrentCell.RowIndex = 0 Then Exit Sub
+            If dgvReport.CurrentCell Is Nothing OrElse dgvReport.CurrentCell.RowIndex = 0 Then Exit Sub
             MoveRow(-1)
         End If
         If e.KeyCode = Keys.Subtract Then
-            If dgvReport.CurrentCell.RowIndex = dgvReport.RowCount - 1 Then Exit Sub
+            If dgvReport.CurrentCell Is Nothing OrElse dgvReport.CurrentCell.RowIndex = dgvReport.RowCount - 1 Then Exit Sub
             MoveRow(1)
         End If
         ' Tab always moves focus to the patient field list, and Escape to the save button.
@@ -176,11 +176,11 @@ Partial Public Class frmReportConfiguration
             End If
         End If
         If e.KeyCode = Keys.Add Then
-            If dgvGroup.CurrentCell.RowIndex = 0 Then Exit Sub
+            If dgvGroup.CurrentCell Is Nothing OrElse dgvGroup.CurrentCell.RowIndex = 0 Then Exit Sub
             MoveGroupRow(-1)
         End If
         If e.KeyCode = Keys.Subtract Then
-            If dgvGroup.CurrentCell.RowIndex = dgvGroup.RowCount - 1 Then Exit Sub
+            If dgvGroup.CurrentCell Is Nothing OrElse dgvGroup.CurrentCell.RowIndex = dgvGroup.RowCount - 1 Then Exit Sub
             MoveGroupRow(1)
         End If
         If e.KeyCode = Keys.Tab Then
