@@ -168,6 +168,7 @@ Partial Public Class frmReportConfiguration
         If e.KeyCode = Keys.Enter Then
             ' Enter is marked handled so the grid does not move on to the next row.
             e.Handled = True
+            If dgvTitle.CurrentCell Is Nothing Then Exit Sub
 
             If dgvTitle.CurrentCell.ColumnIndex = dgvTitle.Columns("EditReport").Index Then
                 If MsgBox("Are You Sure ! ! ! Want to Edit Report ! ! ! ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
