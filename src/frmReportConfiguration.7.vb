@@ -255,8 +255,7 @@ Partial Public Class frmReportConfiguration
                     Else
                         If dt1.Rows(icol).Item("Format") = "Count" Then
                             IsPosNeg = True  'for aggregate function
-                        End If
-                        If strMstColInTbl = "" Then
+                        ElseIf strMstColInTbl = "" Then
                             strMstColInTbl = tName & "." & dt1.Rows(icol).Item("FieldName")
                         Else
                             strMstColInTbl = strMstColInTbl & "," & tName & "." & dt1.Rows(icol).Item("FieldName")
@@ -326,21 +325,21 @@ Partial Public Class frmReportConfiguration
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By MCat1.CatagoryName "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & " Group By " & strMstColInTbl
+                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
                 End If
             Case "REF"
                 strCommCol = " MstDoctor MDoc1 "
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By MDoc1.DoctorName "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & " Group By " & strMstColInTbl
+                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
                 End If
             Case Else
                 strCommCol = " MstPatient  Mpat1 "
-                ' Each join is added only when its alias appears in the select text. Each one
+                ' Each join is added only when its alias appears in the select text or filter. Each one
                 ' wraps the previous join in parentheses, as Access/Jet needs for several joins.
                 ' For CMR, the DiscPer and NoCommission columns added above bring in MDoc1 here.
-                If strMstCol.Contains("MDoc1") Then
+                If strMstCol.Contains("MDoc1") OrElse strDoc.Contains("MDoc1") Then
                     strCommCol = "(" & strCommCol & " Left Outer Join MstDoctor MDoc1 On Mpat1.DoctorId = MDoc1.DoctorId )"
                 End If
                 If strMstCol.Contains("MDoc2") Then
@@ -388,7 +387,7 @@ Partial Public Class frmReportConfiguration
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By Mpat1.EntDate,MPat1.CaseNo "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & " Group By " & strMstColInTbl
+                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
                 End If
         End Select
 
@@ -426,7 +425,7 @@ Partial Public Class frmReportConfiguration
             ' PayableAmount 800 on each gives 800, 0, 800. Only adjacent rows are compared, so
             ' repeats are caught only when they come together.
             If n = ds.Tables("dtComCol").Rows(i).Item(CommonCol) Then
-                For j As Integer = 0 To AyColInTbl.Length - 1
+                For j As Integer = 0 To k - 1
                     If AyColInTbl(j).Substring(5).Contains("PatientId") OrElse AyColInTbl(j).Substring(5, 4).Contains("SrNo") Then
                     Else
                         ds.Tables("dtComCol").Rows(i)(AyColInTbl(j)) = 0
@@ -474,7 +473,7 @@ Partial Public Class frmReportConfiguration
             Else
                 paraName = ""
             End If
-            rTitle = rTitle & "  Reference By : " & paraName & "." & grdDoctorName.TextBox1.Text
+            rTitle = rTitle & "  Reference By : " & paraName & grdDoctorName.TextBox1.Text
         Else
         End If
 
