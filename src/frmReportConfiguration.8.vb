@@ -189,6 +189,8 @@ Partial Public Class frmReportConfiguration
         ' The lower band is painted first, and the upper band then overlaps it from the top.
         e.Graphics.FillRectangle(redBrush1, redBrush1.Rectangle)
         e.Graphics.FillRectangle(redBrush, redBrush.Rectangle)
+        redBrush1.Dispose()
+        redBrush.Dispose()
         Dim s As String = e.ToolTipText
         If s.Length > 0 Then
             Dim tipFont As Font = New Font("Dranonor", 9.0F, _
@@ -211,6 +213,8 @@ Partial Public Class frmReportConfiguration
             Dim YPos As Integer = CInt(YHt / 2) - 1
             YPos -= CInt(rectF.Height / 2)
             e.Graphics.DrawString(s, tipFont, System.Drawing.Brushes.Black, XPos, YPos, strFmt)
+            strFmt.Dispose()
+            tipFont.Dispose()
         End If
     End Sub
 
@@ -352,6 +356,7 @@ Partial Public Class frmReportConfiguration
             If SFields = "" Then SFields = SField Else SFields &= "," & SField
             For j As Integer = 0 To DS.Tables("dtExport").Rows.Count - 1
                 SData = DS.Tables("dtExport").Rows(j).Item(SField).ToString
+                SData = SData.Replace("""", """""")
                 ' This writes the literal text " & CdReportConfiguration & " in place of the
                 ' stored key. Inside the generated Sql="..." string it splices in the script's own
                 ' counter, so imported rows take the target's next code rather than the exporting
@@ -361,6 +366,7 @@ Partial Public Class frmReportConfiguration
                     ' Numeric column types are written bare. Every other type is quoted, with
                     ' apostrophes doubled so the SQL literal stays closed.
                     Case "Byte", "Decimal", "Double", "Int16", "Int32", "Int64", "Single"
+                        If SData = "" Then SData = "NULL"
                         If ASFields(j) = "" Then ASFields(j) = SData Else ASFields(j) &= "," & SData
                     Case Else
                         If ASFields(j) = "" Then ASFields(j) = "'" & SData.Replace("'", "''") & "'" Else ASFields(j) &= ",'" & SData.Replace("'", "''") & "'"
