@@ -39,7 +39,11 @@ Public Class frmSMS
         smsdata = New SMSCOMMS(ComPort_1)
         smsdata.Open()
         Dim Result As Boolean
-        Result = smsdata.SendSMS(TxtMob.Text, TxtMsg.Text)
+        Try
+            Result = smsdata.SendSMS(TxtMob.Text, TxtMsg.Text)
+        Finally
+            smsdata.Close()
+        End Try
         MsgBox(Result)
         ' Fields are cleared whether or not sending succeeded.
         TxtMob.Clear()
@@ -104,6 +108,7 @@ Public Class frmSMS
             End Try
             If PartSend = Parts.Count Then Sent += 1
         Next
+        If smsdata IsNot Nothing Then smsdata.Close()
         MsgBox(Sent & " of " & Pending.Rows.Count & " SMS Sent")
     End Sub
 
@@ -118,9 +123,13 @@ Public Class frmSMS
         Dim smsdata As SMSCOMMS
         smsdata = New SMSCOMMS(ComPort_1)
         smsdata.Open()
-        smsdata.TestModem()
-        MsgBox(smsdata.GetBal)
-        txtbalance.Text = smsdata.GetBal
+        Try
+            smsdata.TestModem()
+            MsgBox(smsdata.GetBal)
+            txtbalance.Text = smsdata.GetBal
+        Finally
+            smsdata.Close()
+        End Try
 
     End Sub
 End Class
