@@ -220,12 +220,7 @@ Public Class frmSMSSetting
     Private Sub btnShowHiddenPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowHiddenPort.Click
         Dim MyScript As New Process
         MyScript.StartInfo.FileName = "cmd.exe"
-        MyScript.StartInfo.Arguments = " /c set devmgr_show_nonpresent_devices=1"
-        ' Start returns without waiting, so the same Process object is reconfigured and started a
-        ' second time as a separate cmd process.
-        MyScript.Start()
-        MyScript.StartInfo.FileName = "cmd.exe"
-        MyScript.StartInfo.Arguments = " /c  start devmgmt.msc"
+        MyScript.StartInfo.Arguments = " /c set ""devmgr_show_nonpresent_devices=1"" && start devmgmt.msc"
         MyScript.Start()
     End Sub
 End Class
