@@ -291,6 +291,7 @@ Partial Public Class frmSalePurchase
     End Sub
 
     Private Sub grdItemCode_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdItemCode.TKeyPress
+        If e.KeyChar <> ControlChars.Cr Then Exit Sub
         If dgvItem.CurrentCell Is Nothing Then Exit Sub
         ' With an empty code the row is left unchanged and the cursor simply moves on.
         If grdItemCode.TextBox1.Text <> "" Then
