@@ -167,9 +167,12 @@ CalcAmount:
             dgv.CurrentRow.Cells("Amount").Value = Val(dgv.CurrentRow.Cells("CalculativeAmount").Value) - Val(dgv.CurrentRow.Cells("DiscAmount").Value) + Val(dgv.CurrentRow.Cells("GSTAmount").Value)
 CalcGross:
         End With
-        ' Totals are refreshed after every line change, and that in turn recomputes the taxes
-        ' through txtGross_TextChanged.
+        ' Totals are refreshed after every line change, and that in turn recomputes the taxes,
+        ' through txtGross_TextChanged when the gross changes and directly when only the pieces
+        ' or quantity do.
+        Dim OldGross As String = txtGross.Text, OldCount As String = txtPieces.Text & "/" & txtQuantity.Text
         Cal_Gross()
+        If txtGross.Text = OldGross AndAlso txtPieces.Text & "/" & txtQuantity.Text <> OldCount Then Cal_Tax(0)
     End Sub
 
     Private Sub cmbRatePer_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbRatePer.KeyPress
@@ -235,6 +238,7 @@ CalcGross:
                 Else
                     ' A typed amount is kept for this row, and only the rows below it are
                     ' recomputed.
+                    TaxCalc.ExecuteStatement("[" & dgvTaxSetting.CurrentRow.Cells("TaxCode").Value & "]=" & Str(Dbl(dgvTaxSetting.CurrentCell.Value)))
                     Cal_Tax(dgvTaxSetting.CurrentRow.Index + 1)
                     If dgvTaxSetting.CurrentRow.Index = dgvTaxSetting.Rows.Count - 1 Then
                         txtNet.Focus()
@@ -303,7 +307,7 @@ CalcGross:
     Private Sub txtPieces_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPieces.TextChanged
         Dim Stmt As String = ""
         If IsNumeric(txtPieces.Text) Then
-            Stmt = "[TPCS]=" & IIf(txtPieces.Text = "", 0, Dbl(txtPieces.Text))
+            Stmt = "[TPCS]=" & Str(IIf(txtPieces.Text = "", 0, Dbl(txtPieces.Text)))
         Else
             Stmt = "[TPCS]=0"
         End If
@@ -312,7 +316,7 @@ CalcGross:
     Private Sub txtQuantity_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQuantity.TextChanged
         Dim Stmt As String = ""
         If IsNumeric(txtQuantity.Text) Then
-            Stmt = "[TQTY]=" & IIf(txtQuantity.Text = "", 0, Dbl(txtQuantity.Text))
+            Stmt = "[TQTY]=" & Str(IIf(txtQuantity.Text = "", 0, Dbl(txtQuantity.Text)))
         Else
             Stmt = "[TQTY]=0"
         End If
@@ -321,7 +325,7 @@ CalcGross:
     Private Sub txtGross_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGross.TextChanged
         Dim Stmt As String = ""
         If IsNumeric(txtGross.Text) Then
-            Stmt = "[GAMT]=" & IIf(txtGross.Text = "", 0, Dbl(txtGross.Text))
+            Stmt = "[GAMT]=" & Str(IIf(txtGross.Text = "", 0, Dbl(txtGross.Text)))
         Else
             Stmt = "[GAMT]=0"
         End If
