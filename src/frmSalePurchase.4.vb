@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Globalization
 Imports Microsoft.VisualBasic.Strings
 Partial Public Class frmSalePurchase
     Inherits System.Windows.Forms.Form
@@ -149,7 +150,7 @@ Partial Public Class frmSalePurchase
                 " PartyId = " & PCOD & "," & _
                 " TotalQuantity= @TotalQuantity," & _
                 " TotalPieces=@TotalPieces," & _
-                " GrossAmount=" & Dbl(txtGross.Text) & "," & _
+                " GrossAmount=" & Convert.ToString(Dbl(txtGross.Text), CultureInfo.InvariantCulture) & "," & _
                 " TaxId01 =" & TAXID01 & "," & _
                 " TaxId02 =" & TAXID02 & "," & _
                 " TaxId03 =" & TAXID03 & "," & _
@@ -170,28 +171,28 @@ Partial Public Class frmSalePurchase
                 " Operator08 =@Operator08," & _
                 " Operator09 =@Operator09," & _
                 " Operator10 =@Operator10," & _
-                " Percentage01 =" & PER01 & "," & _
-                " Percentage02 =" & PER02 & "," & _
-                " Percentage03 =" & PER03 & "," & _
-                " Percentage04 =" & PER04 & "," & _
-                " Percentage05 =" & PER05 & "," & _
-                " Percentage06 =" & PER06 & "," & _
-                " Percentage07 =" & PER07 & "," & _
-                " Percentage08 =" & PER08 & "," & _
-                " Percentage09 =" & PER09 & "," & _
-                " Percentage10 =" & PER10 & "," & _
-                " Amount01= " & AMNT01 & "," & _
-                " Amount02= " & AMNT02 & "," & _
-                " Amount03= " & AMNT03 & "," & _
-                " Amount04= " & AMNT04 & "," & _
-                " Amount05= " & AMNT05 & "," & _
-                " Amount06= " & AMNT06 & "," & _
-                " Amount07= " & AMNT07 & "," & _
-                " Amount08= " & AMNT08 & "," & _
-                " Amount09= " & AMNT09 & "," & _
-                " Amount10= " & AMNT10 & "," & _
-                " RoundOff= " & NetTot - Dbl(txtNet.Text) & "," & _
-                " NetAmount= " & Dbl(txtNet.Text) & "," & _
+                " Percentage01 =" & Convert.ToString(PER01, CultureInfo.InvariantCulture) & "," & _
+                " Percentage02 =" & Convert.ToString(PER02, CultureInfo.InvariantCulture) & "," & _
+                " Percentage03 =" & Convert.ToString(PER03, CultureInfo.InvariantCulture) & "," & _
+                " Percentage04 =" & Convert.ToString(PER04, CultureInfo.InvariantCulture) & "," & _
+                " Percentage05 =" & Convert.ToString(PER05, CultureInfo.InvariantCulture) & "," & _
+                " Percentage06 =" & Convert.ToString(PER06, CultureInfo.InvariantCulture) & "," & _
+                " Percentage07 =" & Convert.ToString(PER07, CultureInfo.InvariantCulture) & "," & _
+                " Percentage08 =" & Convert.ToString(PER08, CultureInfo.InvariantCulture) & "," & _
+                " Percentage09 =" & Convert.ToString(PER09, CultureInfo.InvariantCulture) & "," & _
+                " Percentage10 =" & Convert.ToString(PER10, CultureInfo.InvariantCulture) & "," & _
+                " Amount01= " & Convert.ToString(AMNT01, CultureInfo.InvariantCulture) & "," & _
+                " Amount02= " & Convert.ToString(AMNT02, CultureInfo.InvariantCulture) & "," & _
+                " Amount03= " & Convert.ToString(AMNT03, CultureInfo.InvariantCulture) & "," & _
+                " Amount04= " & Convert.ToString(AMNT04, CultureInfo.InvariantCulture) & "," & _
+                " Amount05= " & Convert.ToString(AMNT05, CultureInfo.InvariantCulture) & "," & _
+                " Amount06= " & Convert.ToString(AMNT06, CultureInfo.InvariantCulture) & "," & _
+                " Amount07= " & Convert.ToString(AMNT07, CultureInfo.InvariantCulture) & "," & _
+                " Amount08= " & Convert.ToString(AMNT08, CultureInfo.InvariantCulture) & "," & _
+                " Amount09= " & Convert.ToString(AMNT09, CultureInfo.InvariantCulture) & "," & _
+                " Amount10= " & Convert.ToString(AMNT10, CultureInfo.InvariantCulture) & "," & _
+                " RoundOff= " & Convert.ToString(NetTot - Dbl(txtNet.Text), CultureInfo.InvariantCulture) & "," & _
+                " NetAmount= " & Convert.ToString(Dbl(txtNet.Text), CultureInfo.InvariantCulture) & "," & _
                 " Remarks=@Remarks," & _
                 " AcountEffect =" & IIf(True, 0, 1) & _
                 " Where EntType = '" & Me.Tag & "' And EntNo=" & EntNo & " And Sr=1"
@@ -245,10 +246,10 @@ Partial Public Class frmSalePurchase
                                          "@ItemId," & "@ItemName," & _
                                          "@Unit," & _
                                          "@Pieces," & _
-                                         Dbl(dgvItem.Rows(IROW).Cells("Quantity").Value) & "," & _
+                                         Convert.ToString(Dbl(dgvItem.Rows(IROW).Cells("Quantity").Value), CultureInfo.InvariantCulture) & "," & _
                                          "@Rate," & _
                                          "'" & XRATEPER & "'," & _
-                                         Dbl(dgvItem.Rows(IROW).Cells("Amount").Value) & ")"
+                                         Convert.ToString(Dbl(dgvItem.Rows(IROW).Cells("Amount").Value), CultureInfo.InvariantCulture) & ")"
                 RetVal = CmdCommit.ExecuteNonQuery
 1:          Next
 
@@ -264,7 +265,7 @@ Partial Public Class frmSalePurchase
                   " BookId = " & BCOD & "," & _
                   " DebitId = " & DCOD & "," & _
                   " CreditId = " & CCOD & "," & _
-                  " DebitAmount = " & Dbl(txtNet.Text) & "," & _
+                  " DebitAmount = " & Convert.ToString(Dbl(txtNet.Text), CultureInfo.InvariantCulture) & "," & _
                   " CreditAmount = 0" & _
                   " Where EntType = '" & Me.Tag & "' And EntNo=" & EntNo & " And Sr=1"
             RetVal = CmdCommit.ExecuteNonQuery
@@ -279,7 +280,7 @@ Partial Public Class frmSalePurchase
                       " DebitId = " & CCOD & "," & _
                       " CreditId = " & DCOD & "," & _
                       " DebitAmount = 0," & _
-                      " CreditAmount = " & Dbl(txtNet.Text) & _
+                      " CreditAmount = " & Convert.ToString(Dbl(txtNet.Text), CultureInfo.InvariantCulture) & _
                       " Where EntType = '" & Me.Tag & "' And EntNo=" & EntNo & " And Sr=2"
             RetVal = CmdCommit.ExecuteNonQuery
 
@@ -300,11 +301,9 @@ Partial Public Class frmSalePurchase
                 ' This catch block will handle any errors that may have occurred 
                 ' on the server that would cause the rollback to fail, such as 
                 ' a closed connection.
-                If Trans.Connection IsNot Nothing Then
-                    MsgBox("An exception of type " & ex2.GetType.ToString() & " was encountered while attempting to roll back the transaction.")
-                End If
+                MsgBox("An exception of type " & ex2.GetType.ToString() & " was encountered while attempting to roll back the transaction: " & ex2.Message)
             End Try
-            MsgBox("Data Not Saved ")
+            MsgBox("Data Not Saved " & ex.Message)
         Finally
             ' The command is disposed here and created again by CreateCommand on the next save.
             CmdCommit.Dispose()
