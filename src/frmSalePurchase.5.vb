@@ -9,9 +9,9 @@ Partial Public Class frmSalePurchase
 
         Dim _CriteriaString As String = ""
         If SqlData = True Then
-            _CriteriaString = "Convert(DateTime,A.BillDate,103) >= '" & Format(dtpFrom.Value, "dd/MM/yyyy") & "' And Convert(DateTime,A.BillDate,103) <= '" & Format(dtpTo.Value, "dd/MM/yyyy") & "'"
+            _CriteriaString = "Convert(DateTime,A.BillDate,103) >= Convert(DateTime,'" & Format(dtpFrom.Value, "dd/MM/yyyy") & "',103) And Convert(DateTime,A.BillDate,103) <= Convert(DateTime,'" & Format(dtpTo.Value, "dd/MM/yyyy") & "',103)"
         Else
-            _CriteriaString = "Format(A.BillDate,'dd/MM/yyyy') >= '" & Format(dtpFrom.Value, "dd/MM/yyyy") & "' And Format(A.BillDate,'dd/MM/yyyy') <= '" & Format(dtpTo.Value, "dd/MM/yyyy") & "'"
+            _CriteriaString = "Format(A.BillDate,'yyyyMMdd') >= '" & Format(dtpFrom.Value, "yyyyMMdd") & "' And Format(A.BillDate,'yyyyMMdd') <= '" & Format(dtpTo.Value, "yyyyMMdd") & "'"
         End If
 
         sql = "Select A.EntType,A.EntNo,A.BillDate As [Bill Date],A.BillNo As [Bill No],B.AccountName As [Account Name],A.NetAmount As [Net Amount] From TrnSalePurchase A Left Outer Join MstAccount B on A.PartyId=B.AccountId Where A.EntType='" & Me.Tag & "' And " & _CriteriaString
@@ -59,6 +59,7 @@ Partial Public Class frmSalePurchase
             End If
             If ExecuteScalar(sql) IsNot Nothing Then
                 MsgBox("Duplicate Bill No. For This Party")
+                e.Cancel = txtBillNo.Text <> ""
                 txtBillNo.Focus()
             End If
         Else
@@ -69,6 +70,7 @@ Partial Public Class frmSalePurchase
             End If
             If ExecuteScalar(sql) IsNot Nothing Then
                 MsgBox("Duplicate Bill No. For This Book")
+                e.Cancel = txtBillNo.Text <> ""
                 txtBillNo.Focus()
             End If
         End If
