@@ -37,13 +37,13 @@ Partial Public Class frmSalePurchase
             ' shows as empty text.
             grdDayBook.TextBox1.Text = rd.Item("BookName").ToString
             grdParty.TextBox1.Text = rd.Item("PartyName").ToString
-            ' The date is formatted as text and then turned back into a Date by the current
-            ' culture. This only gives the same day and month where the culture reads day first.
-            dtpBillDate.Value = Format(rd.Item("BillDate"), "dd/MM/yyyy")
+            ' The stored dates are assigned as Date values, so the culture does not change the
+            ' day or month.
+            dtpBillDate.Value = CDate(rd.Item("BillDate"))
             ' BillNo, ChallanNo, the totals and Remarks are assigned without ToString, so a null
             ' in any of these columns fails the conversion.
             txtBillNo.Text = rd.Item("BillNo")
-            dtpChallanDate.Value = Format(rd.Item("ChallanDate"), "dd/MM/yyyy")
+            dtpChallanDate.Value = CDate(rd.Item("ChallanDate"))
             txtChallanNo.Text = rd.Item("ChallanNo")
             txtQuantity.Text = rd.Item("TotalQuantity")
             txtPieces.Text = rd.Item("TotalPieces")
@@ -61,11 +61,10 @@ Partial Public Class frmSalePurchase
             ' The ten slots are read in order, 01 to 10. A slot whose id is blank, null or zero
             ' gives no row.
             If Dbl(rd.Item("TaxId01").ToString) > 0 Then
-                ' The setting is matched on the book code from grdDayBook. Because of the BookId
-                ' condition, a tax with no setting for that book returns no rows, and Rows(0) then
-                ' has nothing to read.
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-                 "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId01") & " And B.BookId = " & grdDayBook.RetCode
+                ' The setting is matched on the book code from grdDayBook. A tax with no setting
+                ' for that book still returns its row, with the setting columns empty.
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+                 "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId01")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -77,8 +76,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId02").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId02") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId02")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -87,8 +86,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId03").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId03") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId03")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -97,8 +96,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId04").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId04") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId04")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -107,8 +106,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId05").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId05") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId05")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -117,8 +116,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId06").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId06") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId06")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -127,8 +126,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId07").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId07") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId07")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -137,8 +136,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId08").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId08") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId08")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -147,8 +146,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId09").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId09") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId09")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
@@ -157,8 +156,8 @@ Partial Public Class frmSalePurchase
             End If
 
             If Dbl(rd.Item("TaxId10").ToString) > 0 Then
-                Dim Tsql As String = "Select A.TaxName,B.* From MstTax A Left Outer Join MstTaxSetting B " & _
-             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId10") & " And B.BookId = " & grdDayBook.RetCode
+                Dim Tsql As String = "Select A.TaxName,A.TaxId,B.TaxCode,B.Formula,B.RoundOff From MstTax A Left Outer Join (Select * From MstTaxSetting Where BookId = " & grdDayBook.RetCode & ") B " & _
+             "On A.TaxId = B.TaxId Where A.TaxId = " & rd.Item("TaxId10")
                 Dim Tds As New DataSet
                 adp = DataAdapter(Tsql)
                 adp.Fill(Tds)
