@@ -217,9 +217,9 @@ Partial Public Class frmSettings
 
             Case "Test Report"
                 ' Selecting Test Report writes a setting before anything is read. Val of
-                ' cmbBillFmt is stored in PatientReport/Image1. If the Patient Bill branch has not
-                ' filled cmbBillFmt, Val gives 0 for empty or non-numeric text.
-                Set_Setting("PatientReport", "Image1", "", 1, Val(cmbBillFmt.Text), 0, 0)
+                ' cmbBillFmt is stored in PatientReport/Image1, but only when the Patient Bill
+                ' branch has filled cmbBillFmt and the E right is held.
+                If cmbBillFmt.Text <> "" AndAlso Me.AccessibleDescription.Contains("E") Then Set_Setting("PatientReport", "Image1", "", 1, Val(cmbBillFmt.Text), 0, 0)
                 ' A format with no TestReport row counts as new. The controls are then filled from
                 ' LastView, the last format that did exist, while cmbReportFormat still shows the
                 ' new number. So a new format starts as a copy of the one viewed before it.
@@ -616,6 +616,8 @@ Partial Public Class frmSettings
                 End If
                 If Get_Setting("TestReport", "Footer5", "", 1, Fmt, 0, 0, 0).Contains("rtf") Then
                     rtbFooter5.Rtf = Get_Setting("TestReport", "Footer5", "", 1, Fmt, 0, 0, 0).Replace("CHR(39)", "'").Replace("CHR(34)", """")
+                Else
+                    rtbFooter5.Text = Get_Setting("TestReport", "Footer5", "", 1, Fmt, 0, 0, 0)
                 End If
                 txtPrefixLabNo.Text = Get_Setting("TestReport", "PrefixLabNo", "", 1, Fmt, 0, 0, 0)
 
