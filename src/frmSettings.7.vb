@@ -25,10 +25,10 @@ Partial Public Class frmSettings
                 pnLSettings.BackColor = dlgColor.Color
                 ' The form follows the panel, so both always show the same colour.
                 Me.BackColor = pnLSettings.BackColor
-                ' Clearing it raises this event again, which does nothing because Checked is then
-                ' False. This lets the button be picked again.
-                rdbBackColor.Checked = False
             End If
+            ' Clearing it raises this event again, which does nothing because Checked is then
+            ' False. This lets the button be picked again.
+            rdbBackColor.Checked = False
         End If
     End Sub
 
