@@ -241,7 +241,12 @@ Partial Public Class frmSettings
             End Select
         Next
 
+        Err.Clear()
         Set_Setting("TestReport", "PageSetting", Me.PageSetting, 1, Val(cmbReportFormat.Text), 0, 0)
+        If Err.Number <> 0 Then
+            MsgBox("Settings could not be saved: " & Err.Description)
+            Exit Sub
+        End If
         pnlPageMargin.Visible = False
 
     End Sub
@@ -421,7 +426,7 @@ Partial Public Class frmSettings
 
             Dim objPageSetup As New System.Drawing.Printing.PageSettings
             Dim CustomPaper As New System.Drawing.Printing.PaperSize
-            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Fmt, 0, 0, 0)
+            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
             Dim strArray() As String = PageSetting.Split("|"c)
             ' Without a saved "ExistingPageSize" entry, the dialog opens on a new default
             ' PaperSize.
@@ -437,7 +442,7 @@ Partial Public Class frmSettings
             End If
         Else
             pnlPaperSize.Enabled = True
-            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Fmt, 0, 0, 0)
+            PageSetting = Get_Setting("PatientBill", "PageSize", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
             Dim pageSize() As String = PageSetting.Split("|"c)
             ' Width and height are filled only from a "CustomPageSize" entry. An empty setting
             ' splits into one empty entry, so pageSize(0) exists, and otherwise the boxes keep
