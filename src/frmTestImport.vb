@@ -31,13 +31,27 @@ Public Class frmTestImport
 
     Private Sub txtSearchProfileName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearchProfileName.TextChanged
         Try
-            ' Text containing a single quote or an unmatched bracket makes this filter expression
-            ' invalid. The exception is swallowed, so the grid keeps whatever filter was last
+            ' Quotes and brackets in the text are escaped so they match literally. Any other
+            ' exception is swallowed, so the grid keeps whatever filter was last
             ' applied. Rows whose two names are both null never match, even for empty text.
-            Catds.Tables("MstCatagory").DefaultView.RowFilter = "[CatagoryName] Like '%" & txtSearchProfileName.Text & "%' Or [PrintingName] Like '%" & txtSearchProfileName.Text & "%' "
+            Catds.Tables("MstCatagory").DefaultView.RowFilter = "[CatagoryName] Like '%" & EscapeLike(txtSearchProfileName.Text) & "%' Or [PrintingName] Like '%" & EscapeLike(txtSearchProfileName.Text) & "%' "
         Catch ex As Exception
         End Try
     End Sub
+
+    Private Function EscapeLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c Then
+                sb.Append("["c).Append(c).Append("]"c)
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub findrecord(ByVal Whr As String)
         If Whr = "" Then
@@ -128,7 +142,11 @@ Public Class frmTestImport
     End Sub
 
     Private Sub dgv1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv1.EditingControlShowing
-        AddHandler e.Control.KeyPress, AddressOf cell_KeyPress
+        RemoveHandler e.Control.KeyPress, AddressOf cell_KeyPress
+        Dim colName As String = dgv1.Columns(dgv1.CurrentCell.ColumnIndex).Name
+        If colName <> "CatagoryName" AndAlso colName <> "PrintingName" Then
+            AddHandler e.Control.KeyPress, AddressOf cell_KeyPress
+        End If
     End Sub
 
     '-This Event allows us to set what type of characters can be inserted into the cell
