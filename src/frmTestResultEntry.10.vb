@@ -32,7 +32,7 @@ Partial Public Class frmTestResultEntry
             If IsDBNull(dr("TestId")) OrElse dr("TestId") = 0 Then
             ElseIf Not IsNothing(dr("IsSubGroup")) AndAlso Not IsDBNull(dr("IsSubGroup")) AndAlso dr("IsSubGroup") = "Y" Then
                 NewRow = dgvTest.RowCount
-                dgvTest.Rows.Add(New String() {"False", " ", dr("CatagoryId"), dr("TestGroupId"), dr("Revision"), dr("TestId"), "", dr("TestName").ToString(), " ", "", "", "", "", "", "", "", "", 0, 0, 0, 0, 0, 0, "", IIf(IsDBNull(dr("IsSubGroup").ToString()), "N", dr("IsSubGroup").ToString()), dr("PrintInReport"), "", dr("CatagoryName").ToString(), LowerRange, UpperRange, MinRange, MaxRange, False, ""})
+                dgvTest.Rows.Add(New String() {"False", " ", dr("CatagoryId"), dr("TestGroupId"), dr("Revision"), dr("TestId"), "", dr("TestName").ToString(), " ", "", "", "", "", "", "", "", "", 0, 0, 0, 0, 0, 0, IIf(IsDBNull(dr("IsSubGroup").ToString()), "N", dr("IsSubGroup").ToString()), dr("PrintInReport"), "", dr("CatagoryName").ToString(), LowerRange, UpperRange, MinRange, MaxRange, False, ""})
                 dgvTest.Rows(NewRow).Cells("CatagoryId").Value = dr("CatagoryId")
                 dgvTest.Rows(NewRow).DefaultCellStyle.ForeColor = Color.RoyalBlue
                 dgvTest.Rows(NewRow).Cells("TestName").Style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -62,7 +62,7 @@ Partial Public Class frmTestResultEntry
                 End If
             End If
             If lblmode.Text = "INS" Or AddNewProfile Then
-                If (IsDBNull(dr("TestId")) = False AndAlso dr("TestId") > 1 AndAlso txtCostOn.Tag = "T") Then
+                If (IsDBNull(dr("TestId")) = False AndAlso dr("TestId") > 0 AndAlso txtCostOn.Tag = "T") Then
                     Cost = IIf(IsDBNull(dr("TestCost")) = True, 0, dr("TestCost"))
                 End If
             End If
