@@ -188,6 +188,7 @@ NextRecord:
         CmdCommit.CommandText = sql : CmdCommit.Connection = ConCommit : If ConCommit.State = ConnectionState.Closed Then ConCommit.Open()
 
         RangeDr = CmdCommit.ExecuteReader
+        Try
         Allow = True
 
         If RangeDr.Read = True Then
@@ -294,8 +295,10 @@ NextRecord:
                 R_Validation = Validation
             End If
         End If
-        ' The reader is closed whether or not a row was found.
-        RangeDr.Close()
+        Finally
+            ' The reader is closed whether or not a row was found.
+            RangeDr.Close()
+        End Try
 
     End Sub
 
