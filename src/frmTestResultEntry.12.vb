@@ -43,7 +43,7 @@ Partial Public Class frmTestResultEntry
                         ' does not reference the platelet code jump to the label 22. That skips
                         ' formula evaluation and the typhoid and remark handling, but still
                         ' reaches the platelet-smear wording and the colouring.
-                        If Not dgvTest.Item("Formula", Counter).Value.CONTAINS("[" & dgvTest.Item("TestCode", dgvRow).Value & "]") = True Then GoTo 22
+                        If dgvTest.Item("Formula", Counter).Value Is Nothing OrElse IsDBNull(dgvTest.Item("Formula", Counter).Value) OrElse Not dgvTest.Item("Formula", Counter).Value.CONTAINS("[" & dgvTest.Item("TestCode", dgvRow).Value & "]") = True Then GoTo 22
                     End If
                     If Not Trim(dgvTest.Item("Formula", Counter).Value).Length > 0 Then Continue For
 
@@ -205,20 +205,20 @@ Partial Public Class frmTestResultEntry
                             intAdequate = i
                         End If
                     Next
-                    ' The count is read from the grid cell of the edited row, before the entered
-                    ' text is written back below the loop.
-                    Dim T As Double = Val(dgvTest.Item("TestResult", dgvRow).Value)
+                    ' The count is read from the entered text, because the grid cell of the edited
+                    ' row is only written back below the loop.
+                    Dim T As Double = Val(txtResult.Text)
                     ' Values under 10 are scaled by 100000, so 2.5 becomes 250000 and falls in the
                     ' adequate band.
                     If T < 10 Then
                         T *= 100000
                     End If
-                    ' Worked bands: 24999 is moderate diminished, 50000 marked diminished, 125000
+                    ' Worked bands: 24999 is marked diminished, 50000 moderate diminished, 125000
                     ' diminished, 150000 mild diminished, 400000 adequate, 450000 mild increased,
                     ' 500000 increased, and above that marked increased.
                     Select Case T
-                        Case Is < 25000 : Restype = TVData.Rows(intModerateDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intModerateDiminished).Item(1).ToString
-                        Case Is <= 50000 : Restype = TVData.Rows(intMarkedDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intMarkedDiminished).Item(1).ToString
+                        Case Is < 25000 : Restype = TVData.Rows(intMarkedDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intMarkedDiminished).Item(1).ToString
+                        Case Is <= 50000 : Restype = TVData.Rows(intModerateDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intModerateDiminished).Item(1).ToString
                         Case Is <= 125000 : Restype = TVData.Rows(intDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intDiminished).Item(1).ToString
                         Case Is <= 150000 : Restype = TVData.Rows(intMildDiminished).Item(0).ToString : ctypeRes = TVData.Rows(intMildDiminished).Item(1).ToString
                         Case Is <= 400000 : Restype = TVData.Rows(intAdequate).Item(0).ToString : ctypeRes = TVData.Rows(intAdequate).Item(1).ToString
@@ -273,8 +273,7 @@ Partial Public Class frmTestResultEntry
 
 
         ' Rows tagged "1" take their abnormal flag from the matching option. Empty or unmatched
-        ' text leaves the flag A. A matching option line must contain a CR, or reading its flag
-        ' throws.
+        ' text leaves the flag A. A matching option line without a CR gets flag N.
         If dgvTest.Item("Tvalue", dgvRow).Tag = "1" Then
             Dim strArr() As String = dgvTest.Item("Tvalue", dgvRow).Value.ToString.Split(ControlChars.Lf)
             Dim strSplit() As String, ChkValue As Boolean
@@ -282,7 +281,7 @@ Partial Public Class frmTestResultEntry
             For i = 0 To strArr.Length - 1
                 strSplit = strArr(i).Split(ControlChars.Cr)
                 If Trim(strSplit(0)) = Trim(cmbResult.Text) AndAlso Not Trim(cmbResult.Text) = "" Then
-                    If strSplit(1) = "N" Then
+                    If strSplit.Length < 2 OrElse strSplit(1) = "N" Then
                         ChkValue = False
                     ElseIf strSplit(1) = "A" Then
                         ChkValue = True
