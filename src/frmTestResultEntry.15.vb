@@ -7,8 +7,10 @@ Partial Public Class frmTestResultEntry
         ElseIf dgvCatagory.CurrentCell.ColumnIndex = dgvCatagory.Columns("CatChk").Index Then
             ' Clicking the CatChk check box moves the current cell to a neighbouring row, which
             ' makes the grid commit the check edit before RefreshChkBox reads it. The first row
-            ' moves down and every other row moves up.
-            If dgvCatagory.CurrentRow.Index = 0 Then
+            ' moves down and every other row moves up. A lone row commits the edit directly.
+            If dgvCatagory.RowCount = 1 Then
+                dgvCatagory.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            ElseIf dgvCatagory.CurrentRow.Index = 0 Then
                 dgvCatagory.CurrentCell = dgvCatagory.Rows(dgvCatagory.CurrentRow.Index + 1).Cells("CatChk")
             Else
                 dgvCatagory.CurrentCell = dgvCatagory.Rows(dgvCatagory.CurrentRow.Index - 1).Cells("CatChk")
