@@ -182,6 +182,7 @@ Partial Public Class frmTestResultEntry
                     End If
                 Else
                     System.Threading.Thread.Sleep(500)
+                    Exit Sub
                 End If
 
             Case Else
@@ -221,11 +222,12 @@ Partial Public Class frmTestResultEntry
                     End If
                 Else
                     System.Threading.Thread.Sleep(500)
+                    Exit Sub
                 End If
         End Select
         ' Clearing the box raises TextChanged again, which stops at the empty-text check. Only
-        ' full parses and the short PARTH and default branches reach here; PERFECT waits, tag
-        ' failures and sample-number mismatches exit earlier and keep the text for the next event.
+        ' full parses reach here; short buffers, tag failures and sample-number mismatches exit
+        ' earlier and keep the text for the next event.
         rtbHematologyData.Text = ""
     End Sub
     ''' <summary>
@@ -326,13 +328,15 @@ Partial Public Class frmTestResultEntry
     End Sub
     Private Sub BindControl(ByVal myTable As DataTable)
         Dim ii As Integer
+        Dim CurCaseNo As String = cmbCaseNo.Text
+        Dim CurDate As Date = dtpDate.Value
         cmbCaseNo.DataBindings.Add("Text", myTable, "CaseNo")
         dtpDate.DataBindings.Add("Text", myTable, "EntDate")
         myCurrencyManager = BindingContext(myTable)
         For ii = 0 To myTable.Rows.Count - 1
             ' The loop stops at the first row matching the shown case number and date; the
             ' position then moves to that row.
-            If myTable.Rows(ii)("CaseNo") = cmbCaseNo.Text AndAlso myTable.Rows(ii)("EntDate") = dtpDate.Value Then
+            If myTable.Rows(ii)("CaseNo") = CurCaseNo AndAlso myTable.Rows(ii)("EntDate") = CurDate Then
                 Exit For
             End If
         Next
@@ -398,14 +402,14 @@ Partial Public Class frmTestResultEntry
         ' Enter moves focus to txtDoctor, and the checks below still run for the same key.
         If e.KeyChar = Chr(Keys.Enter) Then txtDoctor.Focus()
         ' Backspace is left to the combo box. C or R fills in the full text, suppresses the typed
-        ' key and moves on to txtMobNo.
+        ' key and moves on to txtDoctor.
         If Asc(e.KeyChar) = 8 Then
         ElseIf UCase(e.KeyChar) = "C" OrElse UCase(e.KeyChar) = "R" Then
             Select Case UCase(e.KeyChar)
                 Case Is = "C" : cmbCollectionType.Text = "SAMPLE COLLECTED" : e.Handled = True
                 Case Is = "R" : cmbCollectionType.Text = "SAMPLE RECEIVED" : e.Handled = True
             End Select
-            txtMobNo.Focus()
+            txtDoctor.Focus()
         End If
     End Sub
 
