@@ -114,7 +114,7 @@ Partial Public Class frmTestResultEntry
                     Case "M"
                         cmbAgeType.Text = "Month"
                     Case "D"
-                        cmbAgeType.Text = "Days"
+                        cmbAgeType.Text = "Day"
                 End Select
 
                 Select Case .Cells("Gender").Value
@@ -368,9 +368,9 @@ Partial Public Class frmTestResultEntry
     Private Sub txtResult_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtResult.KeyPress
 
         If txtResult.Focused Then
-            ' KeyPress fires before the typed key is added, so the check sees the text without
-            ' this keystroke.
-            MaxLength()
+            ' KeyPress fires before the typed key is added, so the check is queued to run once
+            ' this keystroke is in the text.
+            Me.BeginInvoke(New MethodInvoker(Sub() MaxLength()))
         End If
     End Sub
     Private Sub txtDueAmount_TextChanged(sender As Object, e As System.EventArgs) Handles txtDueAmount.TextChanged
