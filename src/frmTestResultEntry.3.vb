@@ -222,7 +222,11 @@ Partial Public Class frmTestResultEntry
                 ' The date and the case number are joined into one key, such as the eight-digit
                 ' date followed by 00042 for case 42. The string comparison keeps this order only
                 ' while case numbers fit in five digits.
-                sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  format(entdate,'yyyyMMdd') & format(caseno,'00000') < '" & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & "' and CaseNo>0 order by EntDate Desc,CaseNo Desc "
+                If SqlData = True Then
+                    sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  Convert(varchar(8),EntDate,112) + Right('00000' + Convert(varchar(10),CaseNo),5) < '" & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & "' and CaseNo>0 order by EntDate Desc,CaseNo Desc "
+                Else
+                    sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  format(entdate,'yyyyMMdd') & format(caseno,'00000') < '" & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & "' and CaseNo>0 order by EntDate Desc,CaseNo Desc "
+                End If
                 rd = ExecuteReader(sql)
                 If rd.Read = True Then
                     dtpDate.Value = rd.Item("EntDate")
@@ -255,7 +259,11 @@ Partial Public Class frmTestResultEntry
             If IsNumeric(cmbCaseNo.Text) Then
                 ' Val turns the same 13-digit key into a number, so later records compare
                 ' numerically.
-                sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  Val(format(entdate,'yyyyMMdd') & format(caseno,'00000')) > '" & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & "' and CaseNo>0 Order By EntDate,CaseNo"
+                If SqlData = True Then
+                    sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  Convert(varchar(8),EntDate,112) + Right('00000' + Convert(varchar(10),CaseNo),5) > '" & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & "' and CaseNo>0 Order By EntDate,CaseNo"
+                Else
+                    sql = "Select Top 1 EntDate,CaseNo From MstPatient Where  Val(format(entdate,'yyyyMMdd') & format(caseno,'00000')) > " & Format(dtpDate.Value, "yyyyMMdd") & Format(Val(lbn), "00000") & " and CaseNo>0 Order By EntDate,CaseNo"
+                End If
                 rd = ExecuteReader(sql)
                 If rd.Read = True Then
                     dtpDate.Value = rd.Item("EntDate")
