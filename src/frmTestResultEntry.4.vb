@@ -278,6 +278,8 @@ Partial Public Class frmTestResultEntry
                 Save1()
             Catch ex As Exception
                 MsgBox(("An exception of type " + ex.GetType.ToString() + " was encountered while attempting to roll back the transaction."))
+                QuitFromSave = True
+                Exit Sub
             Finally
             End Try
         Else
