@@ -86,7 +86,7 @@ Partial Public Class frmTestResultEntry
                     End If
                 End If
                 Dim Doctor1NewAdded As Boolean = False
-                If txtDoctor.Text = "" Or DoctorId >= 10 Then
+                If txtDoctor.Text.Trim = "" Or DoctorId > 0 Then
                 Else
                     DoctorId = Get_Id("MstDoctor", "DoctorId")
                     Doctor1NewAdded = True
@@ -102,7 +102,7 @@ Partial Public Class frmTestResultEntry
                         DoctorId2 = ExecuteScalar(sql)
                     End If
                 End If
-                If txtDoctor2.Text = "" Or DoctorId2 >= 10 Then
+                If txtDoctor2.Text.Trim = "" Or DoctorId2 > 0 Then
                 Else
                     If Doctor1NewAdded = True Then
                         DoctorId2 = DoctorId + 1
@@ -181,9 +181,9 @@ Partial Public Class frmTestResultEntry
                                         "'" & Replace(dgvTest.Rows(r).Cells("TestRange").Value & "", "'", "''") & "'," & _
                                         Dbl(LR) & "," & _
                                         Dbl(UR) & "," & _
-                                        "'" & Replace(dgvTest.Rows(r).Cells("TestResult").Value, "'", "''") & "'," & _
+                                        "'" & Replace(TR & "", "'", "''") & "'," & _
                                         "'" & Replace(dgvTest.Rows(r).Cells("NA").Value & "", "'", "''") & "'," & _
-                                        "'" & Replace(TR, "'", "''") & "'," & _
+                                        "'" & Replace(dgvTest.Rows(r).Cells("TestResult2").Value & "", "'", "''") & "'," & _
                                         Dbl(TC) & "," & _
                                         IIf(IsDBNull(dgvTest.Rows(r).Cells("TValidation").Value) = True, 0, dgvTest.Rows(r).Cells("TValidation").Value) & "," & _
                                         "'" & Replace(dgvTest.Rows(r).Cells("TRemarks").Value & "", "'", "''") & "'," & Val(dgvTest.Rows(r).Cells("TestGroupId").Tag) & ")"
