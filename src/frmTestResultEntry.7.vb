@@ -94,7 +94,7 @@ Partial Public Class frmTestResultEntry
 
                 ' A TestGroupId of 0 overrides a TestId of 0, so a row with both at zero is
                 ' treated as "C".
-                If IsDBNull(.Item("IsSubGroup")) OrElse .Item("IsSubGroup").Value = "0" Then .Item("IsSubGroup").Value = "N"
+                If IsDBNull(.Item("IsSubGroup").Value) OrElse .Item("IsSubGroup").Value = "0" Then .Item("IsSubGroup").Value = "N"
                 If .Item("TestId").Value = 0 Then .Item("IsSubGroup").Value = "G"
                 If (.Item("TestGroupId").Value = 0) Then .Item("IsSubGroup").Value = "C"
 
