@@ -6,6 +6,7 @@ Partial Public Class frmTestResultEntry
     Private Sub ProcessData()
         Dim result As Integer = 0
         Dim i As Integer = 0
+        Dim IsNew As Boolean = False
         If ConCommit.State = ConnectionState.Closed Then
             ConCommit.Open()
         End If
@@ -19,10 +20,10 @@ Partial Public Class frmTestResultEntry
             Dim AgeType, CutSos, Gender, CollectionType, CostOn, ChargeType As String
             If lblmode.Text = "DEL" Then
                 ' When DoesRecordExist returns True, nothing is deleted and no message is shown.
-                ' The mode goes to "Edit" and the transaction is rolled back. The Exit Sub still
+                ' The mode goes to "EDIT" and the transaction is rolled back. The Exit Sub still
                 ' runs the Finally block, which closes the connection.
                 If DoesRecordExist("TrnTest", txtId.Text) = True Then
-                    lblmode.Text = "Edit"
+                    lblmode.Text = "EDIT"
                     Trans.Rollback()
                     Exit Sub
                 End If
@@ -41,7 +42,8 @@ Partial Public Class frmTestResultEntry
                 CmdCommit.CommandText = "Insert Into TrnUserLog (EntryType,PatientId,UserId,Status,EntryTime) " &
                                             "Values ('Patient'," & CLng(txtId.Text) & "," & UserCode & ",'D',NOW())"
                 result = CmdCommit.ExecuteNonQuery()
-            ElseIf txtId.Text = "NEW" Then
+            ElseIf String.Equals(txtId.Text, "NEW", StringComparison.OrdinalIgnoreCase) Then
+                IsNew = True
                 ' A bare row with the new id is inserted here so that the full Update further down
                 ' has a row to fill.
                 txtId.Text = Get_Id("MstPatient", "PatientId")
@@ -109,6 +111,7 @@ Partial Public Class frmTestResultEntry
             If IsNothing(txtExpenses.Text) OrElse txtExpenses.Text = "" Then txtExpenses.Text = "0"
 
 
+            If lblmode.Text <> "DEL" Then
             sql = "Select DoctorId From MstDoctor Where DoctorName='" & Replace(txtDoctor.Text, "'", "''") & "'"
             Dim DoctorId As Integer = 0
             ' ExecuteScalar runs twice: once to test for Nothing and once to read the id. DoctorId
@@ -230,7 +233,7 @@ Partial Public Class frmTestResultEntry
                 " Where PatientId = " & CLng(txtId.Text)
             CmdCommit.CommandText = sql
             result = CmdCommit.ExecuteNonQuery()
-            If txtId.Text = "NEW" Then
+            If IsNew Then
             Else
                 CmdCommit.CommandText = "Insert Into TrnUserLog (EntryType,PatientId,UserId,Status,EntryTime) " &
                                             "Values ('Patient'," & CLng(txtId.Text) & "," & UserCode & ",'E',NOW())"
@@ -238,6 +241,7 @@ Partial Public Class frmTestResultEntry
                 sql = "Update MstPatient Set PUserId=" & UserCode & ",PEntryTime=Now() Where PatientId = " & CLng(txtId.Text)
                 CmdCommit.CommandText = sql
                 result = CmdCommit.ExecuteNonQuery()
+            End If
             End If
             Trans.Commit()
             ' Success messages appear unless the SaveMessage setting is "0".
