@@ -22,10 +22,11 @@ Public Class frmUploadFile
         _FTPRequest.Method = WebRequestMethods.Ftp.UploadFile
         _FTPRequest.Proxy = Nothing
         Dim _FileContents() As Byte = System.IO.File.ReadAllBytes(_FullFileName)
-        Dim _Run As Stream = _FTPRequest.GetRequestStream
-        _Run.Write(_FileContents, 0, _FileContents.Length)
-        _Run.Close()
-        _Run.Dispose()
+        Using _Run As Stream = _FTPRequest.GetRequestStream
+            _Run.Write(_FileContents, 0, _FileContents.Length)
+            _Run.Close()
+            _Run.Dispose()
+        End Using
     End Sub
 
     ''' <summary>
@@ -40,6 +41,7 @@ Public Class frmUploadFile
         _FTPRequest.Proxy = Nothing
         Try
             Dim _FTPResponse As FtpWebResponse = DirectCast(_FTPRequest.GetResponse, FtpWebResponse)
+            _FTPResponse.Close()
         Catch e As WebException
             Return False
         End Try
@@ -57,6 +59,7 @@ Public Class frmUploadFile
             _FTPRequest.Method = WebRequestMethods.Ftp.DeleteFile
             _FTPRequest.Credentials = New NetworkCredential(_FTPUser, _FTPPass)
             Dim _FTPResponse As FtpWebResponse = DirectCast(_FTPRequest.GetResponse, FtpWebResponse)
+            _FTPResponse.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -80,8 +83,9 @@ Public Class frmUploadFile
         Dim _Content(_BufferSize - 1) As Byte
         Dim _DataRead As Integer
         _FileContents = _File.OpenRead
+        Dim _Run As Stream = Nothing
         Try
-            Dim _Run As Stream = _FTPRequest.GetRequestStream
+            _Run = _FTPRequest.GetRequestStream
             _DataRead = _FileContents.Read(_Content, 0, _BufferSize)
             ' Read returns 0 only at end of file; a 5000-byte file goes out as 2048, 2048 and 904
             ' bytes.
@@ -96,6 +100,14 @@ Public Class frmUploadFile
             MsgBox("File Uploaded")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            _FileContents.Dispose()
+            If _Run IsNot Nothing Then
+                Try
+                    _Run.Dispose()
+                Catch ex2 As Exception
+                End Try
+            End If
         End Try
     End Sub
 
