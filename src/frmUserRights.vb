@@ -89,7 +89,7 @@ Public Class frmUserRights
         End If
         ItemCount = 0
         Sql = " Select 0 as Sr,A.MenuId,A.Sr1,A.Sr2,A.MainMenu,A.SubMenu,B.UFormShow,B.UAddNew ,B.UEdit,B.UView,B.UDelete,B.UShowReport,B.UPrintReport from MstMenu A " & _
-              " Left Outer Join MstUserRights B On A.MenuId=B.MenuId Where B.UserId = " & dtUrights.Rows(cmbusername.SelectedIndex).Item("CdUser").ToString & " Order By A.Sr1,A.Sr2  "
+              " Left Outer Join (Select * From MstUserRights Where UserId = " & dtUrights.Rows(cmbusername.SelectedIndex).Item("CdUser").ToString & ") B On A.MenuId=B.MenuId Order By A.Sr1,A.Sr2  "
         Dr = ExecuteReader(Sql)
         ' When no rights rows come back for this user, every menu is listed instead, with the
         ' right cells and "All" left empty.
@@ -105,6 +105,10 @@ Public Class frmUserRights
                 dgvUrights.Rows(ItemCount).Cells("Sr2").Value = Dr("Sr2")
                 dgvUrights.Rows(ItemCount).Cells("MainMenu").Value = Dr("MainMenu")
                 dgvUrights.Rows(ItemCount).Cells("SubMenu").Value = Dr("SubMenu")
+                If IsDBNull(Dr("UFormShow")) Then
+                    ItemCount = ItemCount + 1
+                    Continue While
+                End If
                 dgvUrights.Rows(ItemCount).Cells("UFormShow").Value = Dr("UFormShow")
                 dgvUrights.Rows(ItemCount).Cells("UAddNew").Value = Dr("UAddNew")
                 dgvUrights.Rows(ItemCount).Cells("UEdit").Value = Dr("UEdit")
@@ -133,6 +137,7 @@ Public Class frmUserRights
                 ItemCount = ItemCount + 1
             End While
         Else
+            Dr.Close()
             Dr = (ExecuteReader("Select MenuId,Sr1,Sr2,MainMenu,SubMenu From MstMenu Order By Sr1,Sr2"))
             While Dr.Read
                 dgvUrights.Rows.Add()
@@ -145,6 +150,7 @@ Public Class frmUserRights
                 ItemCount = ItemCount + 1
             End While
         End If
+        Dr.Close()
         dgvUrights.Columns("Sr").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dgvUrights.Columns("UFormShow").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgvUrights.Columns("UAddNew").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -378,7 +384,9 @@ Public Class frmUserRights
     Private Sub dgvUrights_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvUrights.MouseClick
         ' The grid is ReadOnly, so clicks never change a cell by themselves. Every toggle goes
         ' through CheckChange.
-        CheckChange()
+        If dgvUrights.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.Cell Then
+            CheckChange()
+        End If
     End Sub
     Private Sub CheckChange()
         Dim ColumnName As String
