@@ -186,7 +186,9 @@ Public Class gridtxt1
             End If
         End If
         ' Grid rows are bound to Gdv, so the index Find returns on the sort column is also the
-        ' grid row index. Column 0 of that row supplies the code.
+        ' grid row index. Column 0 of that row supplies the code. The ranked doctor list has no
+        ' sort, so there the code stays the one picked from the list.
+        If Gdv.Sort <> "" Then RetValue = 0
         RetValue = DataGridView1.Rows(Gdv.Find(Me.TextBox1.Text)).Cells(0).Value
         RaiseEvent TTextChanged(sender, e)
         dgvNew.ScrollBars = ScrollBars.Both
