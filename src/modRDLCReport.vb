@@ -344,7 +344,7 @@ nxt7:
                     Else
                         GoTo nxt8
                     End If
-                    sql = "Insert Into MstReportConfiguration (CdReportConfiguration,ReportType,DetailSummary,Sr,ReportName,ReportTitle,Enable,PaperSize,MLeft,MRight,MTop,MBottom,Width,Height,Orientation) Values(" & CdReportConfiguration & ",'CLR','SMR',2,'Collection Summary Referencewise','Collection Summary Datewise','Y','Letter',0.14,0.14,0.14,0.14,8.50,11.00,'P')"
+                    sql = "Insert Into MstReportConfiguration (CdReportConfiguration,ReportType,DetailSummary,Sr,ReportName,ReportTitle,Enable,PaperSize,MLeft,MRight,MTop,MBottom,Width,Height,Orientation) Values(" & CdReportConfiguration & ",'CLR','SMR',2,'Collection Summary Referencewise','Collection Summary Referencewise','Y','Letter',0.14,0.14,0.14,0.14,8.50,11.00,'P')"
                     ExecuteNonQuery(sql)
 
                     sql = "Insert Into MstReportConfigurationSub (CdReportConfiguration,Sr,TableName,TableShortName,FieldName,AsFieldName,Description,DataType,Length,Deci,Format,Alignment,GroupOrder,GroupTotal,LastTotal,Repeat,GroupBreak,Visible,Temp) Values(" & CdReportConfiguration & ",0,'MstPatient','MPat1','PatientId','MPat1PatientId00','PatientId','Integer',0.00,0,'','Right',0,'None','None','N','','N','Y')"
