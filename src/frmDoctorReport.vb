@@ -581,7 +581,7 @@ Public Class frmDoctorReport
     ''' This mirrors dgv1's horizontal offset so the footer totals stay under their columns.
     ''' </summary>
     Private Sub dgv1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgv1.Scroll
-        If Not dgv1.HorizontalScrollingOffset = 0 Then
+        If e.ScrollOrientation = ScrollOrientation.HorizontalScroll Then
             dgv2.HorizontalScrollingOffset = e.NewValue
         End If
     End Sub
