@@ -7,8 +7,8 @@ Partial Public Class mdiParent1
         pnlCollection.Location = New Point((Me.DisplayRectangle.Width - pnlCollection.Width) / 2, (Me.DisplayRectangle.Height - pnlCollection.Height) / 2)
         pnlCollection.Show()
         dtpDate.Focus()
-        ' Scrollbars are switched off while rows are rebuilt and turned back on only when data is
-        ' found. An empty day leaves them off.
+        ' Scrollbars are switched off while rows are rebuilt and turned back on afterwards, also
+        ' for an empty day.
         dgvCollection.ScrollBars = ScrollBars.None
         'Get the data from database '
         '-------------------------'
@@ -97,6 +97,7 @@ Partial Public Class mdiParent1
         Else
             lblCol.Text = "Rs.0"
             lblTotal.Text = "0"
+            dgvCollection.ScrollBars = ScrollBars.Both
         End If
     End Sub
 
