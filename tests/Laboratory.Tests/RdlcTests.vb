@@ -127,6 +127,18 @@ Public Class RdlcTests
     End Sub
 
     <Fact>
+    Public Sub RdlcForOneReferenceWithoutItsColumn()
+        Dim Main As mdiParent1 = Start()
+        Dim Config As frmReportConfiguration = Configure(Main, "EntDate", "PatientName", "PayableAmount")
+        ' The reference chosen picks its patients though the report has no reference column.
+        Config.grdDoctorName.TextBox1.Text = "City Clinic"
+        Dim Data As DataTable = SaveAndShow(Config).LocalReport.DataSources.Single().Value
+        Assert.Equal({"Mohan Lal|850", "Geeta Bai|400"},
+                     Data.Rows.Cast(Of DataRow).Select(Function(r) r("MPat1PatientName10201") & "|" & r("MPat1PayableAmount10301")).ToArray())
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub RdlcGroupsAndTotalsAsConfigured()
         Dim Main As mdiParent1 = Start()
         Dim Config As frmReportConfiguration = Configure(Main, "PatientName", "PayableAmount")
@@ -155,6 +167,48 @@ Public Class RdlcTests
         Dim Totals = Function(Part As XElement) Part.Descendants(Ns + "Value").Select(Function(v) v.Value).Where(Function(v) v <> "").ToArray()
         Assert.Equal({"=Sum(Fields!MPat1PayableAmount10201.Value)"}, Totals(Group.Element(Ns + "Footer")))
         Assert.Equal({"=Sum(Fields!MPat1PayableAmount10201.Value)"}, Totals(Rdlc.Descendants(Ns + "Table").Single().Element(Ns + "Footer")))
+        LogOff()
+    End Sub
+
+    ''' <summary>
+    ''' As Configure, for a summary report named Title whose last field is counted: Format "Count"
+    ''' typed over that field's cell.
+    ''' </summary>
+    Private Shared Function ConfigureCount(ByVal Main As mdiParent1, ByVal Title As String, ByVal ParamArray Fields() As String) As frmReportConfiguration
+        Main.CollectionReportToolStripMenuItem2.PerformClick()
+        Pump()
+        Dim Config As frmReportConfiguration = Application.OpenForms.OfType(Of frmReportConfiguration).Single()
+        Ctl(Of RadioButton)(Config, "rdbSummary").Checked = True
+        Config.btnAddView.PerformClick()
+        For Each Text As String In {Title, Title}
+            Config.txtTitle.Text = Text
+            Raise(Config, "txtTitle_KeyPress", Config.txtTitle, New KeyPressEventArgs(Chr(13)))
+        Next
+        For Each Field As String In Fields
+            PickField(Config, Field)
+            Raise(Config, "dgvPatient_KeyDown", Config.dgvPatient, New KeyEventArgs(Keys.Enter))
+        Next
+        Config.dgvReport.CurrentCell = Config.dgvReport.Rows(Fields.Length - 1).Cells("RFormat")
+        Config.txtReport.Text = "Count"
+        Raise(Config, "txtReport_Leave", Config.txtReport, EventArgs.Empty)
+        Return Config
+    End Function
+
+    <Fact>
+    Public Sub RdlcSummaryCountsPerGroup()
+        Dim Main As mdiParent1 = Start()
+        ' The patients are counted per reference.
+        Dim Data As DataTable = SaveAndShow(ConfigureCount(Main, "Patients per Reference", "DoctorName", "PatientName")).LocalReport.DataSources.Single().Value
+        Assert.Equal({"Asha Mehta|4", "City Clinic|2"},
+                     Data.Rows.Cast(Of DataRow).Select(Function(r) r("MDoc1DoctorName10101") & "|" & r("MPat1PatientName10201")).OrderBy(Function(t) t).ToArray())
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub RdlcSummaryCountsAllWhenNothingElseIsGrouped()
+        Dim Main As mdiParent1 = Start()
+        Dim Data As DataTable = SaveAndShow(ConfigureCount(Main, "Patients Seen", "PatientName")).LocalReport.DataSources.Single().Value
+        Assert.Equal({"6"}, Data.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r("MPat1PatientName10101"))).ToArray())
         LogOff()
     End Sub
 
@@ -242,6 +296,26 @@ Public Class RdlcTests
         Assert.Equal(400, CInt(ExecuteScalar("Select DoctorCharge From MstPatient Where PatientId=6")))
         Change.btnShow.PerformClick()
         Assert.Equal("250", Column(Change.dgv1, "Doctor Charges")("Vijay Singh"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub ChargeNotYetSetIsKeyedFromABlankBox()
+        Dim Main As mdiParent1 = Start()
+        ExecuteNonQuery("Update MstPatient Set DoctorCharge=Null Where PatientId=8")
+        Main.ChangeChargesToolStripMenuItem.PerformClick()
+        Pump()
+        Dim Change As frmChangeDoctorCharge = Forms.frmChangeDoctorCharge
+        Change.grdDoctorName.TextBox1.Text = "City Clinic"
+        Change.btnShow.PerformClick()
+        Change.dgv1.CurrentCell = Change.dgv1.Rows(Change.dgv1.RowCount - 1).Cells("Doctor Charges")
+        Raise(Change, "dgv1_KeyDown", Change.dgv1, New KeyEventArgs(Keys.Enter))
+        Assert.True(Change.txtCharges.Visible)
+        Assert.Equal("", Change.txtCharges.Text)
+        Change.txtCharges.Text = "300"
+        Raise(Change, "txtCharges_KeyDown", Change.txtCharges, New KeyEventArgs(Keys.Enter))
+        Change.btnSave.PerformClick()
+        Assert.Equal(300, CInt(ExecuteScalar("Select DoctorCharge From MstPatient Where PatientId=8")))
         LogOff()
     End Sub
 
