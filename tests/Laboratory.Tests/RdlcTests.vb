@@ -139,6 +139,20 @@ Public Class RdlcTests
     End Sub
 
     <Fact>
+    Public Sub ReportExportedAsScriptKeepsItsTextWhole()
+        Dim Main As mdiParent1 = Start()
+        Dim Config As frmReportConfiguration = Configure(Main, "PatientName", "PayableAmount")
+        Config.dgvTitle.CurrentRow.Cells("ReportTitle").Value = "Collection ""Daily"""
+        Ctl(Of Button)(Config, "btnSave").PerformClick()
+        Dim Id As Integer = Config.dgvTitle.CurrentRow.Cells("CdReportConfiguration").Value
+        Config.ExportReport.PerformClick()
+        ' The script holds each row as Sql="Insert ...", so the title's quotes come out doubled.
+        Dim Script As String = IO.File.ReadAllText(Application.StartupPath & "/Reports/Export/CLRDTL" & Id & ".acs")
+        Assert.Contains(",'Monthly Collection','Collection """"Daily""""','Y',", Script)
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub RdlcGroupsAndTotalsAsConfigured()
         Dim Main As mdiParent1 = Start()
         Dim Config As frmReportConfiguration = Configure(Main, "PatientName", "PayableAmount")
