@@ -2,6 +2,7 @@ Partial Public Class frmSalePurchase
     Inherits System.Windows.Forms.Form
 
     Private Sub grdItemName_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdItemName.TKeyPress
+        If e.KeyChar <> ControlChars.Cr Then Exit Sub
         If dgvItem.CurrentCell Is Nothing Then Exit Sub
         If grdItemName.TextBox1.Text <> "" Then
             dgvItem.CurrentCell.Value = grdItemName.TextBox1.Text
@@ -43,6 +44,7 @@ Partial Public Class frmSalePurchase
         Next
     End Sub
     Private Sub grdUnit_TKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdUnit.TKeyPress
+        If e.KeyChar <> ControlChars.Cr Then Exit Sub
         If dgvItem.CurrentCell Is Nothing Then Exit Sub
         If grdUnit.TextBox1.Text <> "" Then dgvItem.CurrentCell.Value = grdUnit.TextBox1.Text
         grdUnit.Visible = False
