@@ -747,6 +747,83 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub BooksTaxOnTheTotalQuantityFollowsAQuantityThatLeavesTheGrossAlone()
+        Dim Main As mdiParent1 = StockMasters()
+        ' A levy of 1 a unit of quantity, below the VAT.
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (2,'Levy')")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,2,'LV',2,'+',100,'[TQTY]',0)")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        ' The syringe is rated by pieces: 4 x 5 = 20, and a quantity of 10 leaves the gross at 20.
+        LineItem(f, 0, "SYRINGE")
+        LineValue(f, 0, "Pieces", "4")
+        LineValue(f, 0, "Quantity", "10")
+        ' VAT 1.00 and the levy 10.00: net 31.00.
+        Assert.Equal({"20.00", "10.000", "31.00"}, {f.txtGross.Text, f.txtQuantity.Text, f.txtNet.Text})
+        Click(f, "btnSave")
+        Assert.Equal({"1", "10", "31"}, Row("Select Amount01,Amount02,NetAmount From TrnSalePurchase"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub TaxAmountTypedOnABooksTaxLineIsWhatTheLinesBelowItWorkOn()
+        Dim Main As mdiParent1 = StockMasters()
+        ExecuteNonQuery("Update MstItem Set GST=0 Where ItemId=1")
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (3,'Surcharge')")
+        ExecuteNonQuery("Insert Into MstTaxSetting (BookId,Sr,TaxCode,TaxId,Operator,Percentage,Formula,RoundOff) Values (100002,2,'SUR',3,'+',10,'[VAT]',0)")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        LineItem(f, 0, "GLOVES")
+        LineValue(f, 0, "Quantity", "10")
+        Assert.Equal("527.50", f.txtNet.Text)
+        ' The VAT worked out as 25.00 is typed over as 30, so the surcharge on it is 3.00.
+        Dim Taxes As DataGridView = Find(f, "dgvTaxSetting")
+        Taxes.CurrentCell = Taxes.Rows(0).Cells("Amnt")
+        f.txtTaxSetting.Text = "30"
+        Fire(f, "txtTaxSetting_KeyPress", f.txtTaxSetting, New KeyPressEventArgs(Chr(13)))
+        Assert.Equal("533.00", f.txtNet.Text)
+        Click(f, "btnSave")
+        Assert.Equal({"30", "3", "533"}, Row("Select Amount01,Amount02,NetAmount From TrnSalePurchase"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseWithATaxItsBookNoLongerListsIsReopened()
+        Dim Main As mdiParent1 = StockMasters()
+        ' A bill kept from before, whose second tax, CESS, is not among the book's tax lines now.
+        ExecuteNonQuery("Insert Into MstTax (TaxId,TaxName) Values (2,'CESS')")
+        ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BillDate,BillNo,ChallanDate,ChallanNo,BookId,PartyId,TotalQuantity,TotalPieces,GrossAmount,TaxId01,TaxId02,Operator01,Operator02,Percentage01,Percentage02,Amount01,Amount02,NetAmount,Remarks) " &
+                        "Values ('PUR',1,1,'" & Format(Date.Today, "yyyy/MM/dd") & "','B-7','" & Format(Date.Today, "yyyy/MM/dd") & "','',100002,200001,10,0,500,1,2,'+','+',5,1,25,5,530,'')")
+        ExecuteNonQuery("Insert Into TrnSalePurchaseSub (EntType,EntNo,Sr,ItemId,Unit,Pieces,Quantity,Rate,RatePer,Amount) Values ('PUR',1,0,1,'BOX',0,10,50,'Q',500)")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        Click(f, "btnSearch")
+        Click(f, "btnSearch1")
+        Fire(f, "dgvSearch_MouseDoubleClick", f.dgvSearch, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Assert.Equal({"1", "B-7", "GLOVES"}, {f.txtId.Text, f.txtBillNo.Text, CStr(f.dgvItem.Rows(0).Cells("ItemName").Value)})
+        Dim Taxes As DataGridView = Find(f, "dgvTaxSetting")
+        Assert.Equal({"VAT", "CESS"}, Taxes.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("TaxName").Value)).ToArray())
+        Click(f, "btnSave")
+        Assert.Equal({"1", "2", "5", "530"}, Row("Select TaxId01,TaxId02,Amount02,NetAmount From TrnSalePurchase"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseBillNoTheSupplierHasBilledBeforeIsNotLeft()
+        Dim Main As mdiParent1 = StockMasters()
+        ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BookId,PartyId,BillNo) Values ('PUR',1,1,100002,200001,'B-101')")
+        ExecuteNonQuery("Insert Into TrnSalePurchase (EntType,EntNo,Sr,BookId,PartyId,BillNo) Values ('PUR',2,1,100002,200001,'')")
+        Dim f As frmSalePurchase = Entry(Main.PurchaseEntryToolStripMenuItem, "Purchase Account")
+        Dim Leaving As New System.ComponentModel.CancelEventArgs
+        Fire(f, "txtBillNo_Validating", f.txtBillNo, Leaving)
+        Assert.True(Leaving.Cancel)
+        Assert.Contains("Duplicate Bill No. For This Party", Messages)
+        ' A bill with no number is still taken.
+        f.txtBillNo.Text = ""
+        Leaving = New System.ComponentModel.CancelEventArgs
+        Fire(f, "txtBillNo_Validating", f.txtBillNo, Leaving)
+        Assert.False(Leaving.Cancel)
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub InwardOutwardAndConsumptionMoveStockTheirWayAndAreDeleted()
         Dim Main As mdiParent1 = StockMasters()
         ExecuteNonQuery("Insert Into MstAccount (AccountId,AccountName,GroupId,AcType,IsActive) Values (300001,'INWARD BOOK',100018,'INW',1)")
