@@ -173,7 +173,7 @@ Partial Public Class frmTestResultEntry
             If SqlData = True Then
                 ' SqlData selects the SQL Server form of the date match. The other branch uses
                 ' Access Format syntax.
-                sql = "SELECT Data,Status FROM MSTRS232 WHERE Convert(DateTime,RDate,103) = '" & Format(dtpDate.Value, "dd/MM/yyyy") & "' And LabNo = " & Val(cmbCaseNo.Text)
+                sql = "SELECT Data,Status FROM MSTRS232 WHERE Convert(DateTime,RDate,103) = Convert(DateTime,'" & Format(dtpDate.Value, "dd/MM/yyyy") & "',103) And LabNo = " & Val(cmbCaseNo.Text)
             Else
                 sql = "SELECT Data,Status FROM MSTRS232 WHERE Format(RDate,'dd/MM/yyyy') = '" & Format(dtpDate.Value, "dd/MM/yyyy") & "' And LabNo = " & Val(cmbCaseNo.Text)
             End If
@@ -288,7 +288,7 @@ Partial Public Class frmTestResultEntry
 
     Private Sub ShowInterfaceData()
         If SqlData = True Then
-            sql = "SELECT * FROM MSTRS232 WHERE Convert(DateTime,RDate,103) = '" & Format(dtpDate.Value, "dd/MM/yyyy") & "'"
+            sql = "SELECT * FROM MSTRS232 WHERE Convert(DateTime,RDate,103) = Convert(DateTime,'" & Format(dtpDate.Value, "dd/MM/yyyy") & "',103)"
         Else
             ' Access date literals in # mark the bounds of the selected day.
             sql = "SELECT * FROM MSTRS232 WHERE RDate > #" & Format(dtpDate.Value, "yyyy/MM/dd 00:00:00") & "# and  RDate < #" & Format(dtpDate.Value, "yyyy/MM/dd 23:59:59") & "#"
