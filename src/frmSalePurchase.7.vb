@@ -28,11 +28,9 @@ Partial Public Class frmSalePurchase
                         Trans.Rollback()
                     End If
                 Catch Exs As Exception
-                    If Not Trans.Connection Is Nothing Then
-                        MsgBox("An exception of type " & Exs.GetType().ToString() & " was encountered while attempting to roll back the transaction.")
-                    End If
+                    MsgBox("An exception of type " & Exs.GetType().ToString() & " was encountered while attempting to roll back the transaction: " & Exs.Message)
                 End Try
-                MsgBox("Data Not Deleted ")
+                MsgBox("Data Not Deleted " & ex.Message)
             Finally
                 CmdCommit.Dispose()
                 ConCommit.Close()
