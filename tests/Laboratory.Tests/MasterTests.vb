@@ -780,6 +780,9 @@ Public Class MasterTests
         f.txtTaxSetting.Text = "30"
         Fire(f, "txtTaxSetting_KeyPress", f.txtTaxSetting, New KeyPressEventArgs(Chr(13)))
         Assert.Equal("533.00", f.txtNet.Text)
+        ' Going through the line again with Enter, changing nothing, keeps the typed amount.
+        LineValue(f, 0, "Quantity", "10")
+        Assert.Equal("533.00", f.txtNet.Text)
         Click(f, "btnSave")
         Assert.Equal({"30", "3", "533"}, Row("Select Amount01,Amount02,NetAmount From TrnSalePurchase"))
         LogOff()
