@@ -259,9 +259,13 @@ Partial Public Class frmSettings
         ' which is 0 for empty or non-numeric text.
         txtBillLabNo.Text = Get_Setting("PatientBill", "PrefixLabNo", "", 1, Val(cmbBillFmt.Text), 0, 0, 0)
         PageSetting = Get_Setting("PatientBill", "PageSetting", "", 1, Val(cmbBillFmt.Text), 0, 0, 0).Split(":")
+        txtPBTop.Text = ""
+        txtPBLeft.Text = ""
+        txtPBRight.Text = ""
+        txtPBBottom.Text = ""
 
         ' An empty setting splits into one empty entry that matches no case, so the margin boxes
-        ' keep whatever the previous format showed.
+        ' stay empty.
         For Each strPrt As String In PageSetting
             Dim arr As String() = strPrt.Split("|")
             Select Case arr(0)
