@@ -425,12 +425,12 @@ Public Class frmApplicationSetting
             Dim curfont As Font = Rtb.SelectionFont
             Dim newfontstyle As FontStyle
             If Rtb.SelectionFont.Bold Then
-                newfontstyle = FontStyle.Regular
+                newfontstyle = curfont.Style And Not FontStyle.Bold
             Else
-                newfontstyle = FontStyle.Bold
+                newfontstyle = curfont.Style Or FontStyle.Bold
             End If
-            ' The new style replaces the whole style, so turning bold on drops italic and
-            ' underline. The italic and underline buttons behave the same way.
+            ' Only bold is toggled; italic and underline are kept. The italic and underline
+            ' buttons behave the same way.
             Rtb.SelectionFont = New Font(curfont.FontFamily, curfont.Size, newfontstyle)
 
         End If
@@ -473,9 +473,9 @@ Public Class frmApplicationSetting
             Dim curfont As Font = Rtb.SelectionFont
             Dim newfontstyle As FontStyle
             If Rtb.SelectionFont.Italic Then
-                newfontstyle = FontStyle.Regular
+                newfontstyle = curfont.Style And Not FontStyle.Italic
             Else
-                newfontstyle = FontStyle.Italic
+                newfontstyle = curfont.Style Or FontStyle.Italic
             End If
             Rtb.SelectionFont = New Font(curfont.FontFamily, curfont.Size, newfontstyle)
 
@@ -489,9 +489,9 @@ Public Class frmApplicationSetting
             Dim curfont As Font = Rtb.SelectionFont
             Dim newfontstyle As FontStyle
             If Rtb.SelectionFont.Underline Then
-                newfontstyle = FontStyle.Regular
+                newfontstyle = curfont.Style And Not FontStyle.Underline
             Else
-                newfontstyle = FontStyle.Underline
+                newfontstyle = curfont.Style Or FontStyle.Underline
             End If
             Rtb.SelectionFont = New Font(curfont.FontFamily, curfont.Size, newfontstyle)
 

@@ -15,7 +15,7 @@ Partial Public Class frmSettings
         If Not Rtb Is Nothing Then
 
             ' Nothing happens when the selection mixes fonts, since SelectionFont is then Nothing.
-            ' The new font keeps family and size, and its style becomes Bold or Regular alone.
+            ' The new font keeps family, size and the other styles; only bold is toggled.
             Dim OldFont As System.Drawing.Font
             Dim NewFontStyle As System.Drawing.FontStyle
             'check that there is
@@ -26,10 +26,10 @@ Partial Public Class frmSettings
 
                 'set style to varriable
                 If Rtb.SelectionFont.Bold Then
-                    NewFontStyle = FontStyle.Regular
+                    NewFontStyle = OldFont.Style And Not FontStyle.Bold
 
                 Else
-                    NewFontStyle = FontStyle.Bold
+                    NewFontStyle = OldFont.Style Or FontStyle.Bold
 
                 End If
                 'change text
@@ -93,8 +93,7 @@ Partial Public Class frmSettings
         If Not Rtb Is Nothing Then
 
 
-            ' Same rule as bold: it needs a single-font selection, and the style becomes Italic or
-            ' Regular alone.
+            ' Same rule as bold: it needs a single-font selection, and only italic is toggled.
             Dim OldFont As System.Drawing.Font
             Dim NewFontStyle As System.Drawing.FontStyle
             'check that there is
@@ -105,10 +104,10 @@ Partial Public Class frmSettings
 
                 'set style to varriable
                 If Rtb.SelectionFont.Italic Then
-                    NewFontStyle = FontStyle.Regular
+                    NewFontStyle = OldFont.Style And Not FontStyle.Italic
 
                 Else
-                    NewFontStyle = FontStyle.Italic
+                    NewFontStyle = OldFont.Style Or FontStyle.Italic
 
                 End If
                 'change text
@@ -122,8 +121,7 @@ Partial Public Class frmSettings
         If Not Rtb Is Nothing Then
 
 
-            ' Same rule as bold: it needs a single-font selection, and the style becomes Underline
-            ' or Regular alone.
+            ' Same rule as bold: it needs a single-font selection, and only underline is toggled.
             Dim OldFont As System.Drawing.Font
             Dim NewFontStyle As System.Drawing.FontStyle
             'check that there is
@@ -134,10 +132,10 @@ Partial Public Class frmSettings
 
                 'set style to varriable
                 If Rtb.SelectionFont.Underline Then
-                    NewFontStyle = FontStyle.Regular
+                    NewFontStyle = OldFont.Style And Not FontStyle.Underline
 
                 Else
-                    NewFontStyle = FontStyle.Underline
+                    NewFontStyle = OldFont.Style Or FontStyle.Underline
 
                 End If
                 'change text
