@@ -35,6 +35,7 @@ Public Class frmApplicationSetting
     ''' </summary>
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim RZControl As System.Windows.Forms.Control
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         Dim RZScaleX As Double = (Me.Width - CW) / CW
         Dim RZScaleY As Double = (Me.Height - CH) / CH
         For Each RZControl In Me.Controls
