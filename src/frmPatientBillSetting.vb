@@ -99,6 +99,7 @@ Public Class frmPatientBillSetting
         If Me.AccessibleDescription.Contains("V") = True Then
         Else
             MsgBox("Access Denied")
+            Close()
             Exit Sub
         End If
 

@@ -98,6 +98,7 @@ Partial Public Class frmPatientReportSetting
         If FormLoaded = False Then Exit Sub
         If Me.AccessibleDescription.Contains("V") = False Then
             MsgBox("Access Denied")
+            Close()
             Exit Sub
         End If
         btnSave.Enabled = Me.AccessibleDescription.Contains("E")

@@ -39,6 +39,7 @@ Partial Public Class frmSettings
         ' is case-sensitive, so "v" grants nothing.
         If Me.AccessibleDescription.Contains("V") = False Then
             MsgBox("Access Denied")
+            Close()
             Exit Sub
         End If
         If Me.AccessibleDescription.Contains("E") Then
