@@ -61,8 +61,8 @@ Partial Public Class frmSettings
 
                 ' From here to the end of the procedure a runtime error moves on to the next
                 ' statement. A stored entry with no "|" makes strSubPageSetting(1) fail, and that
-                ' entry is dropped instead of stopping the save. The final Set_Setting and the
-                ' confirmation message still run.
+                ' entry is dropped instead of stopping the save. An error from the final
+                ' Set_Setting stops the save before the confirmation message.
                 On Error Resume Next
                 Dim prtRpt As New PageSettings
                 ' The stored string for this bill format is read back so its size and orientation
@@ -90,7 +90,12 @@ Partial Public Class frmSettings
                 ' The result looks like
                 ' "Top|50:Left|75:Right|75:Bottom|100:Size|...:Orientation|...". Size and
                 ' orientation appear only if they were stored before.
+                Err.Clear()
                 Call Set_Setting("PatientBill", "PageSetting", PageSetting, 1, Val(cmbBillFmt.Text))
+                If Err.Number <> 0 Then
+                    MsgBox("Setting Not Saved: " & Err.Description)
+                    Exit Sub
+                End If
 
 
             Case "Application"
