@@ -251,6 +251,62 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>
+    ''' A header image saved on a new report format (3 here) goes to that format, with its position, and
+    ''' leaves the image of the format it was copied from as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub HeaderImageSavedOnANewFormatLeavesTheEarlierFormatsImage()
+        Dim Main As mdiParent1 = Start()
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
+        Setting.btnHeaderImage.PerformClick()
+        Setting.picImageH01.Image = New Drawing.Bitmap(30, 10)
+        DirectCast(Setting.picImageH01.Image, Drawing.Bitmap).SetPixel(3, 4, Drawing.Color.Red)
+        Setting.btnImageSave.PerformClick()
+        Setting.cmbReportFormat.Text = "3"
+        Pump()
+        Setting.btnHeaderImage.PerformClick()
+        Setting.picImageH01.Image = New Drawing.Bitmap(30, 10)
+        DirectCast(Setting.picImageH01.Image, Drawing.Bitmap).SetPixel(3, 4, Drawing.Color.Blue)
+        Setting.btnImageSave.PerformClick()
+        Setting.Close()
+        For Each Saved As Object() In {New Object() {1, Drawing.Color.Red}, New Object() {3, Drawing.Color.Blue}}
+            Dim Bytes As Object = ExecuteScalar("Select [Image] From MstRegistry Where [Section]='PatientReport' And Key1='ImageH01' And ReportFormat=" & Saved(0))
+            Assert.IsType(Of Byte())(Bytes)
+            Using b As New Drawing.Bitmap(New MemoryStream(DirectCast(Bytes, Byte())))
+                Assert.Equal(DirectCast(Saved(1), Drawing.Color).ToArgb(), b.GetPixel(3, 4).ToArgb())
+            End Using
+        Next
+        LogOff()
+    End Sub
+
+    ''' <summary>
+    ''' Picking a bill format with no margins stored (6 here) shows empty margins, so saving it does not
+    ''' copy the margins of the format shown before.
+    ''' </summary>
+    <Fact>
+    Public Sub BillMarginsOfOneFormatAreNotSavedIntoTheNextFormat()
+        Dim Main As mdiParent1 = Start()
+        ExecuteNonQuery("Delete From MstRegistry Where [Section]='PatientBill' And Key1='PageSetting' And ReportFormat=6")
+        Main.PatientBillToolStripMenuItem2.PerformClick()
+        Pump()
+        Dim Setting As frmPatientBillSetting = Forms.frmPatientBillSetting
+        Setting.cmbBillFmt.SelectedIndex = 0
+        Setting.txtPBTop.Text = "0.5"
+        Setting.txtPBLeft.Text = "0.25"
+        Setting.txtPBRight.Text = "0.25"
+        Setting.txtPBBottom.Text = "0.75"
+        Setting.btnSave.PerformClick()
+        Setting.cmbBillFmt.SelectedIndex = 5
+        Setting.btnSave.PerformClick()
+        Setting.Close()
+        Assert.Equal("Top|50:Left|25:Right|25:Bottom|75", Get_Setting("PatientBill", "PageSetting", "", 1, 1, 0, 0, 0))
+        Assert.Equal("Top|0:Left|0:Right|0:Bottom|0", Get_Setting("PatientBill", "PageSetting", "", 1, 6, 0, 0, 0))
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportMailedReachesTheMailServerWithTheReportAttached()
         Dim Main As mdiParent1 = Start()
