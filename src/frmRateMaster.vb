@@ -58,10 +58,8 @@ Public Class frmRateMaster
     Private Sub txtSearchProfileName_TextChanged(sender As Object, e As EventArgs) Handles txtSearchProfileName.TextChanged
         Try
             With Catds.Tables("MstCatagory").DefaultView
-                ' The same text is matched as a substring of either name. Text that breaks the
-                ' filter expression, such as a single quote, throws here, and the previous filter
-                ' stays in place.
-                .RowFilter = "[CatagoryName] Like '%" & txtSearchProfileName.Text & "%' Or [PrintingName] Like '%" & txtSearchProfileName.Text & "%' "
+                ' The same text is matched as a substring of either name.
+                .RowFilter = "[CatagoryName] Like '%" & Replace(Replace(txtSearchProfileName.Text, "[", "[[]"), "'", "''") & "%' Or [PrintingName] Like '%" & Replace(Replace(txtSearchProfileName.Text, "[", "[[]"), "'", "''") & "%' "
             End With
         Catch ex As Exception
         End Try
