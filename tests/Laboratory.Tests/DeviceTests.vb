@@ -50,6 +50,28 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub LongSmsTheModemDoesNotConfirmStaysPending()
+        Dim Main As mdiParent1 = SignedIn()
+        Dim Port As String = Path.Combine(ShortFolder(), "modem")
+        ' A modem that keeps sending noise and never confirms a message.
+        Dim Modem As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " SYSTEM:'while printf .; do sleep 0.01; done'") With {.UseShellExecute = False})
+        Try
+            Assert.True(WaitFor(Function() File.Exists(Port)))
+            ExecuteNonQuery("Insert Into MstSMS (ChkSMSNo1,SMSNo1,SMSNo1Name,ChkSMSNo2,SMSNo2,SMSNo2Name,ChkSMSNo3,SMSNo3,SMSNo3Name,ChkPatient,ChkReferenceDoctor,SMSSendPort) Values (0,'','',0,'','',0,'','',1,0,'" & Port & "')")
+            ' Longer than one SMS of 160 characters, so it goes out in parts.
+            ExecuteNonQuery("Insert Into TrnSMS (MobNo,SendTo,CaseNo,EntDate,PatientName,Gender,Age,AgeType,SMSText,SMSStatus,ReleaseDateTime,PartSend) Values ('5551234567','Asha Rao',1,Now(),'Asha Rao','F',30,'Y','" & New String("x"c, 200) & "','P',Now(),0)")
+            Main.BulkProcessToolStripMenuItem.PerformClick()
+            Forms.frmSMS.Close()
+            Assert.Contains("0 of 1 SMS Sent", Messages)
+            Assert.Equal("P", ExecuteScalar("Select SMSStatus From TrnSMS"))
+            Assert.Equal(0, CInt(ExecuteScalar("Select PartSend From TrnSMS")))
+        Finally
+            Halt(Modem)
+        End Try
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub AnalyzerResultsLandInThePatientsTests()
         SignedIn()
         SavedPatient(False)
