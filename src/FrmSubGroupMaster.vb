@@ -83,7 +83,7 @@ Public Class FrmSubGroupMaster
         End If
         cn.Close()
 
-        If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then ProcessData()
+        If MsgBox("Are you Sure !, Want to Delete ? ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then ProcessData() Else lblmode.Text = "EDIT"
     End Sub
 
     Private Sub ProcessData()
