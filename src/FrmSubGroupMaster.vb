@@ -98,7 +98,7 @@ Public Class FrmSubGroupMaster
         Try
             If lblmode.Text = "DEL" Then
                 If DoesRecordExist("MstTest", CInt(txtId.Text)) Then
-                    lblmode.Text = "Edit"
+                    lblmode.Text = "EDIT"
                     Trans.Rollback()
                     Exit Sub
                 End If

@@ -29,7 +29,7 @@ Partial Public Class FrmTestMaster
         Try
             If lblmode.Text = "DEL" Then
                 If DoesRecordExist("MstTest", CInt(txtId.Text)) Then
-                    lblmode.Text = "Edit"
+                    lblmode.Text = "EDIT"
                     Trans.Rollback()
                     Exit Sub
                 Else
