@@ -49,8 +49,8 @@ Public Class FrmLabMaster
         Else
             cn.Close()
             ProcessData()
-            ' When the form is opened with Tag "Help", it closes itself after saving.
-            If Me.Tag = "Help" Then Me.Tag = "" : Me.Close()
+            ' When the form is opened with Tag "Help", it closes itself after a successful save.
+            If Me.Tag = "Help" AndAlso txtId.Text = "New" Then Me.Tag = "" : Me.Close()
         End If
     End Sub
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click

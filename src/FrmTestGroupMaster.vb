@@ -73,7 +73,7 @@ Public Class FrmTestGroupMaster
         End If
         cn.Close()
         ProcessData()
-        If Me.Tag = "Help" Then Me.Tag = "" : Me.Close()
+        If Me.Tag = "Help" AndAlso txtId.Text = "New" Then Me.Tag = "" : Me.Close()
     End Sub
 
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click

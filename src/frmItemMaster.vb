@@ -75,8 +75,8 @@ Public Class frmItemMaster
             End If
         End If
         ProcessData()
-        ' Opened for help from a lookup, the form closes after one save.
-        If Me.Tag = "Help" Then Me.Tag = "" : Me.Close()
+        ' Opened for help from a lookup, the form closes after one successful save.
+        If Me.Tag = "Help" AndAlso txtId.Text = "New" Then Me.Tag = "" : Me.Close()
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
