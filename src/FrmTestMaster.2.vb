@@ -286,7 +286,7 @@ Partial Public Class FrmTestMaster
         End If
         ProcessData()
         ' Closing here runs FormClosing, which hands focus back to the result entry form.
-        If Me.Tag = "Help" Then Me.Close()
+        If Me.Tag = "Help" AndAlso SaveOk Then Me.Close()
     End Sub
 
 End Class

@@ -10,9 +10,11 @@ Partial Public Class FrmTestMaster
     Private T_ResultInteger, T_ResultDecimal, T_HInteger, T_HDecimal, T_GoToNext As String
     Private T_Cost As Double
     Private T_UnitIfNumeric, T_Compulsory, T_AbNormal As CheckState
+    Private SaveOk As Boolean
 
     Private Sub ProcessData()
         Dim recaffected As Integer = 0
+        SaveOk = False
         ConCommit.Close()
         ConCommit.Open()
         Trans = ConCommit.BeginTransaction
@@ -237,6 +239,7 @@ Partial Public Class FrmTestMaster
                 T_GoToNext = txtGoToNext.Text
             End If
             Trans.Commit()
+            SaveOk = True
             If lblmode.Text = "INS" Then
                 MsgBox("Data Inserted Successfully")
             ElseIf lblmode.Text = "EDIT" Then

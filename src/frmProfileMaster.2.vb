@@ -4,10 +4,12 @@ Partial Public Class frmProfileMaster
     Dim entno As Integer
     Dim rowid As String
     Dim Catds As New DataSet
+    Dim SaveOk As Boolean
     Private WithEvents dgv1 As System.Windows.Forms.DataGridView
 
     Private Sub ProcessData(ByVal e As System.EventArgs)
         Dim i As Integer = 0
+        SaveOk = False
 
         ConCommit.Close()
         ConCommit.Open()
@@ -111,6 +113,7 @@ Partial Public Class frmProfileMaster
             End If
 
             Trans.Commit()
+            SaveOk = True
             If Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 8) = "BIO-CHEM" OrElse _
                 Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 7) = "BIOCHEM" OrElse _
                Microsoft.VisualBasic.Left(txtCatagoryName.Text.ToUpper.Trim, 10) = "BIO - CHEM" Then

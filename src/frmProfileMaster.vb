@@ -226,9 +226,9 @@ Partial Public Class frmProfileMaster
         End If
         cn.Close()
         ProcessData(e)
-        ' When the form was opened for lookup with Tag "Help", it closes after one save and clears
+        ' When the form was opened for lookup with Tag "Help", it closes after one successful save and clears
         ' the tag.
-        If MyBase.Tag = "Help" Then
+        If MyBase.Tag = "Help" AndAlso SaveOk Then
             MyBase.Tag = ""
             Me.Close()
         End If
