@@ -72,6 +72,19 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TestMasterHoldsACostThatIsNotANumber()
+        Dim Main As mdiParent1 = SignedIn()
+        Main.TestMasterToolStripMenuItem.PerformClick()
+        Put(Forms.FrmTestMaster, "txtCost", "5o")
+        Dim e As New ComponentModel.CancelEventArgs
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Forms.FrmTestMaster, "txtCost"), {e})
+        Assert.True(e.Cancel)
+        Assert.Equal("5o", Find(Forms.FrmTestMaster, "txtCost").Text)
+        Put(Forms.FrmTestMaster, "txtCost", "50")
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub SubGroupMasterAddsASubGroupAmongTheTests()
         Dim Main As mdiParent1 = SignedIn()
         Main.SubGroupMasterToolStripMenuItem.PerformClick()
@@ -239,6 +252,17 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub RateMasterSavesAProfileWithoutCharges()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (1,'CBC','CBC',200,1)")
+        Main.RateMasterToolStripMenuItem.PerformClick()
+        Click(Forms.frmRateMaster, "btnSave")
+        Assert.Contains("Data Saved Successfully ", Messages)
+        Assert.Equal({"200", "0", "0"}, Row("Select Cost,LabCharge,Expenses From MstCatagory"))
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub TestImportListsTheProfilesAndFiltersThemByName()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,IsActive) Values (1,'LIVER FUNCTION','LFT',1)")
@@ -289,6 +313,23 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TestMasterRefusesAnUnchangedTestSavedAsNew()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstUnit (UnitId,UnitName) Values (1,'g/dl')")
+        Main.TestMasterToolStripMenuItem.PerformClick()
+        Dim f As FrmTestMaster = Forms.FrmTestMaster
+        Put(f, "txtTestName", "Haemoglobin", "txtTestCode", "HB", "grdUnit", "g/dl")
+        Click(f, "btnSave")
+        Click(f, "btnSearch")
+        Pick(f, "dgv1", "Test Name", "Haemoglobin", "dgv1_DoubleClick", NoArgs)
+        CType(Find(f, "chkNewTest"), CheckBox).Checked = True
+        Click(f, "btnSave")
+        Assert.Contains("Duplicate Test Code Found", Messages)
+        Assert.Equal(1, Count("MstTest"))
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub TestMastersRefuseToDeleteARowInUse()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstUnit (UnitId,UnitName) Values (1,'g/dl')")
@@ -324,6 +365,41 @@ Public Class MasterTests
         For Each t As String In {"MstUnit", "MstTest", "MstTestGroup", "MstProfileNote", "MstCatagory"}
             Assert.Equal(1, Count(t))
         Next
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub TestMastersKeepARowWhoseDeleteIsDeclined()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstUnit (UnitId,UnitName) Values (1,'g/dl')")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,ProfileNoteId,IsActive) Values (1,'HAEMATOLOGY','Haematology',0,1)")
+        Main.TestMasterToolStripMenuItem.PerformClick()
+        Put(Forms.FrmTestMaster, "txtTestName", "Haemoglobin", "txtTestCode", "HB", "grdUnit", "g/dl")
+        Click(Forms.FrmTestMaster, "btnSave")
+        Click(Forms.FrmTestMaster, "btnSearch")
+        Pick(Forms.FrmTestMaster, "dgv1", "Test Name", "Haemoglobin", "dgv1_DoubleClick", NoArgs)
+        Answer = DialogResult.No
+        Click(Forms.FrmTestMaster, "btnDelete")
+        Answer = DialogResult.Yes
+        Click(Forms.FrmTestMaster, "btnSave")
+        Assert.Equal(1, Count("MstTest Where TestName='Haemoglobin'"))
+        Main.SubGroupMasterToolStripMenuItem.PerformClick()
+        Put(Forms.FrmSubGroupMaster, "txtSubGroupName", "DIFFERENTIAL COUNT", "txtPrintingName", "Differential Count")
+        Click(Forms.FrmSubGroupMaster, "btnsave")
+        Pick(Forms.FrmSubGroupMaster, "dgv1", "TestName", "DIFFERENTIAL COUNT", "dgv1_DoubleClick", NoArgs)
+        Answer = DialogResult.No
+        Click(Forms.FrmSubGroupMaster, "btnDelete")
+        Answer = DialogResult.Yes
+        Click(Forms.FrmSubGroupMaster, "btnsave")
+        Assert.Equal(1, Count("MstTest Where TestName='DIFFERENTIAL COUNT'"))
+        Main.ProfileMasterToolStripMenuItem.PerformClick()
+        Pick(Forms.frmProfileMaster, "dgv1", "CatagoryName", "HAEMATOLOGY", "dgv1_DoubleClick", NoArgs)
+        Answer = DialogResult.No
+        Click(Forms.frmProfileMaster, "btnDelete")
+        Answer = DialogResult.Yes
+        Click(Forms.frmProfileMaster, "btnsave")
+        Assert.Equal(1, Count("MstCatagory"))
+        Assert.Equal(3, Messages.Where(Function(m) m = "Data Updated Successfully").Count)
         LogOff()
     End Sub
 #End Region
@@ -390,6 +466,23 @@ Public Class MasterTests
         Click(Forms.FrmLabMaster, "btnsave")
         Assert.Contains("Data Inserted Successfully", Messages)
         Assert.Equal({"2", "second lab"}, Row("Select CaseNoSeries,Remarks From MstLab Where LabName='CITY BRANCH'"))
+        LogOff()
+    End Sub
+
+    <Fact>
+    Public Sub LabMasterKeepsALabWhoseDeleteIsDeclined()
+        Dim Main As mdiParent1 = SignedIn()
+        Main.LabMasterToolStripMenuItem.PerformClick()
+        Put(Forms.FrmLabMaster, "txtLabName", "CITY BRANCH", "txtSeries", "2")
+        Click(Forms.FrmLabMaster, "btnsave")
+        Click(Forms.FrmLabMaster, "btnSearch")
+        Pick(Forms.FrmLabMaster, "dgv1", "LabName", "CITY BRANCH", "dgv1_DoubleClick", NoArgs)
+        Answer = DialogResult.No
+        Click(Forms.FrmLabMaster, "btnDelete")
+        Answer = DialogResult.Yes
+        Click(Forms.FrmLabMaster, "btnsave")
+        Assert.Contains("Data Updated Successfully", Messages)
+        Assert.Equal(1, Count("MstLab Where LabName='CITY BRANCH'"))
         LogOff()
     End Sub
 
