@@ -55,6 +55,7 @@ Public Class FrmTestGroupMaster
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then txtId.Text = 0
         If txtTestGroupName.Text.Trim = "" Then
             MsgBox("Please Enter Test Group Name")

@@ -233,6 +233,7 @@ Partial Public Class FrmTestMaster
         ' This runs before the reset below, so "save as new test" is checked against every
         ' existing record and ProcessData sees insert mode.
         If chkNewTest.Checked Then lblmode.Text = "INS"
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         ' In insert mode the id is forced to 0, so the "TestId<>" filters below exclude no
         ' existing record.
         If lblmode.Text = "INS" Then txtId.Text = 0

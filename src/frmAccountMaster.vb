@@ -41,6 +41,7 @@ Public Class frmAccountMaster
     End Sub
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then txtId.Text = 0
         sql = "Select AccountName From MstAccount Where AccountName='" & Replace(txtName.Text, "'", "''") & "' and AccountId<>" & txtId.Text
         If cn.State = ConnectionState.Closed Then cn.Open()

@@ -58,6 +58,7 @@ Public Class frmCollectionmanMaster
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If txtName.Text.Trim = "" Then
             MsgBox("Please Enter " & Fld & " Name")
             txtName.Focus()

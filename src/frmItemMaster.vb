@@ -46,6 +46,7 @@ Public Class frmItemMaster
     End Sub
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then txtId.Text = 0
         If txtItemName.Text.Trim = "" Then
             MsgBox("Please Enter Item Name")

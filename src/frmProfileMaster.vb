@@ -193,6 +193,7 @@ Partial Public Class frmProfileMaster
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then
             ' Replaces the "New" placeholder so Long.Parse below does not fail on an unsaved
             ' profile.

@@ -51,6 +51,7 @@ Public Class frmProfileSetMaster
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then txtId.Text = 0
         If txtCatagorySetName.Text.Trim = "" Then
             MsgBox("Please Enter Profile Set Name")
