@@ -301,6 +301,7 @@ Public Class frmRateMaster
     End Sub
     Private Sub dgv1_KeyDown(sender As Object, e As KeyEventArgs) Handles dgv1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            If dgv1.CurrentCell Is Nothing Then Exit Sub
             If dgv1.Columns(dgv1.CurrentCell.ColumnIndex).Name = "$" Then
                 If dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = True Then
                     dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = False

@@ -162,6 +162,7 @@ Public Class frmTestImport
 
     Private Sub dgv1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgv1.KeyDown
         If e.KeyCode = Keys.Enter Then
+            If dgv1.CurrentCell Is Nothing Then Exit Sub
             If dgv1.Columns(dgv1.CurrentCell.ColumnIndex).Name = "$" Then
                 If dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = True Then
                     dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = False
@@ -180,6 +181,7 @@ Public Class frmTestImport
     End Sub
 
     Private Sub dgv1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgv1.MouseClick
+        If dgv1.CurrentCell Is Nothing Then Exit Sub
         If dgv1.Columns(dgv1.CurrentCell.ColumnIndex).Name = "$" Then
             If dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = True Then
                 dgv1.Rows(dgv1.CurrentRow.Index).Cells("$").Value = False
