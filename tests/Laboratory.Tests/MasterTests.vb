@@ -276,6 +276,22 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub GridsTakeEnterWhenTheyHaveNoCurrentRow()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,LabCharge,UrgentCharge,Expenses,Discount,Commission,IsActive) Values (1,'CBC','CBC',200,0,0,0,0,0,1)")
+        Main.RateMasterToolStripMenuItem.PerformClick()
+        Put(Forms.frmRateMaster, "txtSearchProfileName", "XYZ")
+        Fire(Forms.frmRateMaster, "dgv1_KeyDown", Find(Forms.frmRateMaster, "dgv1"), New KeyEventArgs(Keys.Enter))
+        Main.TestImportToolStripMenuItem.PerformClick()
+        Put(Forms.frmTestImport, "txtSearchProfileName", "XYZ")
+        Fire(Forms.frmTestImport, "dgv1_KeyDown", Find(Forms.frmTestImport, "dgv1"), New KeyEventArgs(Keys.Enter))
+        Main.TestMasterToolStripMenuItem.PerformClick()
+        Fire(Forms.FrmTestMaster, "dgvTest1_KeyDown", Find(Forms.FrmTestMaster, "dgvTest1"), New KeyEventArgs(Keys.Enter))
+        Assert.Equal(0, CType(Find(Forms.FrmTestMaster, "dgvTest1"), DataGridView).RowCount)
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub TestMastersRefuseADuplicateName()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstUnit (UnitId,UnitName) Values (1,'mg/dl')")
