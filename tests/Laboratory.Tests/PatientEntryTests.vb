@@ -229,6 +229,44 @@ Public Class PatientEntryTests
         Assert.Equal("28.6", Cell(f, "MCHC"))
     End Sub
 
+    ''' <summary>Tests 1005 on of the CBC group, with the settings the test master saves (both sexes, no ranges).</summary>
+    Private Shared Sub MoreCbcTests(ByVal ParamArray Tests As String())
+        For Each t In Tests
+            Dim v() As String = t.Split("|"c)
+            ExecuteNonQuery("Insert Into MstTest (TestId,TestCode,TestName,PrintingName,NorT,TValue,IsSubGroup,SendSMS,SMSText) Values (" & v(0) & ",'" & v(1) & "','" & v(2) & "','" & v(2) & "','" & v(3) & "','" & v(4) & "','" & v(5) & "',False,'')")
+            ExecuteNonQuery("Insert Into MstTestGroupSub (TestGroupId,Revision,SrNo,TestId) Values (1,0," & Val(v(0)) - 1000 & "," & v(0) & ")")
+        Next
+        ExecuteNonQuery("Update MstTest Set TestFor='B',AgeRange=0,AgeFrom=0,AgeTo=0,Cost=0,DefaultValuePaste=0,DefaultValue='',Remarks='',TextRange='',GoToNext=0,ResultInteger=0,ResultDecimal=0,AbNormal=0,Compulsory=0,UnitIfNumeric=0,PrintInReport=1,Formula='',HematologyCalculation='',CValidation=0,MValidation=0,FValidation=0,CNormalRange='',MNormalRange='',FNormalRange='',CLowerRange=0,CUpperRange=0,MLowerRange=0,MUpperRange=0,FLowerRange=0,FUpperRange=0,CMinRange=0,CMaxRange=0,MMinRange=0,MMaxRange=0,FMinRange=0,FMaxRange=0 Where TestId>1004")
+    End Sub
+
+    <Fact>
+    Public Sub PlateletCountGivesTheSmearWordingOfItsBand()
+        Dim f As frmTestResultEntry = OpenEntry()
+        Dim Smear As String = String.Join(vbLf, {"MARKED DIMINISHED", "MODERATE DIMINISHED", "DIMINISHED", "MILD DIMINISHED", "ADEQUATE", "MILD INCREASED", "INCREASED", "MARKED INCREASED"}.Select(Function(w) w & vbCr & If(w = "ADEQUATE", "N", "A")))
+        MoreCbcTests("1005|platelatec|PLATELET COUNT|N||N", "1006|pltismear|PLATELETS ON SMEAR|T|" & Smear & "|N")
+        NewPatient(f)
+        ' The count just typed, not the one the cell held before, picks the band.
+        Result(f, "platelatec", "20000")
+        Assert.Equal("MARKED DIMINISHED", Cell(f, "pltismear"))
+        Result(f, "platelatec", "40000")
+        Assert.Equal("MODERATE DIMINISHED", Cell(f, "pltismear"))
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("MODERATE DIMINISHED", ExecuteScalar("Select Result From TrnTestSub Where TestId=1006"))
+    End Sub
+
+    <Fact>
+    Public Sub SubGroupHeadingKeepsItsColumnsAndIsSavedWithoutRemarks()
+        Dim f As frmTestResultEntry = OpenEntry()
+        MoreCbcTests("1005|rbcind|RBC INDICES|N||Y")
+        NewPatient(f)
+        Dim Heading As DataGridViewRow = f.dgvTest.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells("TestId").Value & "") = 1005)
+        Assert.Equal({"Y", "CBC PROFILE", ""}, {Heading.Cells("IsSubGroup").Value & "", Heading.Cells("CatagoryName").Value & "", Heading.Cells("TRemarks").Value & ""})
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("", ExecuteScalar("Select Remarks From TrnTestSub Where TestId=1005") & "")
+    End Sub
+
     <Fact>
     Public Sub SavedPatientReopensByLabNumberAndIsEdited()
         Dim f As frmTestResultEntry = OpenEntry()
