@@ -129,7 +129,7 @@ Partial Public Class frmTestResultEntry
                 End If
 
                 Dim DctId1Added As Boolean = False
-                If txtDoctor.Text = "" Or DctId >= 10 Then
+                If txtDoctor.Text.Trim = "" Or DctId > 0 Then
                 Else
                     DctId = Get_Id("MstDoctor", "DoctorId")
                     DctId1Added = True
@@ -146,7 +146,7 @@ Partial Public Class frmTestResultEntry
                         DctId2 = ExecuteScalar(sql)
                     End If
                 End If
-                If txtDoctor2.Text = "" Or DctId2 >= 10 Then
+                If txtDoctor2.Text.Trim = "" Or DctId2 > 0 Then
                 Else
                     If DctId1Added Then
                         DctId2 = DctId + 1
@@ -236,9 +236,9 @@ Partial Public Class frmTestResultEntry
                                "'" & Replace(.Cells("TestRange").Value & "", "'", "''") & "'," & _
                                Dbl(LowrRnge) & "," & _
                                 Dbl(UpprRnge) & "," & _
-                               "'" & Replace(.Cells("TestResult").Value, "'", "''") & "'," & _
+                               "'" & Replace(TstResult & "", "'", "''") & "'," & _
                                "'" & Replace(.Cells("NA").Value & "", "'", "''") & "'," & _
-                               "'" & Replace(TstResult, "'", "''") & "'," & _
+                               "'" & Replace(.Cells("TestResult2").Value & "", "'", "''") & "'," & _
                                Dbl(TstCost) & "," & _
                                IIf(Not IsDBNull(dgvTest.Rows(i).Cells("TValidation").Value), 0, .Cells("TValidation").Value) & "," & _
                                "'" & Replace(.Cells("TRemarks").Value & "", "'", "''") & "'," & _
