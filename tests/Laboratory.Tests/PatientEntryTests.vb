@@ -117,6 +117,23 @@ Public Class PatientEntryTests
     End Sub
 
     <Fact>
+    Public Sub PatientPickedFromTheSearchListKeepsHisAgeInDays()
+        Dim f As frmTestResultEntry = OpenEntry()
+        ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,CaseNo,PatientName,MobNo,Age,AgeType,Gender,DoctorId) Values (1,#" & Format(Date.Today.AddDays(-1), "yyyy/MM/dd") & "#,7,'BABY ROY','9876500000',20,'D','F',20)")
+        f.txtPatientName.Text = "BABY"
+        f.GetType().GetMethod("SearchPatient", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        f.dgvPatient.CurrentCell = f.dgvPatient.Rows(0).Cells("PatientName")
+        Raise(f, "dgvPatient_KeyDown", f.dgvPatient, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Day", f.cmbAgeType.SelectedItem & "")
+        Raise(f, "cmbCollectionType_KeyPress", f.cmbCollectionType, New KeyPressEventArgs(Chr(13)))
+        f.gridDoctor.TextBox1.Text = "DR SHARMA"
+        Pick(f, "SUGAR")
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.Equal("BABY ROY|20|D|F", ExecuteScalar("Select PatientName & '|' & Age & '|' & AgeType & '|' & Gender From MstPatient Where PatientId=2"))
+    End Sub
+
+    <Fact>
     Public Sub ReferenceMadeInReferenceMasterIsKeptOnceByItsPatients()
         Dim f As frmTestResultEntry = OpenEntry()
         ExecuteNonQuery("Delete From MstDoctor Where DoctorName='DR SHARMA'")
