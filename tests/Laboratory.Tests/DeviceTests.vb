@@ -193,6 +193,22 @@ Public Class DeviceTests
         LogOff()
     End Sub
 
+    <Fact>
+    Public Sub AnalyzerBlockArrivingInTwoPartsIsReadWhole()
+        SignedIn()
+        SavedPatient(False)
+        Dim Entry As frmTestResultEntry = OpenEntry(SignInAgain(Path.Combine(ShortFolder(), "none")))
+        ' The first part is kept until the rest of the block comes in after it.
+        Dim Whole As String = Block(1, "12.5H", "9.1L")
+        Entry.rtbHematologyData.Text = Whole.Substring(0, 40)
+        Assert.Equal(Whole.Substring(0, 40), Entry.rtbHematologyData.Text)
+        Entry.rtbHematologyData.AppendText(Whole.Substring(40))
+        Assert.Equal("12.5", Result(Entry, "WBC"))
+        Assert.Equal("9.1", Result(Entry, "HGB"))
+        Entry.Close()
+        LogOff()
+    End Sub
+
 #Region "Helpers"
 
     Private Shared SaveAs As String = ""
