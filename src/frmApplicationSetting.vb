@@ -33,7 +33,7 @@ Public Class frmApplicationSetting
     ''' becomes 110 wide at Left 55. Only direct children of the form are scaled; controls inside
     ''' the panel move with it.
     ''' </summary>
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmApplicationSetting_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim RZControl As System.Windows.Forms.Control
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         Dim RZScaleX As Double = (Me.Width - CW) / CW

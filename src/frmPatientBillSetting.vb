@@ -25,7 +25,7 @@ Public Class frmPatientBillSetting
     ''' example, a width going from 847 to 1016.4 gives a scale of 0.2, so a control 100 wide grows
     ''' by 20. Controls inside panels are moved only with their panel.
     ''' </summary>
-    Private Sub Form1_Resize(ByVal sender As Object, _
+    Private Sub frmPatientBillSetting_Resize(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim myCtrl As Control
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub

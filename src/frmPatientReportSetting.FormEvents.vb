@@ -5,7 +5,7 @@ Partial Public Class frmPatientReportSetting
         Me.Close()
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPatientReportSetting_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim sglScaleX As Double
         Dim sglScaleY As Double
         Dim ctl As Control

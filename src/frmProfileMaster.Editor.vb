@@ -140,7 +140,7 @@ Partial Public Class frmProfileMaster
         End If
     End Sub
 
-    Private Sub Frm_MstTestGroup_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmProfileMaster_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         findrecord("")
 
         If ChargeOn = "Test Profile" Then

@@ -5,7 +5,7 @@ Partial Public Class frmReportConfiguration
     ''' Runs once the form is visible, so the Tag set by the caller is already in place. It picks
     ''' the key table, fills the field pickers, and only then marks the form loaded.
     ''' </summary>
-    Private Sub Frm_MstTestGroup_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmReportConfiguration_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Tag selects which master table every report row is keyed on. Any unknown Tag falls back
         ' to the same patient key as CMR, CLR and PTR.
         Select Case Me.Tag

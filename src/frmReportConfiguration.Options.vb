@@ -183,14 +183,14 @@ Partial Public Class frmReportConfiguration
         Dim YWid2 As Integer = e.Bounds.Width / 2
         Dim YHi2 As Integer = e.Bounds.Height / 2
         Dim rect As Rectangle = New Rectangle(0, 0, YWid, YHi2)
-        Dim redBrush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.LightCyan, Color.LightBlue, Drawing2D.LinearGradientMode.Vertical)
+        Dim upperBrush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.LightCyan, Color.LightBlue, Drawing2D.LinearGradientMode.Vertical)
         rect = New Rectangle(0, YHi2 - 2, YWid, YHi - 2)
-        Dim redBrush1 As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.LightBlue, Color.LightCyan, Drawing2D.LinearGradientMode.Vertical)
+        Dim lowerBrush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.LightBlue, Color.LightCyan, Drawing2D.LinearGradientMode.Vertical)
         ' The lower band is painted first, and the upper band then overlaps it from the top.
-        e.Graphics.FillRectangle(redBrush1, redBrush1.Rectangle)
-        e.Graphics.FillRectangle(redBrush, redBrush.Rectangle)
-        redBrush1.Dispose()
-        redBrush.Dispose()
+        e.Graphics.FillRectangle(lowerBrush, lowerBrush.Rectangle)
+        e.Graphics.FillRectangle(upperBrush, upperBrush.Rectangle)
+        lowerBrush.Dispose()
+        upperBrush.Dispose()
         Dim s As String = e.ToolTipText
         If s.Length > 0 Then
             Dim tipFont As Font = New Font("Dranonor", 9.0F, _

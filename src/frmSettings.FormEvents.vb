@@ -5,7 +5,7 @@ Partial Public Class frmSettings
         Me.Close()
     End Sub
    
-    Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmSettings_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Ratios are relative to the size at the previous resize, so a change from 800 to 880 wide
         ' gives 0.1 and a 100-wide control grows to 110.
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub

@@ -311,7 +311,7 @@ Partial Public Class frmTestResultEntry
         pnlRS232.Visible = True
     End Sub
 
-    Private Sub frmTestEntry_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTestResultEntry_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The columns are added once per form instance. Adding them again would fail on duplicate
         ' names.
         DtCharge.Columns.Add("CataGorySetId", GetType(Integer))

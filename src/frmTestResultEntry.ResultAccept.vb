@@ -5,11 +5,11 @@ Imports Microsoft.Reporting.WinForms
 Partial Public Class frmTestResultEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnOk_Click(UpDown As String)
+    Private Sub AcceptResult(UpDown As String)
         ' On Error Resume Next
 
         Dim Result As String
-        Dim TwentyNine As Boolean
+        Dim IsTyphiTest As Boolean
         Dim ShowRemark As Boolean = False
         Dim ChkTotDLCActive As Boolean
         Dim Antibody As String
@@ -18,9 +18,9 @@ Partial Public Class frmTestResultEntry
         Antibody = "N"
         Select Case dgvTest.Item("TestCode", dgvRow).Value
             Case "s. typhio", "s. typhiot"
-                TwentyNine = True
+                IsTyphiTest = True
             Case Else
-                TwentyNine = False
+                IsTyphiTest = False
         End Select
         If dgvTest.Item("TestCode", dgvRow).Value = "platelatec" Then
             ChkTotDLCActive = True
@@ -34,9 +34,9 @@ Partial Public Class frmTestResultEntry
         For Counter = 0 To dgvTest.RowCount - 1
             ' Typhoid and platelet entries send every row through the body. Otherwise only rows
             ' whose formula mentions the edited test's bracketed code are recalculated.
-            If (dgvTest.Item("Formula", Counter).Value IsNot Nothing AndAlso Not IsDBNull(dgvTest.Item("Formula", Counter).Value) = True AndAlso dgvTest.Item("Formula", Counter).Value.CONTAINS("[" & dgvTest.Item("TestCode", dgvRow).Value & "]")) Or TwentyNine Or ChkTotDLCActive Then
+            If (dgvTest.Item("Formula", Counter).Value IsNot Nothing AndAlso Not IsDBNull(dgvTest.Item("Formula", Counter).Value) = True AndAlso dgvTest.Item("Formula", Counter).Value.CONTAINS("[" & dgvTest.Item("TestCode", dgvRow).Value & "]")) Or IsTyphiTest Or ChkTotDLCActive Then
 
-                If TwentyNine Then
+                If IsTyphiTest Then
                 Else
                     If ChkTotDLCActive Then
                         ' For a platelet entry, every row enters the loop, and rows whose formula
@@ -81,7 +81,7 @@ Partial Public Class frmTestResultEntry
                 End If
 
 11:
-                If TwentyNine AndAlso ((dgvTest.Item("TestCode", Counter).Value = "result - w") OrElse (dgvTest.Item("TestCode", Counter).Value = "resultt- w")) Then
+                If IsTyphiTest AndAlso ((dgvTest.Item("TestCode", Counter).Value = "result - w") OrElse (dgvTest.Item("TestCode", Counter).Value = "resultt- w")) Then
 
                     ' Tvalue holds one option per LF-separated line, with the wording before a CR
                     ' and its N or A flag after it. A line without a CR gets flag N.
@@ -352,12 +352,12 @@ Partial Public Class frmTestResultEntry
         txtResult.Visible = False : cmbResult.Visible = False : txtCost.Visible = False
     End Sub
     ''' <summary>
-    ''' Saves through Save1. The Finally block runs on success and on failure, so the command,
+    ''' Saves through SavePatient. The Finally block runs on success and on failure, so the command,
     ''' connection and transaction must all be set by then.
     ''' </summary>
     Private Sub InsertData()
         Try
-            Save1()
+            SavePatient()
             RefreshData = False
 
         Catch ex As Exception

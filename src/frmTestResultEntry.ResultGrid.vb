@@ -87,7 +87,7 @@ NextRecord:
     ''' <summary>
     ''' Opens the entry box over the current row of the test grid: txtCost over the Cost cell when
     ''' that is the current column, otherwise txtResult over the Result cell. The row's result,
-    ''' range, unit, remarks, keys and digit settings go into the fields that btnOk_Click,
+    ''' range, unit, remarks, keys and digit settings go into the fields that AcceptResult,
     ''' UpdateData and MaxLength work from. A text test with a list of values (Tvalue) is entered
     ''' through the cmbResult list (TxtOrCmb "C").
     ''' </summary>

@@ -224,7 +224,7 @@ Partial Public Class frmTestResultEntry
                     End If
                     Dim str As String = "Down"
                     If e.KeyCode = Keys.Up Then str = "Up"
-                    btnOk_Click(str)
+                    AcceptResult(str)
                 End If
             ElseIf sender.NAME = "txtResult" Then
                 If e.KeyCode = Keys.Down Then
@@ -245,7 +245,7 @@ Partial Public Class frmTestResultEntry
     Private Sub txtCost_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCost.KeyDown
         If e.KeyCode = Keys.Enter Then
             dgvTest.Item("TestCost", dgvRow).Value = Dbl(txtCost.Text).ToString("N0", info)
-            btnOk_Click("Down")
+            AcceptResult("Down")
         End If
         If e.KeyCode = Keys.Down Then
             dgvTest.Focus()

@@ -5,7 +5,7 @@ Partial Public Class frmTestResultEntry
 
     Private Sub SaveData()
         Try
-            Save1()
+            SavePatient()
             RefreshData = False
 
             If Get_Setting("SaveMessage", "IsEnabled", "", 1, 0, 0, 0, 0) <> "0" Then

@@ -9,7 +9,7 @@ Imports System.IO.Ports
 Partial Public Class frmTestResultEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmTestEntry_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmTestResultEntry_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         If IsSMS = "Y" Then
         Else
             btnSMS.Enabled = False
@@ -272,10 +272,10 @@ Partial Public Class frmTestResultEntry
             Exit Sub
         End If
         ' Only a click on btnSave itself goes through SaveData. Any other sender routed into this
-        ' handler saves through Save1 instead.
+        ' handler saves through SavePatient instead.
         If Not (sender.NAME.ToString().ToUpper() = "BTNSAVE") Then
             Try
-                Save1()
+                SavePatient()
             Catch ex As Exception
                 MsgBox(("An exception of type " + ex.GetType.ToString() + " was encountered while attempting to roll back the transaction."))
                 QuitFromSave = True

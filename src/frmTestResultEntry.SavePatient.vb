@@ -1,7 +1,7 @@
 Partial Public Class frmTestResultEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub Save1()
+    Private Sub SavePatient()
 
         Dim i As Integer = 0
         Dim AgeType As String
