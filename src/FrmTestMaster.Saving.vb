@@ -13,7 +13,6 @@ Partial Public Class FrmTestMaster
     Private SaveOk As Boolean
 
     Private Sub ProcessData()
-        Dim recaffected As Integer = 0
         SaveOk = False
         ConCommit.Close()
         ConCommit.Open()
@@ -36,14 +35,14 @@ Partial Public Class FrmTestMaster
                     Exit Sub
                 Else
                     CmdCommit.CommandText = "Delete from MstTest where Testid=" & txtId.Text & ""
-                    recaffected = CmdCommit.ExecuteNonQuery()
+                    CmdCommit.ExecuteNonQuery()
                 End If
             Else
 
                 If lblmode.Text = "INS" Then
                     txtId.Text = Get_Id("MstTest", "TestId")
                     CmdCommit.CommandText = "Insert Into MstTest (TestId) " & "Values (" & txtId.Text & ")"
-                    recaffected = CmdCommit.ExecuteNonQuery()
+                    CmdCommit.ExecuteNonQuery()
                 End If
                 Dim TF As String = "C"
 
@@ -216,7 +215,7 @@ Partial Public Class FrmTestMaster
                 End If
 
                 CmdCommit.CommandText = sql
-                recaffected = CmdCommit.ExecuteNonQuery()
+                CmdCommit.ExecuteNonQuery()
                 T_TestId = CInt(txtId.Text)
                 T_TestCode = txtTestCode.Text.Trim()
                 T_PrintingName = txtPrintingName.Text
@@ -403,7 +402,7 @@ Partial Public Class FrmTestMaster
         prm.ParameterName = "@p" & CmdCommit.Parameters.Count
         prm.Value = If(value, String.Empty)
         CmdCommit.Parameters.Add(prm)
-        If TypeOf CObj(CmdCommit) Is OleDbCommand Then Return "?"
+        If TypeOf CmdCommit Is OleDbCommand Then Return "?"
         Return prm.ParameterName
     End Function
 

@@ -8,7 +8,6 @@ Partial Public Class frmProfileMaster
     Private WithEvents dgv1 As System.Windows.Forms.DataGridView
 
     Private Sub ProcessData(ByVal e As System.EventArgs)
-        Dim i As Integer = 0
         SaveOk = False
 
         ConCommit.Close()
@@ -27,15 +26,15 @@ Partial Public Class frmProfileMaster
                     Exit Sub
                 End If
                 CmdCommit.CommandText = "Delete From MstCatagory Where CatagoryId = " & txtId.Text
-                i = CmdCommit.ExecuteNonQuery
+                CmdCommit.ExecuteNonQuery
 
                 CmdCommit.CommandText = "Delete From MstCatagorySub Where CatagoryId = " & txtId.Text
-                i = CmdCommit.ExecuteNonQuery
+                CmdCommit.ExecuteNonQuery
             Else
                 If lblmode.Text = "INS" Then
                     txtId.Text = Get_Id("MstCatagory", "CatagoryId")
                     CmdCommit.CommandText = "Insert Into MstCatagory (CatagoryId) Values (" & txtId.Text & ")"
-                    i = CmdCommit.ExecuteNonQuery
+                    CmdCommit.ExecuteNonQuery
                 End If
                 If IsNothing(txtCost.Text) OrElse txtCost.Text = "" Then
                     txtCost.Text = "0"
@@ -93,11 +92,11 @@ Partial Public Class frmProfileMaster
                     " Where CatagoryId=" & txtId.Text
                 End If
 
-                i = CmdCommit.ExecuteNonQuery
+                CmdCommit.ExecuteNonQuery
 
                 'Delete SubGroup
                 CmdCommit.CommandText = "Delete From MstCatagorySub Where CatagoryId = " & txtId.Text
-                i = CmdCommit.ExecuteNonQuery
+                CmdCommit.ExecuteNonQuery
 
                 'Make Test Group Subgroup
                 Dim TestGroupId As Integer = 0, Rev As Integer = 0
@@ -107,7 +106,7 @@ Partial Public Class frmProfileMaster
                     sql = "Select Max(Revision) From MstTestGroup Where TestGroupId=" & TestGroupId
                     Rev = ExecuteScalar(sql)
                     CmdCommit.CommandText = "Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values(" & J + 1 & "," & txtId.Text & "," & TestGroupId & "," & Rev & ")"
-                    i = CmdCommit.ExecuteNonQuery
+                    CmdCommit.ExecuteNonQuery
                 Next
                 Call SaveToolStripMenuItem_Click(Me, e)
             End If
@@ -124,7 +123,7 @@ Partial Public Class frmProfileMaster
                 '-Add in Biochemistry Table for Report
                 sql = "Delete From MstBioChemistry"
                 CmdCommit.CommandText = sql
-                i = CmdCommit.ExecuteNonQuery
+                CmdCommit.ExecuteNonQuery
                 sql = "Select * From MstCatagorySub Where CatagoryId = " & txtId.Text & " Order By Sr"
                 Dim Catds As New DataSet
                 adp = DataAdapter(sql)
@@ -139,7 +138,7 @@ Partial Public Class frmProfileMaster
                         TestSr = TestSr + 1
                         sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values(" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & ",0,0,0)"
                         CmdCommit.CommandText = sql
-                        i = CmdCommit.ExecuteNonQuery
+                        CmdCommit.ExecuteNonQuery
                     End If
                     Dim Testds As New DataSet
                     sql = "Select TestGroupId,Revision,MstTestGroupSub.TestId From MstTestGroupSub Left Outer Join MstTest on MstTestGroupSub.TestId=MstTest.TestId Where MstTestGroupSub.TestGroupId=" & Catds.Tables(0).Rows(K)("TestGroupId") & " And MstTestGroupSub.Revision = " & Catds.Tables(0).Rows(K)("Revision") & " Order By MstTestGroupSub.TestGroupId,MstTestGroupSub.SrNo"
@@ -151,12 +150,12 @@ Partial Public Class frmProfileMaster
                             TestSr = TestSr + 1
                             sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values (" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & "," & Testds.Tables(0).Rows(J)("TestGroupId") & "," & Testds.Tables(0).Rows(J)("Revision") & ",0)"
                             CmdCommit.CommandText = sql
-                            i = CmdCommit.ExecuteNonQuery
+                            CmdCommit.ExecuteNonQuery
                         End If
                         TestSr = TestSr + 1
                         sql = "Insert Into MstBioChemistry (Sr,CatagoryId,TestGroupId,Revision,TestId) Values(" & TestSr & "," & Catds.Tables(0).Rows(K)("CatagoryId") & "," & Testds.Tables(0).Rows(J)("TestGroupId") & "," & Testds.Tables(0).Rows(J)("Revision") & "," & Testds.Tables(0).Rows(J)("TestId") & ")"
                         CmdCommit.CommandText = sql
-                        i = CmdCommit.ExecuteNonQuery
+                        CmdCommit.ExecuteNonQuery
                         TestGrpId = Testds.Tables(0).Rows(J)("TestGroupId")
                     Next
                     Catid = Catds.Tables(0).Rows(K)("CatagoryId")
