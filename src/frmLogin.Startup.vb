@@ -17,7 +17,7 @@ Partial Public Class frmLogin
         GetKeyboardLayoutName(nameBefore)
         ' Passing 1 moves to the next installed layout before the second call activates a specific
         ' one.
-        ActivateKeyboardLayout(1, 0)
+        ActivateKeyboardLayout(HKL_NEXT, 0)
         ActivateKeyboardLayout(447, 0)
         layoutAfter = GetKeyboardLayout(0)
         GetKeyboardLayoutName(nameAfter)
