@@ -3,7 +3,7 @@ Imports System.Net.Sockets
 Imports Laboratory
 
 ''' <summary>
-''' The devices and utilities (issue 11): SMS through the modem stand-in, the analyzer stand-in into
+''' The devices and utilities: SMS through the modem stand-in, the analyzer stand-in into
 ''' patient entry, the upload timer to the upload stand-in, and the backup. Each stand-in is started
 ''' by its test as a process of its own (stubs/Modem, stubs/Analyzer, stubs/Upload) and stopped at
 ''' the end.

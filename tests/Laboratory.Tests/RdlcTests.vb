@@ -4,7 +4,7 @@ Imports Laboratory
 
 ''' <summary>
 ''' RDLC reports generated from a configuration, the collection and commission reports and
-''' change charges (issue 10).
+''' change charges.
 ''' </summary>
 Public Class RdlcTests
 

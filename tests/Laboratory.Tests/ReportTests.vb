@@ -8,7 +8,7 @@ Imports Laboratory
 
 ''' <summary>
 ''' Patient Report and Patient Bill through the Crystal Reports stand-in, the report settings and
-''' mailing a report (issue 9).
+''' mailing a report.
 ''' </summary>
 Public Class ReportTests
 
