@@ -355,7 +355,7 @@ Partial Public Class frmReport
 
         Dim sqlrptLabNo As String = Get_Setting("PatientBill", "PrefixLabNo", "", 1, CrFormat, 0, 0, 0)
         Dim Prefix = GetPrefix(sqlrptLabNo)
-        Dim sqlLabNoSeries = IIf(Prefix.Length <= 0, "", Format(ds.Tables("Patient").Rows(0)("EntDate"), GetPrefix(sqlrptLabNo))) & GetSeprator(sqlrptLabNo) & Format(ds.Tables("Patient").Rows(0)("CaseNo"), GetLabNo(sqlrptLabNo))
+        Dim sqlLabNoSeries = IIf(Prefix.Length <= 0, "", Format(ds.Tables("Patient").Rows(0)("EntDate"), Prefix)) & GetSeprator(sqlrptLabNo) & Format(ds.Tables("Patient").Rows(0)("CaseNo"), GetLabNo(sqlrptLabNo))
         ' Each setting is wrapped in single quotes so Crystal reads it as a string literal. A
         ' setting that itself contains a single quote would end the literal early.
         crReport.DataDefinition.FormulaFields("LabNoSeries").Text = "'" & Get_Setting("PatientBill", "PrefixLabNo", "", 1, CrFormat, 0, 0, 0) & "'"

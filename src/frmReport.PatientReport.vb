@@ -529,7 +529,7 @@ nextKk:
         Dim Pre As String = GetPrefix(LabPrefix)
 
         Dim LNo As String
-        LNo = IIf(Pre.Length <= 0, "", Format(dtsPatient.Tables("Patient").Rows(0).Item("EntDate"), GetPrefix(LabPrefix))) & GetSeprator(LabPrefix) & Format(dtsPatient.Tables("Patient").Rows(0).Item("CaseNo"), GetLabNo(LabPrefix))
+        LNo = IIf(Pre.Length <= 0, "", Format(dtsPatient.Tables("Patient").Rows(0).Item("EntDate"), Pre)) & GetSeprator(LabPrefix) & Format(dtsPatient.Tables("Patient").Rows(0).Item("CaseNo"), GetLabNo(LabPrefix))
 
         crReport.DataDefinition.FormulaFields("CaseNo").Text = "'" & LNo & "'"
         crReport.DataDefinition.FormulaFields("LabNoSeries").Text = "'" & LabPrefix & "'"
