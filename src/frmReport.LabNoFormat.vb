@@ -9,14 +9,14 @@ Partial Public Class frmReport
     Function GetPrefix(ByVal St1 As String) As String
         Dim SL, Ch As Integer
         Dim TmpString As String
-        Dim dSeprator As String()
-        dSeprator = Split("d,M,y", ",")
+        Dim dLetters As String()
+        dLetters = Split("d,M,y", ",")
         TmpString = ""
         For SL = 1 To Len(St1)
-            For Ch = 0 To UBound(dSeprator)
+            For Ch = 0 To UBound(dLetters)
                 ' Matching ignores case but appends the listed letter, so "DD-mm-YYYY" returns
                 ' "ddMMyyyy".
-                If LCase(Mid(St1, SL, 1)) = LCase(dSeprator(Ch)) Then TmpString = TmpString & dSeprator(Ch)
+                If LCase(Mid(St1, SL, 1)) = LCase(dLetters(Ch)) Then TmpString = TmpString & dLetters(Ch)
             Next
         Next
 
@@ -26,13 +26,13 @@ Partial Public Class frmReport
     Function GetLabNo(ByVal St1 As String) As String
         Dim SL, Ch As Integer
         Dim TmpString As String
-        Dim dSeprator As String()
-        dSeprator = Split("0", ",")
+        Dim dDigits As String()
+        dDigits = Split("0", ",")
         TmpString = ""
         For SL = 1 To Len(St1)
-            For Ch = 0 To UBound(dSeprator)
+            For Ch = 0 To UBound(dDigits)
                 ' Only zero digits are kept, so "yy-0000" returns "0000".
-                If LCase(Mid(St1, SL, 1)) = LCase(dSeprator(Ch)) Then TmpString = TmpString & dSeprator(Ch)
+                If LCase(Mid(St1, SL, 1)) = LCase(dDigits(Ch)) Then TmpString = TmpString & dDigits(Ch)
             Next
         Next
 
