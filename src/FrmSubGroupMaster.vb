@@ -28,6 +28,7 @@ Public Class FrmSubGroupMaster
     End Sub
 
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
+        If lblmode.Text = "INS" AndAlso Not Me.AccessibleDescription.Contains("N") Then MsgBox("Access Denied") : Exit Sub
         If lblmode.Text = "INS" Then
             ' After clr, txtId holds "New", which would break the numeric comparison in the
             ' duplicate query below. Setting it to 0 keeps that SQL valid.
@@ -213,7 +214,7 @@ Public Class FrmSubGroupMaster
     Private Sub lblmode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblmode.TextChanged
         If lblmode.Text = "INS" Then
             btnDelete.Enabled = False
-            btnsave.Enabled = Me.AccessibleDescription Is Nothing OrElse Me.AccessibleDescription.Contains("N")
+            btnsave.Enabled = True
         ElseIf lblmode.Text = "EDIT" Then
             If Me.AccessibleDescription.Contains("E") Then
                 btnsave.Enabled = True
@@ -243,7 +244,6 @@ Public Class FrmSubGroupMaster
 
         Else
             btnNew.Enabled = False
-            If lblmode.Text = "INS" Then btnsave.Enabled = False
         End If
     End Sub
 
