@@ -210,7 +210,7 @@ Public Class FrmTestGroupMaster
 
     Private Sub txtSearchGroupName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearchGroupName.TextChanged
         If Grpds.Tables.Count = 0 Then Exit Sub
-        Dim searchText As String = txtSearchGroupName.Text.Replace("'", "''").Replace("[", "[[]")
+        Dim searchText As String = EscapeLike(txtSearchGroupName.Text)
         Grpds.Tables(0).DefaultView.RowFilter = "[TestGroupName] Like '%" & searchText & "%' Or [PrintingName] Like '%" & searchText & "%'"
     End Sub
 

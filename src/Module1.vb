@@ -225,6 +225,14 @@ Module Module1
         Return t
     End Function
 
+    ''' <summary>
+    ''' Text for a RowFilter Like pattern, taken literally: "[" is wrapped as "[[]" and a single quote is doubled, so
+    ''' O'BR[1] gives O''BR[[]1]. A lone "]" already matches itself.
+    ''' </summary>
+    Public Function EscapeLike(ByVal Text As String) As String
+        Return Replace(Replace(Text, "[", "[[]"), "'", "''")
+    End Function
+
     ''' <summary>Adds a named parameter with its value to a command (the masters' and the mail setting's new SQL).</summary>
     Public Sub AddParameter(ByVal c As DbCommand, ByVal Name As String, ByVal Value As Object)
         Dim p As DbParameter = c.CreateParameter()

@@ -59,7 +59,7 @@ Public Class frmRateMaster
         Try
             With Catds.Tables("MstCatagory").DefaultView
                 ' The same text is matched as a substring of either name.
-                .RowFilter = "[CatagoryName] Like '%" & Replace(Replace(txtSearchProfileName.Text, "[", "[[]"), "'", "''") & "%' Or [PrintingName] Like '%" & Replace(Replace(txtSearchProfileName.Text, "[", "[[]"), "'", "''") & "%' "
+                .RowFilter = "[CatagoryName] Like '%" & EscapeLike(txtSearchProfileName.Text) & "%' Or [PrintingName] Like '%" & EscapeLike(txtSearchProfileName.Text) & "%' "
             End With
         Catch ex As Exception
         End Try

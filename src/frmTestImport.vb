@@ -39,20 +39,6 @@ Public Class frmTestImport
         End Try
     End Sub
 
-    Private Function EscapeLike(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c Then
-                sb.Append("["c).Append(c).Append("]"c)
-            ElseIf c = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub findrecord(ByVal Whr As String)
         If Whr = "" Then
         Else

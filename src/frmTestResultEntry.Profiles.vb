@@ -180,7 +180,7 @@ Partial Public Class frmTestResultEntry
         ' The profile list shows the names that begin with the typed text ("[" and quotes taken
         ' literally, as the lookups do).
         If Not DsCatagory.Tables.Contains("Catagory") Then Exit Sub
-        DsCatagory.Tables("Catagory").DefaultView.RowFilter = "CatName Like '" & Replace(Replace(txtSearchCatagory.Text, "[", "[[]"), "'", "''") & "%'"
+        DsCatagory.Tables("Catagory").DefaultView.RowFilter = "CatName Like '" & EscapeLike(txtSearchCatagory.Text) & "%'"
         RefreshChkBox()
     End Sub
 

@@ -36,9 +36,9 @@ Public Class frmTestSMSText
     Private Sub txtSearchProfileName_TextChanged(sender As Object, e As EventArgs) Handles txtSearchTestName.TextChanged
         Try
             ' The typed text is matched anywhere in the test name, printing name or SMS text.
-            Testds.Tables("MstTest").DefaultView.RowFilter = ("[TestName] Like '%" & Replace(Replace(txtSearchTestName.Text, "[", "[[]"), "'", "''") _
-                                        & "%' Or [PrintingName] Like '%" & Replace(Replace(txtSearchTestName.Text, "[", "[[]"), "'", "''") _
-                                        & "%' Or [SMSText] Like '%" & Replace(Replace(txtSearchTestName.Text, "[", "[[]"), "'", "''") & "%' ")
+            Testds.Tables("MstTest").DefaultView.RowFilter = ("[TestName] Like '%" & EscapeLike(txtSearchTestName.Text) _
+                                        & "%' Or [PrintingName] Like '%" & EscapeLike(txtSearchTestName.Text) _
+                                        & "%' Or [SMSText] Like '%" & EscapeLike(txtSearchTestName.Text) & "%' ")
         Catch ex As Exception
         End Try
     End Sub

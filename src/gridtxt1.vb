@@ -117,7 +117,7 @@ Public Class gridtxt1
         ' The typed text becomes a prefix Like filter. "[" is wrapped as "[[]" so it matches
         ' literally, and a single quote is doubled so it cannot end the literal. For example, O'BR
         ' gives DoctorName Like 'O''BR%'.
-        Gdv.RowFilter = fieldnm & " Like '" & Replace(Replace(Me.TextBox1.Text, "[", "[[]"), "'", "''") & "%' "
+        Gdv.RowFilter = fieldnm & " Like '" & EscapeLike(Me.TextBox1.Text) & "%' "
         ' The ranked doctor list keeps its SQL order. Every other list is sorted on the display
         ' column, and Find below depends on that sort.
         If sqlquery.Contains("DoctorName") AndAlso DoctorSortOrder <> "Alphabatic" Then
