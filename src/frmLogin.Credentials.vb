@@ -340,8 +340,12 @@ L0:
         Me.Size = New Size(518, 360)
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        OpenInBrowser(LinkLabel1.Text)
+    End Sub
+    ''' <summary>Opens Url in the default browser; nothing happens when none is registered.</summary>
+    Private Sub OpenInBrowser(ByVal Url As String)
         Dim Browser As String = getDefaultBrowser()
-        If Browser <> "" Then Process.Start(Browser, LinkLabel1.Text)
+        If Browser <> "" Then Process.Start(Browser, Url)
     End Sub
     Private Function getDefaultBrowser() As String
         ' Store the result value in 
@@ -379,16 +383,13 @@ L0:
         End Try
     End Function
     Private Sub btnAnyDesk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnyDesk.Click, pnlAnyDesk.Click
-        Dim Browser As String = getDefaultBrowser()
-        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/AnyDesk.zip")
+        OpenInBrowser("downloads.example/exe/Remote/AnyDesk.zip")
     End Sub
     Private Sub btnTeamViewer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTeamViewer.Click, pnlTeamViewer.Click
-        Dim Browser As String = getDefaultBrowser()
-        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/Tv6.zip")
+        OpenInBrowser("downloads.example/exe/Remote/Tv6.zip")
     End Sub
     Private Sub btnSupremo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupremo.Click, pnlSupremo.Click
-        Dim Browser As String = getDefaultBrowser()
-        If Browser <> "" Then Process.Start(Browser, "downloads.example/exe/Remote/Supremo.zip")
+        OpenInBrowser("downloads.example/exe/Remote/Supremo.zip")
     End Sub
     Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
         pnlRemote.Visible = True
