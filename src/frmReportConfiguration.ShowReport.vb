@@ -318,6 +318,8 @@ Partial Public Class frmReportConfiguration
 
         strWhere = ""
         strCommCol = ""
+        ' A summary of counted columns alone has nothing to group by.
+        Dim strGroupBy As String = IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
 
         Select Case SearchString
             Case "PRF"
@@ -325,14 +327,14 @@ Partial Public Class frmReportConfiguration
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By MCat1.CatagoryName "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
+                    strWhere = " From " & strCommCol & " " & strDoc & strGroupBy
                 End If
             Case "REF"
                 strCommCol = " MstDoctor MDoc1 "
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By MDoc1.DoctorName "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
+                    strWhere = " From " & strCommCol & " " & strDoc & strGroupBy
                 End If
             Case Else
                 strCommCol = " MstPatient  Mpat1 "
@@ -387,7 +389,7 @@ Partial Public Class frmReportConfiguration
                 If DetailSummary = "DTL" Then
                     strWhere = " From " & strCommCol & " " & strDoc & " Order By Mpat1.EntDate,MPat1.CaseNo "
                 Else
-                    strWhere = " From " & strCommCol & " " & strDoc & IIf(strMstColInTbl = "", "", " Group By " & strMstColInTbl)
+                    strWhere = " From " & strCommCol & " " & strDoc & strGroupBy
                 End If
         End Select
 
