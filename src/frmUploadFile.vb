@@ -24,8 +24,6 @@ Public Class frmUploadFile
         Dim _FileContents() As Byte = System.IO.File.ReadAllBytes(_FullFileName)
         Using _Run As Stream = _FTPRequest.GetRequestStream
             _Run.Write(_FileContents, 0, _FileContents.Length)
-            _Run.Close()
-            _Run.Dispose()
         End Using
     End Sub
 
