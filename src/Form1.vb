@@ -8,14 +8,14 @@ Public Class Form1
     ''' One client serves the form's lifetime; after ReadMail closes it, it cannot connect again.
     ''' </summary>
     Private tcpC As New TcpClient
-    Public Function SendCommand(ByRef netstream As NetworkStream, ByVal sToSend As String)
+    Public Function SendCommand(ByRef netstream As IO.Stream, ByVal sToSend As String)
         ' Send and receive a reply *may be a problem for large replies* 
         Dim bytes() As Byte = ASCIIEncoding.ASCII.GetBytes(sToSend.ToCharArray)
         netstream.Write(bytes, 0, bytes.Length)
         Return GetResponse(netstream)
     End Function
 
-    Public Function GetResponse(ByRef netstream As NetworkStream)
+    Public Function GetResponse(ByRef netstream As IO.Stream)
         ' A VB array bound is the last index, so this holds ReceiveBufferSize + 1 bytes.
         Dim bytes(tcpC.ReceiveBufferSize) As Byte
         Dim sResponse As String = ""
@@ -32,7 +32,7 @@ Public Class Form1
 
         ' connect to host
         Try
-            tcpC.Connect(host, 993)
+            tcpC.Connect(host, 995)
             tcpC.LingerState.Enabled = True
         Catch ex As Exception
             MsgBox("Error connecting to host: " & ex.Message & " - Please check your details and try again")
@@ -41,8 +41,11 @@ Public Class Form1
         End Try
 
         Try
-        ' get the incoming bytestream
-        Dim netstream As NetworkStream = tcpC.GetStream
+        ' get the incoming bytestream; POP3 on port 995 runs inside TLS, so the user name and
+        ' password never cross the wire in the clear
+        Dim ssl As New Net.Security.SslStream(tcpC.GetStream)
+        ssl.AuthenticateAsClient(host)
+        Dim netstream As IO.Stream = ssl
         Dim sResponse As String
 
         ' get welcome line
@@ -114,7 +117,7 @@ Public Class Form1
         End Try
     End Function
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        ReadMail("imap.gmail.com", "support@mail.example", "PASSWORD_PLACEHOLDER")
+        ReadMail("pop.gmail.com", "support@mail.example", "PASSWORD_PLACEHOLDER")
 
     End Sub
 
