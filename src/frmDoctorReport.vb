@@ -329,10 +329,12 @@ Public Class frmDoctorReport
                 clsSW.WriteLine("</tr>")
                 rowNo = True
 
-                ' A footer and a page break are written once HandleLimit exceeds 25.
+                ' A footer and a page break are written once HandleLimit exceeds 25, and the count
+                ' starts again for the next page.
                 If HandleLimit > 25 Then
                     PageFooter(clsSW, ReportPageWidth)
                     clsSW.WriteLine("<p style = page-break-after:always></p>")
+                    HandleLimit = 0
                     NewPage = True
                     rowNo = False
                 End If

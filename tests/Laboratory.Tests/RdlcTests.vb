@@ -287,6 +287,34 @@ Public Class RdlcTests
         LogOff()
     End Sub
 
+    ''' <summary>
+    ''' Show writes the commission page for printing, 26 rows to a page: 30 cases give one page
+    ''' break and two totals.
+    ''' </summary>
+    <Fact>
+    Public Sub CommissionPageOfThirtyCasesBreaksOnce()
+        Dim Main As mdiParent1 = Start()
+        For i As Integer = 1 To 26
+            Patient(100 + i, LastMonth, 10 + i, "Case " & i, 11, 100, 0, 100, 100, 0, 0)
+        Next
+        Main.CommissionReportToolStripMenuItem.PerformClick()
+        Pump()
+        Dim Report As frmDoctorReport = Forms.frmDoctorReport
+        Report.grdDoctorName.TextBox1.Text = "Asha Mehta"
+        Pump()
+        Dim Browser As New Timer With {.Interval = 50}
+        AddHandler Browser.Tick, Sub() Application.OpenForms.OfType(Of FrmBrowser).ToList().ForEach(Sub(f) f.Close())
+        Browser.Start()
+        Try
+            Report.btnShow.PerformClick()
+        Finally
+            Browser.Dispose()
+        End Try
+        Dim Html As String() = File.ReadAllLines(iERepoFileName.Replace("\", "/"))
+        Assert.Equal({1, 2}, {Html.Count(Function(l) l.Contains("page-break-after")), Html.Count(Function(l) l.Contains("Total:"))})
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ChangedChargeIsSavedAndReadBack()
         Dim Main As mdiParent1 = Start()
