@@ -141,10 +141,11 @@ Partial Public Class frmPatientReportSetting
         'Save report page setting
         Dim PS As New System.Drawing.Printing.PageSettings
         Dim PageSett As String
-        ' The stored setting is read again so that its Size and Orientation entries are kept.
-        ' Without this, saving margins would drop them. A SizeHeight entry is written back under
-        ' the name Size.
-        PageSett = Get_Setting("TestReport", "PageSetting", "", 1, Fmt, 0, 0, 0)
+        ' The stored setting of the format being saved is read again so that its Size and
+        ' Orientation entries are kept; a new format with none yet takes those of the format shown
+        ' (Fmt). Without this, saving margins would drop them. A SizeHeight entry is written back
+        ' under the name Size.
+        PageSett = Get_Setting("TestReport", "PageSetting", Get_Setting("TestReport", "PageSetting", "", 1, Fmt, 0, 0, 0), 1, CInt(Val(cmbReportFormat.Text)), 0, 0, 0)
         Dim arrMargin() As String
         arrMargin = PageSett.Split(":")
         Dim i As Integer
@@ -160,8 +161,7 @@ Partial Public Class frmPatientReportSetting
                     PageSetting = PageSetting & ":Orientation|" & arrMargin2(1)
             End Select
         Next i
-        ' The read above uses Fmt, but this save uses the number in cmbReportFormat. The two
-        ' differ once the combo text has been changed.
+        ' Saved under the number in cmbReportFormat, the format read above.
         Set_Setting("TestReport", "PageSetting", PageSetting, 1, CInt(Val(cmbReportFormat.Text)), 0, 0)
         pnlPageMargin.Visible = False
 

@@ -283,6 +283,28 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>
+    ''' OK on the margins of a new report format (3 here) keeps the paper and orientation that Page
+    ''' Setup saved for it, not those of the format it was copied from.
+    ''' </summary>
+    <Fact>
+    Public Sub MarginsSavedOnANewFormatKeepItsOwnPaper()
+        Dim Main As mdiParent1 = Start()
+        ShortName = "IXSAVIK"
+        Set_Setting("TestReport", "PageSetting", "Top|50:Left|50:Right|50:Bottom|50:Size|9:Orientation|Portrait", 1, 1)
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
+        Setting.cmbReportFormat.Text = "3"
+        ' What Page Setup saves for format 3 when Legal, landscape is picked in its dialog.
+        Set_Setting("TestReport", "PageSetting", "Top|50:Left|50:Right|50:Bottom|50:Size|5:Orientation|Landscape", 1, 3)
+        Setting.btnMargin.PerformClick()
+        Setting.btnOk.PerformClick()
+        Setting.Close()
+        Assert.EndsWith(":Size|5:Orientation|Landscape", Get_Setting("TestReport", "PageSetting", "", 1, 3, 0, 0, 0))
+        LogOff()
+    End Sub
+
+    ''' <summary>
     ''' Picking a bill format with no margins stored (6 here) shows empty margins, so saving it does not
     ''' copy the margins of the format shown before.
     ''' </summary>
