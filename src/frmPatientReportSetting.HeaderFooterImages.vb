@@ -125,10 +125,10 @@ Partial Public Class frmPatientReportSetting
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         PageSetting = ""
 
-        If UCase(ShortName) = "SUNRISE" OrElse UCase(ShortName) = "RIVERSIDE" Then
+        If UCase(ShortName) = "IXSAVIK" OrElse UCase(ShortName) = "BRIROLIN" Then
             ' Margins are written back multiplied by 100, so 0.5 typed in the box is stored as 50.
-            ' Only the two short names listed here get margin entries; for any other name the
-            ' string starts empty.
+            ' Only the two short names that are shown the Margin button get margin entries; for any
+            ' other name the string starts empty.
             PageSetting = PageSetting & "Top|" & Val(txtTopMargin.Text.Trim) * 100
             PageSetting = PageSetting & ":Left|" & Val(txtLeftMargin.Text.Trim) * 100
             PageSetting = PageSetting & ":Right|" & Val(txtRightMargin.Text.Trim) * 100

@@ -304,6 +304,24 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>Margins typed in the margin panel are saved with the format's paper.</summary>
+    <Fact>
+    Public Sub MarginsTypedInTheMarginPanelAreSaved()
+        Dim Main As mdiParent1 = Start()
+        ShortName = "IXSAVIK"
+        Set_Setting("TestReport", "PageSetting", "Top|10:Left|10:Right|10:Bottom|10:Size|9:Orientation|Portrait", 1, 1)
+        Main.PatientReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim Setting As frmPatientReportSetting = Forms.frmPatientReportSetting
+        Setting.btnMargin.PerformClick()
+        Setting.txtTopMargin.Text = "0.5"
+        Setting.txtLeftMargin.Text = "0.25"
+        Setting.btnOk.PerformClick()
+        Setting.Close()
+        Assert.Equal("Top|50:Left|25:Right|10:Bottom|10:Size|9:Orientation|Portrait", Get_Setting("TestReport", "PageSetting", "", 1, 1, 0, 0, 0))
+        LogOff()
+    End Sub
+
     ''' <summary>
     ''' Picking a bill format with no margins stored (6 here) shows empty margins, so saving it does not
     ''' copy the margins of the format shown before.
