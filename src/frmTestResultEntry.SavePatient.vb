@@ -240,7 +240,7 @@ Partial Public Class frmTestResultEntry
                                "'" & Replace(.Cells("NA").Value & "", "'", "''") & "'," & _
                                "'" & Replace(.Cells("TestResult2").Value & "", "'", "''") & "'," & _
                                Dbl(TstCost) & "," & _
-                               IIf(Not IsDBNull(dgvTest.Rows(i).Cells("TValidation").Value), 0, .Cells("TValidation").Value) & "," & _
+                               IIf(.Cells("TValidation").Value & "" = "True", 1, 0) & "," & _
                                "'" & Replace(.Cells("TRemarks").Value & "", "'", "''") & "'," & _
                                Val(.Cells("TestGroupId").Tag) & ")"
 
@@ -260,7 +260,7 @@ Partial Public Class frmTestResultEntry
                                "'" & Replace(.Cells("NA").Value & "", "'", "''") & "'," & _
                                Chr(34) & Replace(.Cells("TestResult2").Value & "", Chr(34), Chr(34) & Chr(34)) & Chr(34) & "," & _
                                Dbl(TstCost) & "," & _
-                               IIf(Not IsDBNull(dgvTest.Rows(i).Cells("TValidation").Value), 0, .Cells("TValidation").Value) & "," & _
+                               IIf(IsDBNull(dgvTest.Rows(i).Cells("TValidation").Value) = True, 0, .Cells("TValidation").Value) & "," & _
                                "'" & Replace(.Cells("TRemarks").Value & "", "'", "''") & "'," & _
                                Val(.Cells("TestGroupId").Tag) & ")"
                         End If

@@ -117,6 +117,17 @@ Public Class PatientEntryTests
     End Sub
 
     <Fact>
+    Public Sub RangeValidationIsSavedWithTheTests()
+        Dim f As frmTestResultEntry = OpenEntry()
+        ExecuteNonQuery("Update MstTest Set MValidation=True Where TestId=1001")
+        NewPatient(f)
+        f.btnSave.PerformClick()
+        Application.DoEvents()
+        Assert.True(CBool(ExecuteScalar("Select Validation From TrnTestSub Where TestId=1001")))
+        Assert.False(CBool(ExecuteScalar("Select Validation From TrnTestSub Where TestId=1002")))
+    End Sub
+
+    <Fact>
     Public Sub PatientPickedFromTheSearchListKeepsHisAgeInDays()
         Dim f As frmTestResultEntry = OpenEntry()
         ExecuteNonQuery("Insert Into MstPatient (PatientId,EntDate,CaseNo,PatientName,MobNo,Age,AgeType,Gender,DoctorId) Values (1,#" & Format(Date.Today.AddDays(-1), "yyyy/MM/dd") & "#,7,'BABY ROY','9876500000',20,'D','F',20)")
