@@ -571,7 +571,7 @@ Public Class frmDoctorReport
                     dgv2.Rows(0).Cells("SExpenses").Value = Expen
                 End If
                 dgv2.Rows(0).Cells("SCommission").Value = comm
-            Else
+            ElseIf lblTitle.Tag = "Collection" Then
                 dgv2.Rows(0).Cells("SAdvance").Value = adv
                 dgv2.Rows(0).Cells("SDueAmount").Value = Due
             End If
