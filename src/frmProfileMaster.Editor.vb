@@ -84,6 +84,7 @@ Partial Public Class frmProfileMaster
         Dim gid As String = ""
         Dim gname As String = ""
         While dr.Read
+            pk1 = -1
             For ii = 0 To dgvTest.RowCount - 1
                 If dgvTest.Item("TestGroupId", ii).Value = dr("TestGroupId").ToString Then
                     pk1 = ii
@@ -94,8 +95,10 @@ Partial Public Class frmProfileMaster
                     Exit For
                 End If
             Next
-            dgvTest.Rows.RemoveAt(pk1)
-            dgvTest1.Rows.Add(pk2, pk3, gid, gname)
+            If pk1 >= 0 Then
+                dgvTest.Rows.RemoveAt(pk1)
+                dgvTest1.Rows.Add(pk2, pk3, gid, gname)
+            End If
         End While
         dr.Close()
         If grdProfileNote.TextBox1.Text.Trim.Length > 0 Then

@@ -165,6 +165,24 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub ProfileMasterLoadsAProfileWhoseGroupIsNoLongerActive()
+        Dim Main As mdiParent1 = SignedIn()
+        ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,IsActive) Values (1,1,'CBC','CBC',1)")
+        ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,IsActive) Values (2,1,'ESR','ESR',0)")
+        ExecuteNonQuery("Insert Into MstTestGroup (TestGroupId,Revision,TestGroupName,PrintingName,IsActive) Values (3,1,'LFT','LFT',1)")
+        ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,ProfileNoteId,IsActive) Values (1,'HAEMATOLOGY','Haematology',0,1)")
+        ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (1,1,1,1)")
+        ExecuteNonQuery("Insert Into MstCatagorySub (Sr,CatagoryId,TestGroupId,Revision) Values (2,1,2,1)")
+        Main.ProfileMasterToolStripMenuItem.PerformClick()
+        Dim f As frmProfileMaster = Forms.frmProfileMaster
+        Pick(f, "dgv1", "CatagoryName", "HAEMATOLOGY", "dgv1_DoubleClick", NoArgs)
+        Dim Names = Function(g As String) CType(Find(f, g), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("TestGroupName").Value)).ToArray()
+        Assert.Equal({"CBC"}, Names("dgvTest1"))
+        Assert.Equal({"LFT"}, Names("dgvTest"))
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub ProfileSetMasterMakesASetThatPatientEntryAddsAndBills()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (1,'CBC PROFILE','HAEMATOLOGY',300,1)")
