@@ -191,42 +191,42 @@ Partial Public Class frmProfileMaster
     End Sub
 
     Private Sub txtCost_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCost.Validating
-        If IsNothing(txtCost.Text) OrElse txtCost.Text = "" Then
+        If IsNothing(txtCost.Text) OrElse Not IsNumeric(txtCost.Text) Then
             txtCost.Text = "0"
         End If
         txtCost.Text = CDbl(txtCost.Text).ToString("N0", info)
     End Sub
 
     Private Sub txtLabCharge_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtLabCharge.Validating
-        If IsNothing(txtLabCharge.Text) OrElse txtLabCharge.Text = "" Then
+        If IsNothing(txtLabCharge.Text) OrElse Not IsNumeric(txtLabCharge.Text) Then
             txtLabCharge.Text = "0"
         End If
         txtLabCharge.Text = CDbl(txtLabCharge.Text).ToString("N0", info)
     End Sub
 
     Private Sub txtUrgentCharge_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtUrgentCharge.Validating
-        If IsNothing(txtUrgentCharge.Text) OrElse txtUrgentCharge.Text = "" Then
+        If IsNothing(txtUrgentCharge.Text) OrElse Not IsNumeric(txtUrgentCharge.Text) Then
             txtUrgentCharge.Text = "0"
         End If
         txtUrgentCharge.Text = CDbl(txtUrgentCharge.Text).ToString("N0", info)
     End Sub
 
     Private Sub txtExpenses_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtExpenses.Validating
-        If IsNothing(txtExpenses.Text) OrElse txtExpenses.Text = "" Then
+        If IsNothing(txtExpenses.Text) OrElse Not IsNumeric(txtExpenses.Text) Then
             txtExpenses.Text = "0"
         End If
         txtExpenses.Text = CDbl(txtExpenses.Text).ToString("N0", info)
     End Sub
 
     Private Sub txtCommission_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCommission.Validating
-        If IsNothing(txtCommission.Text) OrElse txtCommission.Text = "" Then
+        If IsNothing(txtCommission.Text) OrElse Not IsNumeric(txtCommission.Text) Then
             txtCommission.Text = "0"
         End If
         txtCommission.Text = CDbl(txtCommission.Text).ToString("N0", info)
     End Sub
 
     Private Sub txtDiscount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDiscount.Validating
-        If IsNothing(txtDiscount.Text) OrElse txtDiscount.Text = "" Then
+        If IsNothing(txtDiscount.Text) OrElse Not IsNumeric(txtDiscount.Text) Then
             txtDiscount.Text = "0"
         End If
         txtDiscount.Text = CDbl(txtDiscount.Text).ToString("N0", info)

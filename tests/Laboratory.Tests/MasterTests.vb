@@ -183,6 +183,21 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub ProfileMasterChargeThatIsNotANumberReadsZero()
+        Dim Main As mdiParent1 = SignedIn()
+        Main.ProfileMasterToolStripMenuItem.PerformClick()
+        Dim f As frmProfileMaster = Forms.frmProfileMaster
+        Dim Leave = Function(Typed As String)
+                        Put(f, "txtCost", Typed)
+                        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(f, "txtCost"), {New ComponentModel.CancelEventArgs})
+                        Return Find(f, "txtCost").Text
+                    End Function
+        Assert.Equal("1,000", Leave("1,000"))
+        Assert.Equal("0", Leave("5o"))
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub ProfileSetMasterMakesASetThatPatientEntryAddsAndBills()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstCatagory (CatagoryId,CatagoryName,PrintingName,Cost,IsActive) Values (1,'CBC PROFILE','HAEMATOLOGY',300,1)")
