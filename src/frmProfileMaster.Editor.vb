@@ -267,6 +267,7 @@ Partial Public Class frmProfileMaster
         AddInTest1()
     End Sub
     Private Sub AddInTest1()
+        If dgvTest.CurrentCell Is Nothing Then Exit Sub
         Dim rw As DataGridViewRow = dgvTest.Rows(dgvTest.CurrentCell.RowIndex)
         dgvTest1.Rows.Add(rw.Cells("TestGroupId").Value, rw.Cells("Revision").Value, rw.Cells("TestGroupName").Value, rw.Cells("PrintingName").Value)
         rw = Nothing
@@ -278,14 +279,14 @@ Partial Public Class frmProfileMaster
             AddInTest()
         End If
         If e.KeyCode = Keys.Add Then
-            If dgvTest1.CurrentCell.RowIndex = 0 Then
+            If dgvTest1.CurrentCell Is Nothing OrElse dgvTest1.CurrentCell.RowIndex = 0 Then
                 Exit Sub
             Else
                 MoveRow(-1)
             End If
         End If
         If e.KeyCode = Keys.Subtract Then
-            If dgvTest1.CurrentCell.RowIndex = dgvTest1.RowCount - 1 Then
+            If dgvTest1.CurrentCell Is Nothing OrElse dgvTest1.CurrentCell.RowIndex = dgvTest1.RowCount - 1 Then
                 Exit Sub
             Else
                 MoveRow(1)
@@ -303,6 +304,7 @@ Partial Public Class frmProfileMaster
         AddInTest()
     End Sub
     Private Sub AddInTest()
+        If dgvTest1.CurrentCell Is Nothing Then Exit Sub
         Dim rw As DataGridViewRow = dgvTest1.Rows(dgvTest1.CurrentCell.RowIndex)
         dgvTest.Rows.Add(rw.Cells("TestGroupId").Value, rw.Cells("Revision").Value, rw.Cells("TestGroupName").Value, rw.Cells("PrintingName").Value)
         dgvTest.Sort(dgvTest.Columns("TestGroupName"), System.ComponentModel.ListSortDirection.Ascending)

@@ -321,6 +321,13 @@ Public Class MasterTests
         Main.TestMasterToolStripMenuItem.PerformClick()
         Fire(Forms.FrmTestMaster, "dgvTest1_KeyDown", Find(Forms.FrmTestMaster, "dgvTest1"), New KeyEventArgs(Keys.Enter))
         Assert.Equal(0, CType(Find(Forms.FrmTestMaster, "dgvTest1"), DataGridView).RowCount)
+        ' Profile Master with no test groups: both of its grids are empty.
+        Main.ProfileMasterToolStripMenuItem.PerformClick()
+        Fire(Forms.frmProfileMaster, "dgvTest_KeyDown", Find(Forms.frmProfileMaster, "dgvTest"), New KeyEventArgs(Keys.Enter))
+        For Each k As Keys In {Keys.Enter, Keys.Add, Keys.Subtract}
+            Fire(Forms.frmProfileMaster, "dgvTest1_KeyDown", Find(Forms.frmProfileMaster, "dgvTest1"), New KeyEventArgs(k))
+        Next
+        Assert.Equal(0, CType(Find(Forms.frmProfileMaster, "dgvTest1"), DataGridView).RowCount)
         LogOff()
     End Sub
 
