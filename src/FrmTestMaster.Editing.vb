@@ -211,7 +211,7 @@ Partial Public Class FrmTestMaster
             txtInteger.Text = IIf(IsDBNull(dr("ResultInteger")), 0, dr("ResultInteger"))
             txtDecimal.Text = IIf(IsDBNull(dr("ResultDecimal")), 0, dr("ResultDecimal"))
 
-            chkEncryptFormula.CheckState = IIf(IsDBNull(dr("EncryptFormula")), 1, 0)
+            chkEncryptFormula.Checked = IIf(IsDBNull(dr("EncryptFormula")), False, dr("EncryptFormula"))
             txtRemarks.Text = dr("Remarks").ToString
             CmbIsActive.Text = IIf(dr("IsActive"), "YES", "NO")
             cmbPrintInReport.Text = IIf(dr("PrintInReport"), "YES", "NO")

@@ -332,6 +332,20 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub TestMasterShowsTheStoredEncryptFormulaFlag()
+        Dim Main As mdiParent1 = SignedIn()
+        Main.TestMasterToolStripMenuItem.PerformClick()
+        Dim f As FrmTestMaster = Forms.FrmTestMaster
+        Put(f, "txtTestName", "Haemoglobin", "txtTestCode", "HB")
+        Click(f, "btnSave")
+        ExecuteNonQuery("Update MstTest Set EncryptFormula=1")
+        Click(f, "btnSearch")
+        Pick(f, "dgv1", "Test Name", "Haemoglobin", "dgv1_DoubleClick", NoArgs)
+        Assert.True(CType(Find(f, "chkEncryptFormula"), CheckBox).Checked)
+        LogOff()
+    End Sub
+
+    <Fact>
     Public Sub TestMastersRefuseADuplicateName()
         Dim Main As mdiParent1 = SignedIn()
         ExecuteNonQuery("Insert Into MstUnit (UnitId,UnitName) Values (1,'mg/dl')")
