@@ -83,6 +83,7 @@ Module Module1
         OpenCn()
         Dim c As DbCommand = cn.CreateCommand()
         c.CommandText = Query
+        If Trans IsNot Nothing AndAlso Trans.Connection Is cn Then c.Transaction = Trans
         Return c
     End Function
 

@@ -53,6 +53,11 @@ Partial Public Class frmReportConfiguration
                 If Val(CdReportConfiguration) < 200000 Then CdReportConfiguration = CdReportConfiguration + 100000
             End If
 
+            ' The old rows go and the new ones come in one transaction, so a failed insert leaves
+            ' the report as it was saved before.
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            Trans = cn.BeginTransaction()
+            Try
             sql = "Delete From MstReportConfiguration Where CdReportConfiguration = " & CdReportConfiguration
             ExecuteNonQuery(sql)
             sql = "Delete From MstReportConfigurationSub Where CdReportConfiguration = " & CdReportConfiguration
@@ -312,6 +317,11 @@ Partial Public Class frmReportConfiguration
                     ExecuteNonQuery(sql)
                 End With
             Next
+            Catch
+                Trans.Rollback()
+                Throw
+            End Try
+            Trans.Commit()
 
             LogoDirectory = Application.StartupPath & "\Reports"
             DestinationFile = (cmbOption.SelectedValue).Trim() & CdReportConfiguration.ToString().Trim() & ".rdlc"

@@ -184,6 +184,25 @@ Public Class RdlcTests
         LogOff()
     End Sub
 
+    <Fact>
+    Public Sub FailedResaveKeepsTheSavedReport()
+        Dim Main As mdiParent1 = Start()
+        Dim Config As frmReportConfiguration = Configure(Main, "PatientName", "PayableAmount")
+        Ctl(Of Button)(Config, "btnSave").PerformClick()
+        Dim Id As Integer = Config.dgvTitle.CurrentRow.Cells("CdReportConfiguration").Value
+        Dim Saved As Integer = ExecuteScalar("Select Count(*) From MstReportConfigurationSub Where CdReportConfiguration=" & Id)
+        ' Edited again, the second field now without a group order (as a stored row without one
+        ' loads), so its insert fails and the save stops there.
+        Config.dgvTitle.CurrentCell = Config.dgvTitle.CurrentRow.Cells("EditReport")
+        Raise(Config, "dgvTitle_MouseDoubleClick", Config.dgvTitle, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Config.dgvReport.Rows(1).Cells("RGroup").Value = DBNull.Value
+        Assert.ThrowsAny(Of Exception)(Sub() Ctl(Of Button)(Config, "btnSave").PerformClick())
+        ' The report as saved before is still whole.
+        Assert.Equal("Monthly Collection", ExecuteScalar("Select ReportName From MstReportConfiguration Where CdReportConfiguration=" & Id))
+        Assert.Equal(Saved, CInt(ExecuteScalar("Select Count(*) From MstReportConfigurationSub Where CdReportConfiguration=" & Id)))
+        LogOff()
+    End Sub
+
     ''' <summary>
     ''' As Configure, for a summary report named Title whose last field is counted: Format "Count"
     ''' typed over that field's cell.
