@@ -34,6 +34,7 @@ Public Class frmRDLC
             rv.LocalReport.SetParameters(param)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -203,6 +203,18 @@ Public Class RdlcTests
         LogOff()
     End Sub
 
+    <Fact>
+    Public Sub ViewerSetupFailureIsShown()
+        SignedIn()
+        ' A parameter list without its P/T column cannot be read.
+        Dim Parms As New DataTable
+        Parms.Columns.Add("Name")
+        Parms.Rows.Add("Title")
+        Forms.frmRDLC.Show_Form(New DataSet, Parms, "DS", "Results", "", "Results.rdlc")
+        Assert.Single(Messages, Function(m) m.Contains("parm_PorT"))
+        LogOff()
+    End Sub
+
     ''' <summary>
     ''' As Configure, for a summary report named Title whose last field is counted: Format "Count"
     ''' typed over that field's cell.
