@@ -74,9 +74,11 @@ Partial Public Class frmReport
                 sql = "Select Distinct A.CatagorySetId,B.CatagoryName As GroupName,A.PatientId,D.Cost As CatCharge, C.CatagorySetName,C.Cost As CatSetCharge,C.PrintProfileSetNameInBill,'' As RemoveCatSet From ((TrnTestSub A Left Outer Join MstCatagory B On A.CatagoryId=B.CatagoryId) Left Outer Join MstCatagorySet C On A.CatagorySetId=C.CatagorySetId) Left Outer Join TrnCharges D On (A.PatientId=D.PatientId And A.CatagoryId=D.CatagoryId) Where A.TestId=0 And A.TestGroupId=0 And A.PatientId in (" & SelectivePatient & ")"
             End If
         ElseIf ChargeOn = "Test Group" Then
-            sql = "Select Distinct B.TestGroupName As GroupName,A.PatientId,A.Cost As CatCharge From TrnTestSub A Left Outer Join MstTestGroup B On A.TestGroupId=B.TestGroupId Where  A.TestId=0 And A.TestGroupId=0 And A.PatientId in (" & SelectivePatient & ") And TestId > 10"
+            ' Charged per group, the charge is on the group's heading row (no test); charged per test,
+            ' on each test's row. The constant column lets the loop below read these rows too.
+            sql = "Select Distinct B.TestGroupName As GroupName,A.PatientId,A.Cost As CatCharge,'0' As PrintProfileSetNameInBill From TrnTestSub A Left Outer Join MstTestGroup B On A.TestGroupId=B.TestGroupId Where  A.TestId=0 And A.TestGroupId>0 And A.PatientId in (" & SelectivePatient & ")"
         Else
-            sql = "Select Distinct B.TestGroupName As GroupName,A.PatientId,A.Cost As CatCharge From TrnTestSub A Left Outer Join MstTestGroup B On A.TestGroupId=B.TestGroupId Where  A.TestId=0 And A.TestGroupId=0 And A.PatientId in (" & SelectivePatient & ") And TestId > 10"
+            sql = "Select Distinct B.TestGroupName As GroupName,A.PatientId,A.Cost As CatCharge,'0' As PrintProfileSetNameInBill From TrnTestSub A Left Outer Join MstTestGroup B On A.TestGroupId=B.TestGroupId Where  A.PatientId in (" & SelectivePatient & ") And TestId > 10"
         End If
         AdpPatient = DataAdapter(sql)
         AdpPatient.Fill(ds, "TestGroup")

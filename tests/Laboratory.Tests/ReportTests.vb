@@ -146,6 +146,25 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>
+    ''' Charged per test group, Patient Entry keeps a group's charge on its heading row; charged per
+    ''' test, on the test's row. The bill lists those charges under the group's name.
+    ''' </summary>
+    <Fact>
+    Public Sub PatientBillListsTheChargesOfEachGroupOrTest()
+        Dim Main As mdiParent1 = Start()
+        Dim Charges = Function() Table(Export(OpenReport(Main, "Ravi Kumar", True)), "TestGroup").Select(Function(r) r("GroupName") & " " & r("CatCharge")).OrderBy(Function(l) l).ToArray()
+        ExecuteNonQuery("Update TrnTestSub Set Cost=TestGroupId*100 Where PatientId=1 And TestGroupId>0 And TestId=0")
+        ChargeOn = "Test Group"
+        Assert.Equal({"ESR 300", "Glucose 200", "Haemogram 100"}, Charges())
+        Forms.frmReport.Close()
+        ExecuteNonQuery("Update TrnTestSub Set Cost=0 Where PatientId=1")
+        ExecuteNonQuery("Update TrnTestSub Set Cost=80 Where PatientId=1 And TestId=18")
+        ChargeOn = "Test"
+        Assert.Contains("ESR 80", Charges())
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportSettingSavedIsReadBackIntoTheReport()
         Dim Main As mdiParent1 = Start()
