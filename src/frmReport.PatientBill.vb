@@ -101,8 +101,9 @@ Partial Public Class frmReport
         Next
 
         ' Each format creates its report class and then loads the .rpt from the application
-        ' folder. The file beside the executable is the layout actually used. An unknown format
-        ' stops before any data is bound.
+        ' folder. The file beside the executable is the layout actually used. A format below 1 is
+        ' taken as format 1; an unknown format stops before any data is bound.
+        If CrFormat < 1 Then CrFormat = 1
         Select Case CrFormat
             Case 1
                 crReport = New CrPatientBill
@@ -126,8 +127,6 @@ Partial Public Class frmReport
                 MsgBox("Format " & CrFormat & " Not Found ! ! !")
                 Exit Sub
         End Select
-
-        If CrFormat < 1 Then CrFormat = 1
 
         ' FullName is preferred, then the login name. If both are Null or blank, UserName stays
         ' empty and the header and footer placeholders are left as stored.

@@ -14,6 +14,10 @@ Partial Public Class frmReport
 
     Sub PatientReport()
 
+        If CrFormat < 1 Then
+            CrFormat = 1
+        End If
+
         Dim RegValue As String = Get_Setting("TestReport", "BoxLine", "", 1, CrFormat, 0, 0, 0)
 
         If RegValue = "B" Then
@@ -45,10 +49,6 @@ Partial Public Class frmReport
                 End If
             Next
         End With
-
-        If CrFormat < 1 Then
-            CrFormat = 1
-        End If
 
         sql = "select Image From MstRegistry Where [Section]='PatientReport' and Key1='ImageH01' And Host ='-\NoHost/-' and ReportFormat=" & CrFormat
         rd = ExecuteReader(sql)

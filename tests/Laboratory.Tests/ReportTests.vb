@@ -165,6 +165,19 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>A format setting of 0, as a blank format box saves it, shows format 1.</summary>
+    <Fact>
+    Public Sub BillAndReportOfFormatZeroShowFormatOne()
+        Dim Main As mdiParent1 = Start()
+        Set_Setting("PatientBill", "SetAsDefault", "0", 1)
+        Set_Setting("TestReport", "SetAsDefault", "0", 1)
+        Set_Setting("TestReport", "BoxLine", "L", 1, 1)
+        Assert.Equal("Report: CrPatientBill.rpt", Export(OpenReport(Main, "Ravi Kumar", True))(0))
+        Forms.frmReport.Close()
+        Assert.IsType(Of CrTestReport2)(OpenReport(Main, "Ravi Kumar").crvReport.ReportSource)
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportSettingSavedIsReadBackIntoTheReport()
         Dim Main As mdiParent1 = Start()
