@@ -28,7 +28,8 @@ Partial Public Class frmReport
             crReport = New CrTestReportUma
         End If
 
-        crReport.Load(Application.StartupPath & "\CrTest.rpt")
+        ' Each layout loads its own .rpt from beside the program, as each bill format does.
+        crReport.Load(Application.StartupPath & "\" & CType(crReport, ReportClass).ResourceName)
 
         With crReport
             Dim iTable As CrystalDecisions.CrystalReports.Engine.Table

@@ -178,6 +178,16 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>The layout chosen by the Box or Line setting is the .rpt file the report loads.</summary>
+    <Fact>
+    Public Sub PatientReportLoadsTheLayoutOfItsBoxOrLineSetting()
+        Dim Main As mdiParent1 = Start()
+        Set_Setting("TestReport", "BoxLine", "L", 1, 1)
+        Dim Doc As ReportDocument = OpenReport(Main, "Ravi Kumar").crvReport.ReportSource
+        Assert.EndsWith("\CrTestReport2.rpt", Doc.FileName)
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportSettingSavedIsReadBackIntoTheReport()
         Dim Main As mdiParent1 = Start()
