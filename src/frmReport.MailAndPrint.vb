@@ -108,7 +108,8 @@ Partial Public Class frmReport
 
             Dim SmtpMail As SmtpClient = New SmtpClient()
             SmtpMail.Credentials = New NetworkCredential(SenderId, SenderPassword)
-            SmtpMail.Port = SmtpPort
+            ' A port not set (Null, or 0 as E-Mail Setting saves a blank one) keeps the default, 25.
+            If Val(SmtpPort) > 0 Then SmtpMail.Port = SmtpPort
             SmtpMail.Host = SmtpHost
             SmtpMail.EnableSsl = SmtpSsl
 

@@ -432,6 +432,20 @@ Public Class ReportTests
         LogOff()
     End Sub
 
+    ''' <summary>
+    ''' A mail setting whose SMTP port is Null (a row stored without one) sends on the default
+    ''' port; with no server there, the send's own failure is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportMailedWithNoSmtpPortIsSentOnTheDefaultPort()
+        Dim Main As mdiParent1 = Start()
+        ExecuteNonQuery("Insert Into MstMail (MailId,MailPassword,SenderName,SmtpHost,SmtpSsl,ChkMailId1,MailId1,ChkMailId2,MailId2,ChkMailId3,MailId3,ChkReferenceDoctor) Values ('lab@lab.test','','Test Lab','127.0.0.1',False,True,'desk@lab.test',False,'',False,'',False)")
+        ToolButton(OpenReport(Main, "Ravi Kumar"), "Mail").PerformClick()
+        Pump()
+        Assert.Equal("Message could not be sent.", Messages.Last())
+        LogOff()
+    End Sub
+
     <Fact>
     Public Sub ReportDatasetMarksHeadingsThatHaveResultsBeneath()
         Dim Main As mdiParent1 = Start()
