@@ -32,6 +32,9 @@ Public Class SMSCOMMS
             .RtsEnable = True
             .NewLine = vbCrLf
             .ReadBufferSize = 512
+            ' ReadLine gives up after 50 ms without a full line, which ReadReply takes as nothing read
+            ' yet, so the reply loops below end at their poll counts when the modem is silent.
+            .ReadTimeout = 50
 
         End With
     End Sub
@@ -42,9 +45,9 @@ Public Class SMSCOMMS
         ' WriteLine adds NewLine (vbCrLf), so the command goes out ending with two CR/LF pairs.
         Me.SMSPort.WriteLine("AT+Csq" & vbCrLf)
         System.Threading.Thread.Sleep(20)
-        Dim Buffer As String = Me.SMSPort.ReadLine
+        Dim Buffer As String = ReadReply()
         While (InStr(1, Buffer, "OK") = 0)
-            Buffer += SMSPort.ReadLine
+            Buffer += ReadReply()
             Count += 1
             If Count = 500 Then
                 Exit While
@@ -114,11 +117,11 @@ Public Class SMSCOMMS
 
 
         Dim Buffer As String
-        Buffer = SMSPort.ReadLine
+        Buffer = ReadReply()
         System.Threading.Thread.Sleep(20)
         Dim COUNT As Long = 0
         While (InStr(1, Buffer, "OK") = 0)
-            Buffer = Buffer & SMSPort.ReadLine
+            Buffer = Buffer & ReadReply()
             COUNT += 1
             If COUNT >= 300 Then
                 SmS_Delete = "Error"
@@ -228,9 +231,9 @@ Public Class SMSCOMMS
             ' Sets the GSM character set before the messages are listed.
             SMSPort.WriteLine("AT+CSCS=""GSM""" & vbCr & vbLf)
             Cont = 0
-            Buffer = SMSPort.ReadLine
+            Buffer = ReadReply()
             While (InStr(Buffer, "OK", CompareMethod.Text) = 0)
-                Buffer = SMSPort.ReadLine
+                Buffer = ReadReply()
                 If Buffer = "ERROR" Then
                     Exit While
                 End If
@@ -245,10 +248,10 @@ Public Class SMSCOMMS
             System.Threading.Thread.Sleep(100)
 
             Cont = 0
-            Buffer = SMSPort.ReadLine
+            Buffer = ReadReply()
 
             While (InStr(Buffer, "OK", CompareMethod.Text) = 0)
-                Buffer = Buffer & SMSPort.ReadLine
+                Buffer = Buffer & ReadReply()
                 System.Threading.Thread.Sleep(70)
                 Cont = Cont + 1
                 If Cont = 200 Then Exit While
@@ -276,6 +279,17 @@ Public Class SMSCOMMS
             frmSMS.lABrET.Text = SMSPort.IsOpen
         End If
     End Sub
+    ''' <summary>
+    ''' One line of the modem's reply, or "" when no full line came within the port's ReadTimeout,
+    ''' which the reply loops take as nothing read yet and poll again.
+    ''' </summary>
+    Private Function ReadReply() As String
+        Try
+            Return SMSPort.ReadLine
+        Catch ex As TimeoutException
+            Return ""
+        End Try
+    End Function
     Public Function GetBal() As String
 
 
@@ -283,9 +297,9 @@ Public Class SMSCOMMS
         Dim Count As Integer = 0
         Dim Cont As Integer
         SMSPort.WriteLine("AT+CSCS=""GSM""" & vbCr & vbLf)
-        Dim Reply As String = SMSPort.ReadLine
+        Dim Reply As String = ReadReply()
         While (InStr(Reply, "OK", CompareMethod.Text) = 0)
-            Reply = SMSPort.ReadLine
+            Reply = ReadReply()
             If Reply = "ERROR" Then Exit While
             System.Threading.Thread.Sleep(15)
             Cont = Cont + 1
@@ -297,10 +311,10 @@ Public Class SMSCOMMS
         SMSPort.WriteLine("AT+CUSD=1,""" & Msg & """,15" & vbCr & vbLf)
         System.Threading.Thread.Sleep(50)
         Dim Buffer2 As String
-        Buffer2 = SMSPort.ReadLine
+        Buffer2 = ReadReply()
         ' Waits for the +CUSD: line, making up to 500 extra reads 50 ms apart.
         While (InStr(1, Buffer2, "+CUSD:") = 0)
-            Buffer2 = Buffer2 & SMSPort.ReadLine
+            Buffer2 = Buffer2 & ReadReply()
             Count += 1
             If Count = 500 Then
                 Exit While

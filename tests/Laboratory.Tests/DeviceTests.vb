@@ -72,6 +72,24 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub SilentModemEndsTheWaitForItsReply()
+        Dim Port As String = Path.Combine(ShortFolder(), "modem")
+        ' A modem that never answers: nothing is on the other end of the pair.
+        Dim Modem As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0") With {.UseShellExecute = False})
+        Dim Sms As New SMSCOMMS(Port)
+        Try
+            Assert.True(WaitFor(Function() File.Exists(Port)))
+            Sms.Open()
+            Dim Delete As Threading.Tasks.Task(Of String) = Threading.Tasks.Task.Run(Function() Sms.SmS_Delete(1))
+            Assert.True(Delete.Wait(30000))
+            Assert.Equal("Error", Delete.Result)
+        Finally
+            Halt(Modem)
+            Sms.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnalyzerResultsLandInThePatientsTests()
         SignedIn()
         SavedPatient(False)
