@@ -148,7 +148,12 @@ Public Class frmRS232
 
         ' Blocks until "!%" arrives or ReadTimeout expires; the delimiter is consumed and left out
         ' of the result.
-        TextBox1.Text = SerialPort1.ReadTo("!%")
+        Try
+            TextBox1.Text = SerialPort1.ReadTo("!%")
+        Catch ex As TimeoutException
+            ' No "!%" came within ReadTimeout, so there is no line to list this time.
+            Exit Sub
+        End Try
         ' BytesToRead only reports what is left in the buffer; nothing is removed
         ' here.
         If SerialPort1.BytesToRead = 0 Then
