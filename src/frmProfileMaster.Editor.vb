@@ -78,7 +78,6 @@ Partial Public Class frmProfileMaster
         End If
         dr.Close()
         dr = ExecuteReader("Select TestGroupId From MstCatagorySub Where CatagoryId=" & id.ToString & " Order By Sr ")
-        pk1 = 0
         pk2 = 0
         pk3 = 0
         Dim gid As String = ""
